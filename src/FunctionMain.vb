@@ -531,7 +531,7 @@ Module FunctionMain
     Public Function ActiveSQL() As Boolean
         Try
             Dim Key As String = File.ReadAllLines("Pmsql.key")(0).Replace("Key=", "").Trim
-            Dim S As String = Encryption.DecryptDES(Key).Replace("LICENSE_SALT_PLACEHOLDER", "").Trim
+            Dim S As String = Encryption.DecryptDES(Key, "ENCRYPTION_KEY_PLACEHOLDER").Replace("LICENSE_SALT_PLACEHOLDER", "").Trim
             S = Encryption.Decording(S)
             Return (DecryMB(S) = GetSLMB)
         Catch ex As Exception
@@ -542,7 +542,7 @@ Module FunctionMain
         Return Encryption.EncryptDES(GetSLMB, "ENCRYPTION_KEY_PLACEHOLDER")
     End Function
     Private Function DecryMB(ByVal value As String) As String
-        Return Encryption.DecryptDES(value)
+        Return Encryption.DecryptDES(value, "ENCRYPTION_KEY_PLACEHOLDER")
     End Function
     Private Function GetSLMB() As String
         Dim u As String

@@ -91,7 +91,7 @@ Partial Public Class Gardezo_exporttxt
                                         xName = DN2 & Space(l1) & DN1
                                     End If
                                 ElseIf _td = 2 Then
-                                    xName = FormatDateTime(Data_Value, DateFormat.ShortDate)
+                                    xName = FormatDateTime(Data_Value, Microsoft.VisualBasic.DateFormat.ShortDate)
                                 ElseIf _td <> 2 Then
                                     xName = Data_Value.ToString(TextBox6.Text)
                                 End If

@@ -350,7 +350,7 @@ Partial Public Class Gardezo_exporttxt
                                     If _td = 2 Then
                                         ' FormatDateTime uses the thread's current culture. This
                                         ' method never switches it to en-US.
-                                        dtg = FormatDateTime(dt, DateFormat.ShortDate)
+                                        dtg = FormatDateTime(dt, Microsoft.VisualBasic.DateFormat.ShortDate)
                                     End If
                                     If _td <> 2 Then
                                         dtg = dt.ToString(TextBox6.Text)

@@ -77,7 +77,7 @@ Partial Public Class Gardezo_exporttxt
                                 Else
                                     ' When _td is 2, the current culture's short date is used and
                                     ' TextBox6 is ignored.
-                                    If _td = 2 Then Ckl = FormatDateTime(getD, DateFormat.ShortDate)
+                                    If _td = 2 Then Ckl = FormatDateTime(getD, Microsoft.VisualBasic.DateFormat.ShortDate)
                                     If _td <> 2 Then Ckl = getD.ToString(TextBox6.Text)
                                 End If
 
@@ -303,7 +303,7 @@ Partial Public Class Gardezo_exporttxt
                                 If RadioButton16.Checked Then Ckl = dateEN + Space(v) + dateDE
 
                             Else
-                                If _td = 2 Then Ckl = FormatDateTime(getD, DateFormat.ShortDate)
+                                If _td = 2 Then Ckl = FormatDateTime(getD, Microsoft.VisualBasic.DateFormat.ShortDate)
                                 If _td <> 2 Then Ckl = getD.ToString(TextBox6.Text)
 
                             End If

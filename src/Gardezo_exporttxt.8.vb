@@ -377,13 +377,13 @@ Partial Public Class Gardezo_exporttxt
                         Try
                             ' Row 0 is the earliest time because the query orders CHECKTIME
                             ' ascending; case 1 takes the last row, the latest time.
-                            CheckTimeEasy1 = FormatDateTime(Convert.ToDateTime(ds.Tables(0).Rows(0).Item("CHECKTIME")), DateFormat.ShortTime).ToString
+                            CheckTimeEasy1 = FormatDateTime(Convert.ToDateTime(ds.Tables(0).Rows(0).Item("CHECKTIME")), Microsoft.VisualBasic.DateFormat.ShortTime).ToString
                         Catch ex As Exception
                             CheckTimeEasy1 = "-----"
                         End Try
                     Case 1
                         Try
-                            CheckTimeEasy1 = FormatDateTime(Convert.ToDateTime(ds.Tables(0).Rows(ds.Tables(0).Rows.Count - 1).Item("CHECKTIME")), DateFormat.ShortTime).ToString
+                            CheckTimeEasy1 = FormatDateTime(Convert.ToDateTime(ds.Tables(0).Rows(ds.Tables(0).Rows.Count - 1).Item("CHECKTIME")), Microsoft.VisualBasic.DateFormat.ShortTime).ToString
                         Catch ex As Exception
                             CheckTimeEasy1 = "-----"
                         End Try

@@ -1,4 +1,3 @@
-Imports Interop
 Imports System.Net.Mail
 Imports System.Management
 Imports System.Threading
@@ -17,7 +16,7 @@ Partial Public Class MDIParentmain
     ''' </summary>
     Private Sub MDIParentmain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            SS.Active = True
+            SS.Active = ActiveSQL()
             If SS.Active = False Then
                 My.Settings.ConnType = 0
                 My.Settings.Save()

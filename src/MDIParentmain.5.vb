@@ -10,7 +10,7 @@ Imports Newtonsoft.Json.Linq
 Partial Public Class MDIParentmain
     Inherits System.Windows.Forms.Form
 
-    Private Sub TimeTrick()
+    Private Sub TimerDownload()
         Try
             If Not Chkupdate Then
                 Chkupdate = True

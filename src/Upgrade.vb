@@ -9,7 +9,7 @@ Public Class Upgrade
         If CheckVer() Then
             Dim result As DialogResult = MsgBox("Found new update program, Do you want to update?", _
                                                 MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Premium Time")
-            If result = DialogResult.No Then
+            If result = System.Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
             MsgBox("Application will be restart, when finish update", MsgBoxStyle.Information, "Premium Time")
@@ -70,7 +70,7 @@ Public Class Upgrade
             Using client = New Net.WebClient()
                 Dim info As String = Application.ProductVersion
                 Dim strUpdateBuild As String
-                Using stream As New StreamReader(client.OpenRead("http://www.update-center.example/newpro/download/auto_update/Pmupdate.txt"))
+                Using stream As New StreamReader(client.OpenRead(My.Settings.UpdateSite & "/newpro/download/auto_update/Pmupdate.txt"))
                     data = stream.ReadToEnd
                 End Using
                 If Not String.IsNullOrEmpty(data) Then
@@ -88,7 +88,7 @@ Public Class Upgrade
 
         Try
             Using client = New Net.WebClient
-                Using stream = client.OpenRead("http://www.update-center.example")
+                Using stream = client.OpenRead(My.Settings.UpdateSite)
                     Return True
                 End Using
             End Using
@@ -101,7 +101,7 @@ Public Class Upgrade
         Dim mClient As New WebClient
         Try
             Dim date1 As String = ""
-            Using sr = New StreamReader(mClient.OpenRead("http://www.update-center.example/newpro/download/auto_update/upgder.txt"))
+            Using sr = New StreamReader(mClient.OpenRead(My.Settings.UpdateSite & "/newpro/download/auto_update/upgder.txt"))
                 date1 = sr.ReadToEnd
             End Using
             Try
@@ -130,7 +130,7 @@ Public Class Upgrade
 
         Try
 
-            Dim webAddress As String = "http://www.update-center.example/newpro/download/auto_update/upg8.zip"
+            Dim webAddress As String = My.Settings.UpdateSite & "/newpro/download/auto_update/upg8.zip"
             My.Computer.Network.DownloadFile(webAddress, _
                     strSaveTo & "\" & filezip, _
                     "", "", False, 3000, True)

@@ -274,7 +274,7 @@ Module clsConn
         If Len(strIn & "") = 0 Then
             Return ""
         End If
-        Return CDate(Mid(strIn, 3, 2) & "/" & Left(strIn, 2) & "/" & Right(strIn, 4))
+        Return CDate(Mid(strIn, 3, 2) & "/" & Strings.Left(strIn, 2) & "/" & Strings.Right(strIn, 4))
     End Function
     ''' <summary>
     ''' Returns NAME of the first USERINFO row with this Badgenumber, or "" when there is none. If

@@ -7,7 +7,6 @@ Imports Newtonsoft.Json
 Imports System.Runtime.InteropServices
 Imports System.Data.SqlClient
 Imports Newtonsoft.Json.Linq
-Imports Interop.zkemkeeper
 Imports AxInterop.SBXPCLib
 Imports AxInterop.RealSvrOcxTcpLib
 Imports CrystalDecisions.CrystalReports.Engine

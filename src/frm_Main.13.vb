@@ -116,7 +116,7 @@ Partial Public Class frm_Main
                 ' overwrites whatever the list row held.
                 strMachine(6) = GetDvPassword(strMachine(0))
                 Serie = GetSeries(strMachine(2))
-                strConn = strMachine
+                SerieFunction.strConn = strMachine
                 ' A connection model of 4 sets SB100, which routes every later 2 or 8 series call
                 ' through Dll instead of OCXSBXPC.
                 SB100 = (GetConnectionModel(strMachine(2)) = 4)

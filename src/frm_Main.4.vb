@@ -473,8 +473,8 @@ Partial Public Class frm_Main
     ''' </summary>
     Private Function FilterLog(ByVal ListLog As List(Of GLOG))
         Dim listGen = (From item In ListLog
-                      Where CheckGLogDuplicate(item.ID, item.TIME)
-                      Order By item.TIME).ToList
+                      Where CheckGLogDuplicate(item.ENROLLID, item.TIMEREC)
+                      Order By item.TIMEREC).ToList
 
         Return listGen
     End Function

@@ -65,7 +65,7 @@ Partial Public Class frm_Main
                 If SerieFunction.SB100 Then
                     Dim tmpUser As New Riss.Devices.User
                     Dim tmpEnroll As Riss.Devices.Enroll
-                    tmpUser.DIN = Convert.ToUInt64(EnrollNumber)
+                    tmpUser.DIN = System.Convert.ToUInt64(EnrollNumber)
                     tmpUser.Privilege = EMachineNo
                     tmpEnroll = New Riss.Devices.Enroll
                     tmpEnroll.DIN = tmpUser.DIN
@@ -118,7 +118,7 @@ Partial Public Class frm_Main
                 ElseIf SerieFunction.SB100 Then
                     Dim tmpUser As New Riss.Devices.User
                     Dim tmpEnroll As Riss.Devices.Enroll
-                    tmpUser.DIN = Convert.ToUInt64(EnrollNumber)
+                    tmpUser.DIN = System.Convert.ToUInt64(EnrollNumber)
                     tmpUser.Privilege = EMachineNo
                     tmpEnroll = New Riss.Devices.Enroll
                     tmpEnroll.DIN = tmpUser.DIN

@@ -122,13 +122,6 @@ Partial Public Class frm_Main
     Dim FStart As Date
     Dim FStop As Date
     ''' <summary>
-    ''' These are typed Object, so they accept any value, and no member of what they hold is checked
-    ''' at compile time.
-    ''' </summary>
-    Dim StartTrick As Object
-    Dim StartBrowser As Object
-    Dim SearchStatus, SearchMember, SearchUploadList As Boolean
-    ''' <summary>
     ''' Shared, so every instance of frm_Main uses this one table, and it outlives any single form.
     ''' It is Nothing until some code assigns it.
     ''' </summary>

@@ -14,60 +14,58 @@ Public Class gardezo_AutoDowload
     ''' and the column indexes must follow the designer order.
     ''' </summary>
     Private Sub MenuText()
-        With mdtext
-            Me.GroupBox1.Text = .m432
-            Me.Label3.Text = .m48
-            Me.Label6.Text = .m476
-            Me.Button3.Text = .m477
-            Me.Button1.Text = .m478
-            Me.Button2.Text = .m479
+            Me.GroupBox1.Text = mdtext.m432
+            Me.Label3.Text = mdtext.m48
+            Me.Label6.Text = mdtext.m476
+            Me.Button3.Text = mdtext.m477
+            Me.Button1.Text = mdtext.m478
+            Me.Button2.Text = mdtext.m479
 
-            Me.GroupBox4.Text = .m459
-            Me.SundayCheck.Text = .m466
-            Me.MondayCheck.Text = .m460
-            Me.TuesdayCheck.Text = .m461
-            Me.WednesdayCheck.Text = .m462
-            Me.ThursdayCheck.Text = .m463
-            Me.FridayCheck.Text = .m464
-            Me.SaturdayCheck.Text = .m465
+            Me.GroupBox4.Text = mdtext.m459
+            Me.SundayCheck.Text = mdtext.m466
+            Me.MondayCheck.Text = mdtext.m460
+            Me.TuesdayCheck.Text = mdtext.m461
+            Me.WednesdayCheck.Text = mdtext.m462
+            Me.ThursdayCheck.Text = mdtext.m463
+            Me.FridayCheck.Text = mdtext.m464
+            Me.SaturdayCheck.Text = mdtext.m465
 
-            Me.GroupBox3.Text = .m226
-            Me.Label2.Text = .m472
-            Me.Label7.Text = .m472
-            Me.Label10.Text = .m472
-            Me.Label14.Text = .m472
-            Me.Label17.Text = .m472
-            Me.Label9.Text = .m472
-            Me.Label18.Text = .m472
+            Me.GroupBox3.Text = mdtext.m226
+            Me.Label2.Text = mdtext.m472
+            Me.Label7.Text = mdtext.m472
+            Me.Label10.Text = mdtext.m472
+            Me.Label14.Text = mdtext.m472
+            Me.Label17.Text = mdtext.m472
+            Me.Label9.Text = mdtext.m472
+            Me.Label18.Text = mdtext.m472
 
-            Me.Label4.Text = .m473
-            Me.Label5.Text = .m473
-            Me.Label8.Text = .m473
-            Me.Label12.Text = .m473
-            Me.Label15.Text = .m473
-            Me.Label1.Text = .m473
-            Me.Label13.Text = .m473
+            Me.Label4.Text = mdtext.m473
+            Me.Label5.Text = mdtext.m473
+            Me.Label8.Text = mdtext.m473
+            Me.Label12.Text = mdtext.m473
+            Me.Label15.Text = mdtext.m473
+            Me.Label1.Text = mdtext.m473
+            Me.Label13.Text = mdtext.m473
 
-            Me.ListView1.Columns(0).Text = .m48
-            Me.ListView1.Columns(1).Text = .m249
-            Me.ListView1.Columns(2).Text = .m46
-            Me.ListView1.Columns(3).Text = .m320
-            Me.ListView1.Columns(4).Text = .m319
-            Me.ListView1.Columns(5).Text = .m47
-            Me.CheckTime1.Text = .m226 & " 1"
-            Me.CheckTime2.Text = .m226 & " 2"
-            Me.CheckTime3.Text = .m226 & " 3"
-            Me.CheckTime4.Text = .m226 & " 4"
-            Me.CheckTime5.Text = .m226 & " 5"
-            Me.CheckTime6.Text = .m226 & " 6"
-            Me.CheckTime7.Text = .m226 & " 7"
-            Me.GroupBox6.Text = .m504
-            Me.Label16.Text = .m505
-            Me.SaveChkB.Text = .m506
-            Me.Button4.Text = .m507
-            Me.SplitBox.Text = .m523
-            Me.Button5.Text = .m525
-        End With
+            Me.ListView1.Columns(0).Text = mdtext.m48
+            Me.ListView1.Columns(1).Text = mdtext.m249
+            Me.ListView1.Columns(2).Text = mdtext.m46
+            Me.ListView1.Columns(3).Text = mdtext.m320
+            Me.ListView1.Columns(4).Text = mdtext.m319
+            Me.ListView1.Columns(5).Text = mdtext.m47
+            Me.CheckTime1.Text = mdtext.m226 & " 1"
+            Me.CheckTime2.Text = mdtext.m226 & " 2"
+            Me.CheckTime3.Text = mdtext.m226 & " 3"
+            Me.CheckTime4.Text = mdtext.m226 & " 4"
+            Me.CheckTime5.Text = mdtext.m226 & " 5"
+            Me.CheckTime6.Text = mdtext.m226 & " 6"
+            Me.CheckTime7.Text = mdtext.m226 & " 7"
+            Me.GroupBox6.Text = mdtext.m504
+            Me.Label16.Text = mdtext.m505
+            Me.SaveChkB.Text = mdtext.m506
+            Me.Button4.Text = mdtext.m507
+            Me.SplitBox.Text = mdtext.m523
+            Me.Button5.Text = mdtext.m525
     End Sub
 
     Private Sub GetGroup()

@@ -220,21 +220,21 @@ Module mdlPubicFunction
         ' into 0.
         If Point = 0 Then pubIPAddrToLong = 0 : Exit Function
 
-        tempStr = Left(txtIP, Point - 1)
+        tempStr = Strings.Left(txtIP, Point - 1)
         txtIP = Mid(txtIP, Point + 1)
         result = Val(tempStr)
 
 
         Point = InStr(1, txtIP, ".", vbTextCompare)
         If Point = 0 Then pubIPAddrToLong = 0 : Exit Function
-        tempStr = Left(txtIP, Point - 1)
+        tempStr = Strings.Left(txtIP, Point - 1)
         txtIP = Mid(txtIP, Point + 1)
         result = result * 256 + Val(tempStr)
 
 
         Point = InStr(1, txtIP, ".", vbTextCompare)
         If Point = 0 Then pubIPAddrToLong = 0 : Exit Function
-        tempStr = Left(txtIP, Point - 1)
+        tempStr = Strings.Left(txtIP, Point - 1)
         txtIP = Mid(txtIP, Point + 1)
         result = result * 256 + Val(tempStr)
 

@@ -580,6 +580,18 @@ Namespace My
                 Me("RTstartup") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.update-center.example")>  _
+        Public Property UpdateSite() As String
+            Get
+                Return CType(Me("UpdateSite"),String)
+            End Get
+            Set
+                Me("UpdateSite") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

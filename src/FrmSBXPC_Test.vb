@@ -1,0 +1,3 @@
+Public Class FrmSBXPC_Test
+
+End Class

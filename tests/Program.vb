@@ -1,0 +1,46 @@
+Imports System.IO
+Imports System.Windows.Forms
+
+''' <summary>
+''' Starts the program as its users do: a fresh working folder whose db\Pm2014.mdb the database
+''' replacement makes from the shipped script, the settings at their defaults, and the main
+''' window as My.Application shows it.
+''' </summary>
+Public Module Program
+    Public ReadOnly Property Main As PremiumTime.MDIParentmain
+        Get
+            Return PremiumTime.My.MyProject.Forms.MDIParentmain
+        End Get
+    End Property
+
+    ' A new working folder holding only the database script, made the current directory.
+    Public Function NewWorkFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "pt-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(folder, "db"))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "db", "Pm2014.sql"), Path.Combine(folder, "db", "Pm2014.sql"))
+        Environment.CurrentDirectory = folder
+        Return folder
+    End Function
+
+    ' Starts the main window in a new working folder and waits until its Load has run.
+    Public Function Start() As PremiumTime.MDIParentmain
+        NewWorkFolder()
+        PremiumTime.My.Settings.Reset()
+        ' The test host runs from another folder than the program's, so the language file is named
+        ' by its full path.
+        PremiumTime.My.Settings.sLanguage = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LEN2011.ini")
+        PremiumTime.MDIParentmain.DBConnStatus = False
+        Dim frm = Main
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    ' Closes the main window without its close prompt, so the next test starts a new one.
+    Public Sub [Stop]()
+        If PremiumTime.My.MyProject.Forms.m_MDIParentmain IsNot Nothing Then
+            PremiumTime.My.MyProject.Forms.MDIParentmain.Timer1.Stop()
+            PremiumTime.My.MyProject.Forms.MDIParentmain.Dispose()
+        End If
+    End Sub
+End Module
