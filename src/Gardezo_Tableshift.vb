@@ -67,8 +67,11 @@ Public Class Gardezo_Tableshift
                 r("DAYNAME") = clbDays.Items(CInt(r("SDAYS"))).ToString
             Next
             T1.DataSource = dt
+            ' The hidden columns take no width from the visible ones.
             T1.Columns("SDAYS").Visible = False
+            T1.Columns("SDAYS").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             T1.Columns("SCHCLASSID").Visible = False
+            T1.Columns("SCHCLASSID").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             T1.Columns("DAYNAME").DisplayIndex = 0
             T1.Columns("DAYNAME").HeaderText = m459
             T1.Columns("SCHNAME").HeaderText = m3
@@ -76,6 +79,9 @@ Public Class Gardezo_Tableshift
             T1.Columns("ENDTIME").HeaderText = m264
             T1.Columns("STARTTIME").DefaultCellStyle.Format = "HH:mm"
             T1.Columns("ENDTIME").DefaultCellStyle.Format = "HH:mm"
+            ' Setting Fill again spreads the width over the visible columns once they are set up.
+            T1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+            T1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         Catch ex As Exception
             ErrorLog(ex)
         End Try

@@ -36,6 +36,18 @@ Public Module Program
         Return frm
     End Function
 
+    ' Double-clicks the node of the main window's tree that has the given key (C1, A2, B1 …).
+    Public Sub OpenNode(key As String)
+        Dim tree = Main.TreeView1
+        tree.SelectedNode = tree.Nodes.Find(key, True)(0)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tree, {EventArgs.Empty})
+    End Sub
+
+    ' The open form of the given type, or Nothing.
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).FirstOrDefault()
+    End Function
+
     ' Closes the main window without its close prompt, so the next test starts a new one.
     Public Sub [Stop]()
         If PremiumTime.My.MyProject.Forms.m_MDIParentmain IsNot Nothing Then

@@ -4,15 +4,17 @@ Imports Xunit
 Public Class StartTests
     <Fact>
     Public Sub StartOpensMainWindowOnTheNewDatabase()
-        Try
-            Dim frm = Program.Start()
-            Assert.True(IO.File.Exists(IO.Path.Combine(Environment.CurrentDirectory, "db", "Pm2014.mdb")))
-            Assert.True(PremiumTime.MDIParentmain.DBConnStatus)
-            Assert.True(frm.Timer1.Enabled)
-            Assert.EndsWith("Supervisor", frm.Text)
-            Assert.Equal("Time Clocks", frm.ToolStripButton1.Text)
-        Finally
-            Program.Stop()
-        End Try
+        UI.Run(Sub()
+                   Try
+                       Dim frm = Program.Start()
+                       Assert.True(IO.File.Exists(IO.Path.Combine(Environment.CurrentDirectory, "db", "Pm2014.mdb")))
+                       Assert.True(PremiumTime.MDIParentmain.DBConnStatus)
+                       Assert.True(frm.Timer1.Enabled)
+                       Assert.EndsWith("Supervisor", frm.Text)
+                       Assert.Equal("Time Clocks", frm.ToolStripButton1.Text)
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
     End Sub
 End Class
