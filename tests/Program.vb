@@ -29,6 +29,8 @@ Public Module Program
         ' The test host runs from another folder than the program's, so the language file is named
         ' by its full path.
         PremiumTime.My.Settings.sLanguage = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LEN2011.ini")
+        ' The first tick's update check goes to this machine, where nothing answers.
+        PremiumTime.My.Settings.UpdateSite = "http://127.0.0.1:9"
         PremiumTime.MDIParentmain.DBConnStatus = False
         Dim frm = Main
         frm.Show()
