@@ -264,7 +264,7 @@ Partial Public Class frm_calculetor
                         If Not dtHoliday Is Nothing Then
                             ' The holiday date is matched as exact dd/MM/yyyy text, so it must be
                             ' stored in that exact form.
-                            SpecDate = dtHoliday.Select("STARTTIME = '" & DateTimePicker1.Value.AddDays(k).ToString("dd/MM/yyyy", enUS) & "'").Length > 0
+                            SpecDate = dtHoliday.Select("STARTTIME = #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                         End If
 
                         If Not dtSreUp Is Nothing Then
@@ -277,7 +277,7 @@ Partial Public Class frm_calculetor
                         ' before any row is written, and the day is handled after the loop.
                         If SpecDate = True Then
                             gcalStatus = mdtext.m243
-                            gcalbox = dtHoliday.Select("STARTTIME = '" & DateTimePicker1.Value.AddDays(k).ToString("dd/MM/yyyy", enUS) & "'")(0)("HOLIDAYNAME")
+                            gcalbox = dtHoliday.Select("STARTTIME = #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy", enUS) & "#")(0)("HOLIDAYNAME")
                             Exit For
                         End If
                         ' checkout is True when no UFRUN row covers this date for the employee at

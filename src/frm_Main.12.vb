@@ -104,7 +104,7 @@ Partial Public Class frm_Main
         sql.Append("WHERE Machine.MachineNumber=" & Val(ComboBox3.Text) & " AND UserMachineInformation.UserMachineNumber=" & Convert.ToInt64(txtid.Value))
         Dim dt As DataTable = FunctionMain.GetData(sql.ToString)
         Try
-            If (dt.Rows.Count > 0) Then
+            If dt IsNot Nothing Then
                 txtname.Text = dt.Rows(0)("UMS_Name").ToString
                 TextBox4.Text = dt.Rows(0)("Password").ToString
                 TextBox5.Text = dt.Rows(0)("CardNumber").ToString

@@ -131,7 +131,7 @@ Public Class frm_attendanceReport
                         strWhere += " AND Badgenumber = '" & drParent("Badgenumber") & "'"
 
                         chldr = da.Tables("CHECKINOUT").Select(strWhere)
-                        Dim tb3 As DataRow() = da.Tables("HOLIDAYS").Select("STARTTIME = '" & sfdate & "'")
+                        Dim tb3 As DataRow() = da.Tables("HOLIDAYS").Select("STARTTIME = #" & fday & "#")
 
                         If Not chldr Is Nothing Then
                             If chldr.Length > 0 Then

@@ -267,10 +267,10 @@ Partial Public Class frm_calculetor
                             SENSORID = BATT2("NAME") + ""
                         Next
                         If dtArray IsNot Nothing Then
-                            ' HOLIDAYS.STARTTIME is matched as text in dd/MM/yyyy form, unlike the
+                            ' HOLIDAYS.STARTTIME is matched as a #MM/dd/yyyy# date, like the
                             ' other date filters. Exit For skips late, early and overtime checks
                             ' on a holiday.
-                            Checkholiday = dtArray.Select("STARTTIME = '" & DateTimePicker1.Value.AddDays(m).ToString("dd/MM/yyyy", enUS) & "'").Length > 0
+                            Checkholiday = dtArray.Select("STARTTIME = #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                         End If
 
                         If Checkholiday Then
@@ -385,7 +385,7 @@ Partial Public Class frm_calculetor
                     ' date, or when no row matches its weekday. Setting Checkholiday keeps such
                     ' days out of the absence count below.
                     If dtArray IsNot Nothing Then
-                        Checkholiday = dtArray.Select("STARTTIME = '" & DateTimePicker1.Value.AddDays(m).ToString("dd/MM/yyyy", enUS) & "'").Length > 0
+                        Checkholiday = dtArray.Select("STARTTIME = #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                     End If
                     If Not String.IsNullOrEmpty(ConditionSPDate) And dtspため IsNot Nothing Then
                         isDaynonght = dtspため.Select("Badgenumber = '" + dr("Badgenumber") + "' " & ConditionSPDate).Length > 0

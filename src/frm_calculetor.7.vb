@@ -268,7 +268,7 @@ Partial Public Class frm_calculetor
                             If TableHolidays IsNot Nothing Then
                                 ' A holiday matches when STARTTIME equals the date written as
                                 ' dd/MM/yyyy.
-                                CoNghi = TableHolidays.Select("STARTTIME = '" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("dd/MM/yyyy", enUS) & "'").Length > 0
+                                CoNghi = TableHolidays.Select("STARTTIME = #" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                             End If
                             ' A holiday leaves the shift loop after run names are collected
                             ' but before HasCheck and the late, early and overtime checks.
@@ -358,7 +358,7 @@ Partial Public Class frm_calculetor
                         Next
 
                         If TableHolidays IsNot Nothing Then
-                            CoNghi = TableHolidays.Select("STARTTIME = '" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("dd/MM/yyyy", enUS) & "'").Length > 0
+                            CoNghi = TableHolidays.Select("STARTTIME = #" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                         End If
                         ' _UFRUN_Time is set only inside the shift loop, so leave is looked up
                         ' only on days that have a schedule row for their weekday.

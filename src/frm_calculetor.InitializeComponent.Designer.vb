@@ -724,7 +724,7 @@ Partial Class frm_calculetor
         '
         'Column9
         '
-        Me.Column9.HeaderText = "Column9"
+        Me.Column9.HeaderText = "Date"
         Me.Column9.Name = "Column9"
         Me.Column9.ReadOnly = True
         '

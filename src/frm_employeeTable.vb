@@ -384,7 +384,7 @@ Public Class frm_employeeTable
             Dim runId As String = CStr(Timeview.Rows(e.RowIndex).Cells(4).Value)
 
             If SetValue("DELETE FROM USER_OF_RUN WHERE ID=" & runId) Then
-                DataGridView2_SelectionChanged(Nothing, Nothing)
+                Me.BeginInvoke(New EventHandler(AddressOf DataGridView2_SelectionChanged), Nothing, EventArgs.Empty)
             End If
         End If
     End Sub

@@ -41,7 +41,6 @@ Partial Class frm_login
         '
         'txtus
         '
-        Me.txtus.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
         Me.txtus.Location = New System.Drawing.Point(100, 15)
         Me.txtus.Name = "txtus"
         Me.txtus.Size = New System.Drawing.Size(172, 23)
@@ -58,7 +57,6 @@ Partial Class frm_login
         '
         'txtpw
         '
-        Me.txtpw.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
         Me.txtpw.Location = New System.Drawing.Point(100, 46)
         Me.txtpw.Name = "txtpw"
         Me.txtpw.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
@@ -88,7 +86,7 @@ Partial Class frm_login
         Me.AcceptButton = Me.btok
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(284, 122)
+        Me.ClientSize = New System.Drawing.Size(284, 134)
         Me.ControlBox = False
         Me.Controls.Add(Me.btguest)
         Me.Controls.Add(Me.btok)

@@ -40,7 +40,7 @@ Partial Class frm_show
         '
         'Timer1
         '
-        Me.Timer1.Interval = 2000
+        Me.Timer1.Interval = 1000
         '
         'frm_show
         '

@@ -293,6 +293,8 @@ Public Class gardezo_BellTime
             Else
                 ListView1.Columns(0).DisplayIndex = ListView1.Columns.Count - 1
                 ListView1.Columns(0).TextAlign = HorizontalAlignment.Center
+                frm_Main.OCXSBXPC.Disconnection()
+                frm_Main.Dll.Connection()
                 GetBellTimeS8()
 
                 MenuText()
@@ -321,7 +323,7 @@ Public Class gardezo_BellTime
             ' The listed models save through SetBellTime263 or SetBellTimeS7. Every other model
             ' uses the 4-byte record path, which gets no empty-field check here, so its CByte
             ' error is reported by the Catch.
-            Select Case strConn(2)
+            Select Case SerieFunction.strConn(2)
                 Case "Ci670", "Ci210-C", "C100", "Ci680S", "Ci690S", "Ci691S", "CiF69S", "CiF69TS", "CiF77S", "CiF76S", "CMiF75S", "CiF263"
                     kiemtra = True
                 Case Else

@@ -74,38 +74,39 @@ Public Module UI
         End While
     End Sub
 
-    Private answering As Boolean
+    ' Dialogs whose answer is running; an answer may open a further dialog, which is answered
+    ' from the nested message loop.
+    Private ReadOnly busy As New HashSet(Of Form)
 
+    ' Answers the topmost modal dialog only: a dialog opened by another one comes first.
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
-        If answering Then Exit Sub
-        answering = True
+        Dim frm = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If frm Is Nothing OrElse busy.Contains(frm) Then Exit Sub
+        busy.Add(frm)
         Try
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not frm.Modal OrElse Not frm.Visible Then Continue For
-                If frm.GetType().Name = "MessageBoxForm" Then
-                    Messages.Add(MessageText(frm))
-                    Dim reply As DialogResult = DialogResult.OK
-                    If Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is DialogResult Then reply = CType(Answers.Dequeue(), DialogResult)
-                    frm.DialogResult = reply
-                ElseIf Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is Action(Of Form) Then
-                    Try
-                        CType(Answers.Dequeue(), Action(Of Form))(frm)
-                    Catch ex As Exception
-                        If dialogFailure Is Nothing Then dialogFailure = ex
-                        frm.DialogResult = DialogResult.Cancel
-                    End Try
-                Else
-                    ' A dialog nobody answers (an error dialog, a form not expected) is closed after
-                    ' about two seconds and fails the test.
-                    unanswered(frm) = If(unanswered.ContainsKey(frm), unanswered(frm), 0) + 1
-                    If unanswered(frm) > 10 Then
-                        If dialogFailure Is Nothing Then dialogFailure = New Exception("Unanswered dialog " & frm.GetType().Name & ": " & frm.Text)
-                        frm.DialogResult = DialogResult.Cancel
-                    End If
+            If frm.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(MessageText(frm))
+                Dim reply As DialogResult = DialogResult.OK
+                If Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is DialogResult Then reply = CType(Answers.Dequeue(), DialogResult)
+                frm.DialogResult = reply
+            ElseIf Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is Action(Of Form) Then
+                Try
+                    CType(Answers.Dequeue(), Action(Of Form))(frm)
+                Catch ex As Exception
+                    If dialogFailure Is Nothing Then dialogFailure = ex
+                    frm.DialogResult = DialogResult.Cancel
+                End Try
+            Else
+                ' A dialog nobody answers (an error dialog, a form not expected) is closed after
+                ' about five seconds and fails the test.
+                unanswered(frm) = If(unanswered.ContainsKey(frm), unanswered(frm), 0) + 1
+                If unanswered(frm) > 25 Then
+                    If dialogFailure Is Nothing Then dialogFailure = New Exception("Unanswered dialog " & frm.GetType().Name & ": " & frm.Text)
+                    frm.DialogResult = DialogResult.Cancel
                 End If
-            Next
+            End If
         Finally
-            answering = False
+            busy.Remove(frm)
         End Try
     End Sub
 

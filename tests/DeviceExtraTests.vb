@@ -1,0 +1,443 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' The S-VL time clock (a CiF91S-VL answered by the stand-in device program SVLDevice on a
+''' loopback port), photo logs, bell times, time zones and the download schedule.
+''' </summary>
+<Collection("Program")>
+Public Class DeviceExtraTests
+
+#Region "Helpers"
+    ' The device folder the SDK stand-ins read, beside the test assembly.
+    Private Shared ReadOnly Folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Devices")
+
+    Private Shared Sub MakeDevice(file As String, ParamArray lines() As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllLines(file, lines)
+    End Sub
+
+    Private Shared Function SdkDevice(ip As String, port As Integer) As String
+        Return Path.Combine(Folder, ip & "_" & port & ".txt")
+    End Function
+
+    Private Shared Function DeviceLines(file As String, key As String) As List(Of String)
+        Return IO.File.ReadAllLines(file).Where(Function(l) l.StartsWith(key & "=")).Select(Function(l) l.Substring(key.Length + 1)).ToList()
+    End Function
+
+    ' The running S-VL stand-in: its device file, port and process.
+    Private Class SvlDevice
+        Implements IDisposable
+        Public File As String
+        Public Port As Integer
+        ' The commands the device answered, in order.
+        Public ReadOnly Commands As New List(Of String)
+        Private proc As Process
+
+        Public Sub New(ParamArray lines() As String)
+            Dim l As New TcpListener(IPAddress.Loopback, 0)
+            l.Start()
+            Port = CType(l.LocalEndpoint, IPEndPoint).Port
+            l.Stop()
+            File = Path.Combine(Path.GetTempPath(), "svl-" & Guid.NewGuid().ToString("N") & ".txt")
+            MakeDevice(File, lines)
+            Dim exe = DeviceProgram()
+            Dim info As New ProcessStartInfo With {.UseShellExecute = False, .RedirectStandardOutput = True, .CreateNoWindow = True}
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                info.FileName = "mono"
+                info.Arguments = """" & exe & """ " & Port & " """ & File & """"
+            Else
+                info.FileName = exe
+                info.Arguments = Port & " """ & File & """"
+            End If
+            proc = New Process With {.StartInfo = info}
+            ' The device says it listens before it takes connections; then it names each command.
+            Dim listening As New Threading.ManualResetEventSlim
+            AddHandler proc.OutputDataReceived, Sub(s, e)
+                                                    If e.Data Is Nothing Then Exit Sub
+                                                    If e.Data.StartsWith("listening") Then listening.Set() Else SyncLock Commands : Commands.Add(e.Data) : End SyncLock
+                                                End Sub
+            proc.Start()
+            proc.BeginOutputReadLine()
+            Assert.True(listening.Wait(30000), "the S-VL stand-in did not start")
+        End Sub
+
+        Public Function Lines(key As String) As List(Of String)
+            Return DeviceLines(File, key)
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Not proc.HasExited Then proc.Kill()
+            proc.WaitForExit()
+            proc.Dispose()
+        End Sub
+    End Class
+
+    ' SVLDevice.exe beside the tests when the build put it there, else built from its project.
+    Private Shared Function DeviceProgram() As String
+        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SVLDevice.exe")
+        If File.Exists(exe) Then Return exe
+        Dim proj = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "Programs", "SVLDevice", "SVLDevice.vbproj"))
+        exe = Path.Combine(Path.GetDirectoryName(proj), "bin", "Debug", "net48", "SVLDevice.exe")
+        If Not File.Exists(exe) Then
+            Dim info As New ProcessStartInfo("dotnet", "build """ & proj & """ -nologo -v q") With {.UseShellExecute = False}
+            For Each name In {"MSBuildExtensionsPath", "MSBuildSDKsPath", "MSBUILD_EXE_PATH", "MSBuildLoadMicrosoftTargetsReadOnly"}
+                info.EnvironmentVariables.Remove(name)
+            Next
+            Using p = Process.Start(info)
+                p.WaitForExit()
+            End Using
+        End If
+        Return exe
+    End Function
+
+    ' The S-VL device of these tests: users 101-103, one fingerprint, three new logs and one old.
+    Private Shared ReadOnly SvlLines As String() = {
+        "serial=SVL0001", "firmware=VL-2.3", "clock=2020-01-01 08:00:00", "info=13,3", "info=8,5",
+        "user=101,0,1,,4321,Malee", "finger=101,0,46503130314142",
+        "user=102,1,1,0098765432,,Boss",
+        "user=103,0,1,,,Niran",
+        "log=101,2026-12-14 07:55:00,1,0,1", "log=102,2026-12-14 08:05:00,1,0,1",
+        "log=101,2026-12-14 17:02:00,1,1,1", "log=103,2026-12-13 08:00:00,1,0,0"}
+
+    Private Shared Function OpenManager() As PremiumTime.frm_Main
+        Program.Main.ToolStripButton1.PerformClick()
+        Application.DoEvents()
+        Return Program.OpenForm(Of PremiumTime.frm_Main)()
+    End Function
+
+    ' Adds devices (number, alias, model, IP, port) through frm_Main ▸ Device.
+    Private Shared Sub AddDevices(frm As PremiumTime.frm_Main, ParamArray devices()() As Object)
+        UI.Answer(New Action(Of Form)(Sub(f)
+                                          f.BeginInvoke(New Action(Sub()
+                                                                       Dim dlg = CType(f, PremiumTime.gardezo_Device)
+                                                                       For Each d In devices
+                                                                           dlg.NumericUpDown1.Value = CInt(d(0))
+                                                                           dlg.TextBox1.Text = CStr(d(1))
+                                                                           dlg.ComboBox1.SelectedIndex = dlg.ComboBox1.Items.IndexOf(CStr(d(2)))
+                                                                           dlg.ComboBox2.SelectedIndex = 0
+                                                                           dlg.TextBox4.Text = CStr(d(3))
+                                                                           dlg.TextBox5.Text = CStr(d(4))
+                                                                           dlg.Button2.PerformClick()
+                                                                       Next
+                                                                       dlg.Button3.PerformClick()
+                                                                   End Sub))
+                                      End Sub))
+        frm.btAddmachine.PerformClick()
+        UI.Messages.Clear()
+    End Sub
+
+    ' Selects the device row with the given number and presses Connect.
+    Private Shared Sub Connect(frm As PremiumTime.frm_Main, number As Integer)
+        frm.ListView1.SelectedItems.Clear()
+        For Each item As ListViewItem In frm.ListView1.Items
+            If item.Text = CStr(number) Then item.Selected = True
+        Next
+        frm.btEditmachine.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ' Starts the program with the S-VL device added as number 1 and connected.
+    Private Shared Function ConnectSvl(dev As SvlDevice) As PremiumTime.frm_Main
+        Program.Start()
+        Dim frm = OpenManager()
+        AddDevices(frm, {1, "VL front", "CiF91S-VL", "127.0.0.1", dev.Port})
+        Connect(frm, 1)
+        Assert.Equal("Connected !!", Log(frm).Last())
+        Return frm
+    End Function
+
+    Private Shared Function Log(frm As PremiumTime.frm_Main) As List(Of String)
+        Return frm.recordListBox.Items.Cast(Of Object).Select(Function(i) If(TypeOf i Is ListViewItem, CType(i, ListViewItem).Text, i.ToString())).ToList()
+    End Function
+
+    ' Lets a worker thread run until the form's log shows the text.
+    Private Shared Sub WaitFor(frm As PremiumTime.frm_Main, text As String)
+        Dim until = Date.Now.AddSeconds(60)
+        While Not Log(frm).Any(Function(l) l.Contains(text)) AndAlso Date.Now < until
+            UI.Pump(100)
+        End While
+        Assert.Contains(Log(frm), Function(l) l.Contains(text))
+    End Sub
+
+    Private Shared Function Column(sql As String) As List(Of String)
+        Dim dt = PremiumTime.FunctionMain.GetData(sql)
+        If dt Is Nothing Then Return New List(Of String)
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) v.ToString()))).ToList()
+    End Function
+
+    ' Answers the password confirmation of a delete by typing the code it shows.
+    Private Shared ReadOnly ConfirmCode As Action(Of Form) = Sub(f)
+                                                                 f.BeginInvoke(New Action(Sub()
+                                                                                              Dim c = CType(f, PremiumTime.Gardezo_ConfirmPass)
+                                                                                              c.txtpass.Text = c.lblcode.Text
+                                                                                              c.btok.PerformClick()
+                                                                                          End Sub))
+                                                             End Sub
+#End Region
+
+#Region "S-VL"
+    <Fact>
+    Public Sub SvlConnectShowsCountsAndSetsClock()
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           Dim frm = ConnectSvl(dev)
+                           Assert.Equal({"3", "4", "SVL0001", "VL-2.3"}, {frm.txtNumUser.Text, frm.txtNumGLog.Text, frm.txtserialnumber.Text, frm.txtfirmware.Text})
+                           ' Connecting sets the device clock to the PC's.
+                           Dim clock = Date.ParseExact(dev.Lines("clock")(0), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                           Assert.InRange(clock, Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
+                           frm.btDeletemachine.PerformClick()
+                           Assert.Equal("n/a", frm.txtNumUser.Text)
+                           Assert.Empty(UI.Messages)
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub SvlDownloadNewLogsTakesEachLogOnce()
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           Dim frm = ConnectSvl(dev)
+                           frm.ToolStripMenuItem4.PerformClick()
+                           WaitFor(frm, "Log = 3")
+                           Assert.Equal({"101 2026-12-14 07:55:00", "102 2026-12-14 08:05:00", "101 2026-12-14 17:02:00"},
+                                        Column("SELECT Badgenumber, CHECKTIME FROM CHECKINOUT ORDER BY CHECKTIME").Select(Function(r) r.Split(" "c)(0) & " " & CDate(r.Substring(4)).ToString("yyyy-MM-dd HH:mm:ss")).ToArray())
+                           Assert.All(dev.Lines("log"), Sub(l) Assert.EndsWith(",0", l))
+                           ' The device hands out new logs only once.
+                           frm.recordListBox.Items.Clear()
+                           frm.ToolStripMenuItem4.PerformClick()
+                           WaitFor(frm, "Log = 0")
+                           Assert.Equal("3", PremiumTime.FunctionMain.GetValue("SELECT COUNT(*) FROM CHECKINOUT"))
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
+    ' Get User List, then Download User Info: the users, the fingerprint and the password reach
+    ' the database.
+    Private Shared Sub DownloadUsers(frm As PremiumTime.frm_Main)
+        frm.Button1.PerformClick()
+        Assert.Equal(3, frm.CheckedListBox1.Items.Count)
+        frm.CheckBox1.Checked = True
+        frm.Button2.PerformClick()
+        WaitFor(frm, "Finish")
+    End Sub
+
+    <Fact>
+    Public Sub SvlDownloadUsers()
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           Dim frm = ConnectSvl(dev)
+                           DownloadUsers(frm)
+                           ' User 103 holds no credential and is not taken.
+                           Assert.Equal({"101 Malee 4321 ", "102 Boss  0098765432"}, Column("SELECT UserMachineNumber, UMS_Name, Password, CardNumber FROM UserMachineInformation ORDER BY UserMachineNumber").ToArray())
+                           Assert.Equal("FP101AB", Text.Encoding.ASCII.GetString(CType(PremiumTime.FunctionMain.GetData("SELECT Finger_TEMPLATE0 FROM FingerTEMPLATE").Rows(0)(0), Byte())))
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SvlUploadUserToEmptiedDevice()
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           Dim frm = ConnectSvl(dev)
+                           DownloadUsers(frm)
+                           ' The device loses its users; user 101 goes back from the database.
+                           IO.File.WriteAllLines(dev.File, IO.File.ReadAllLines(dev.File).Where(Function(l) Not l.StartsWith("user=") And Not l.StartsWith("finger=")))
+                           frm.TabControl1.SelectedIndex = 1
+                           For i = 0 To frm.CheckedListBox2.Items.Count - 1
+                               frm.CheckedListBox2.SetItemChecked(i, frm.CheckedListBox2.Items(i).ToString().StartsWith("ID:101 "))
+                           Next
+                           frm.recordListBox.Items.Clear()
+                           frm.Button9.PerformClick()
+                           ' The upload thread then commits through the FK623 library, a Windows
+                           ' DLL that is not here, and ends there without its Finish line.
+                           WaitFor(frm, PremiumTime.mdtext.m210)
+                           Assert.Equal({"101,0,1,,4321,Malee"}, dev.Lines("user").ToArray())
+                           Assert.Equal({"101,0,46503130314142"}, dev.Lines("finger").ToArray())
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SvlDeleteUser()
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           Dim frm = ConnectSvl(dev)
+                           frm.Button1.PerformClick()
+                           For i = 0 To frm.CheckedListBox1.Items.Count - 1
+                               frm.CheckedListBox1.SetItemChecked(i, frm.CheckedListBox1.Items(i).ToString().Contains("103"))
+                           Next
+                           UI.Answer(ConfirmCode)
+                           frm.Button29.PerformClick()
+                           Assert.Equal({"101", "102"}, dev.Lines("user").Select(Function(l) l.Split(","c)(0)).ToArray())
+                           Assert.Equal(2, frm.CheckedListBox1.Items.Count)
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SvlSetClock()
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           Dim frm = ConnectSvl(dev)
+                           IO.File.WriteAllLines(dev.File, IO.File.ReadAllLines(dev.File).Select(Function(l) If(l.StartsWith("clock="), "clock=2020-01-01 08:00:00", l)))
+                           frm.TabControl1.SelectedIndex = 2
+                           frm.Button13.PerformClick()
+                           Dim clock = Date.ParseExact(dev.Lines("clock")(0), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                           Assert.InRange(clock, Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
+                           Assert.InRange(CDate(frm.operateTextBox.Text), Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SvlGetAndSetVerifyModeAndInterval()
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           Dim frm = ConnectSvl(dev)
+                           ' Device mode 3 is the combo's third entry.
+                           frm.TabControl1.SelectedIndex = 2
+                           frm.Button23.PerformClick()
+                           Assert.Equal(2, frm.ComboBox4.SelectedIndex)
+                           frm.ComboBox4.SelectedIndex = 4
+                           frm.Button22.PerformClick()
+                           Assert.Contains("13,6", dev.Lines("info"))
+                           Assert.Contains("8,5", dev.Lines("info"))
+                           frm.Button25.PerformClick()
+                           Assert.Equal(5, frm.NumericUpDown1.Value)
+                           frm.NumericUpDown1.Value = 9
+                           frm.Button24.PerformClick()
+                           Assert.Equal({"8,9", "13,6"}, dev.Lines("info").ToArray())
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SvlRemoteEnrolment()
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           Dim frm = ConnectSvl(dev)
+                           Assert.True(frm.Button21.Enabled)
+                           frm.TabControl1.SelectedIndex = 1
+                           frm.txtid.Value = 104
+                           frm.Button21.PerformClick()
+                           Assert.Equal({"104,fp"}, dev.Lines("enroll").ToArray())
+                           Assert.EndsWith(PremiumTime.mdtext.m500 & " !!", Log(frm).Last())
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+#End Region
+
+#Region "Bells"
+    ' Clicks a row of a list view as the user does, which focuses it.
+    Private Shared Sub ClickRow(list As ListView, index As Integer)
+        list.Items(index).Selected = True
+        list.Items(index).Focused = True
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list, {EventArgs.Empty})
+    End Sub
+
+    ' Opens Bell Setting on the connected device, lets the action drive the dialog and closes it.
+    Private Shared Sub WithBells(frm As PremiumTime.frm_Main, drive As Action(Of PremiumTime.gardezo_BellTime))
+        UI.Answer(New Action(Of Form)(Sub(f)
+                                          f.BeginInvoke(New Action(Sub()
+                                                                       Try
+                                                                           drive(CType(f, PremiumTime.gardezo_BellTime))
+                                                                       Finally
+                                                                           f.DialogResult = DialogResult.Cancel
+                                                                       End Try
+                                                                   End Sub))
+                                      End Sub))
+        Assert.True(frm.ToolStripButton4.Enabled)
+        frm.ToolStripButton4.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub BellTimesReadAndSetOnSbxpc()
+        UI.Run(Sub()
+                   Try
+                       Dim file = SdkDevice("10.9.1.63", 5005)
+                       MakeDevice(file, "serial=B263", "bell=1,1,07:30", "bell=2,1,16:45")
+                       Program.Start()
+                       Dim frm = OpenManager()
+                       AddDevices(frm, {3, "Bell263", "CiF263", "10.9.1.63", 5005})
+                       Connect(frm, 3)
+                       Dim shown As String() = Nothing
+                       WithBells(frm, Sub(b)
+                                          shown = b.ListView1.Items.Cast(Of ListViewItem).Take(3).Select(Function(i) i.SubItems(2).Text).ToArray()
+                                          ClickRow(b.ListView1, 2)
+                                          b.MaskedTextBox1.Text = "09"
+                                          b.MaskedTextBox2.Text = "15"
+                                          b.Button1.PerformClick()
+                                      End Sub)
+                       Assert.Equal({"07:30", "16:45", "00:00"}, shown)
+                       Assert.Equal({"Set belltime complete."}, UI.Messages.ToArray())
+                       Assert.Equal({"1,1,07:30", "2,1,16:45", "3,0,09:15"}, DeviceLines(file, "bell").ToArray())
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BellTimesReadAndSetOnRiss()
+        UI.Run(Sub()
+                   Try
+                       Dim file = SdkDevice("10.9.1.18", 5005)
+                       MakeDevice(file, "serial=B818", "bell=1,1,08:00", "bell=2,0,12:30")
+                       Program.Start()
+                       Dim frm = OpenManager()
+                       AddDevices(frm, {4, "Bell818", "CMi818", "10.9.1.18", 5005})
+                       Connect(frm, 4)
+                       Dim shown As String() = Nothing
+                       WithBells(frm, Sub(b)
+                                          shown = b.ListView1.Items.Cast(Of ListViewItem).Take(3).Select(Function(i) i.SubItems(2).Text & If(i.Checked, "+", "")).ToArray()
+                                          ClickRow(b.ListView1, 2)
+                                          b.MaskedTextBox1.Text = "09"
+                                          b.MaskedTextBox2.Text = "15"
+                                          b.Button1.PerformClick()
+                                      End Sub)
+                       IO.File.WriteAllText("/tmp/svl/diag2.txt", String.Join("|", If(shown, {})) & vbLf & String.Join(vbLf, UI.Messages))
+                       Assert.Equal({"08:00+", "12:30", "00:00"}, shown)
+                       Assert.Equal({"1,1,08:00", "2,0,12:30", "3,0,09:15"}, DeviceLines(file, "bell").ToArray())
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
+    End Sub
+#End Region
+
+End Class
