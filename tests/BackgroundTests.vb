@@ -30,8 +30,11 @@ Public Class BackgroundTests
         If lines.Length > 0 Then File.WriteAllLines(DeviceFile(d), lines) Else File.Delete(DeviceFile(d))
     End Sub
 
-    Private Shared Function Rows(sql As String) As DataRowCollection
-        Return PremiumTime.FunctionMain.GetData(sql).Rows
+    ' The rows of a query; GetData gives Nothing for none.
+    Private Shared Function Rows(sql As String) As List(Of DataRow)
+        Dim table = PremiumTime.FunctionMain.GetData(sql)
+        If table Is Nothing Then Return New List(Of DataRow)
+        Return table.Rows.Cast(Of DataRow).ToList()
     End Function
 
     ' Pumps until the condition holds or the time is up.
@@ -72,6 +75,8 @@ Public Class BackgroundTests
                        AddDevice(Gate, "user=31,0,1,,,Boon", "log=31,2026-12-14 07:55:00,1,0,1")
                        ' A third device set to download at the same time that has no device file.
                        AddDevice({3, "Lost", "C100", "Other", "10.9.11.3", 4370})
+                       ' One of the punches is in the database already (received in real time): it is not added twice.
+                       Assert.True(PremiumTime.FunctionMain.SetValueWithDate("INSERT INTO CHECKINOUT (Badgenumber,CHECKTIME,SENSORID,VERIFYCODE,sn) VALUES ('21',@TIME,'1','0','S')", New Dictionary(Of String, Object) From {{"@TIME", #12/14/2026 08:01:00#}}))
                        PremiumTime.My.Settings.EnableExport = True
                        PremiumTime.My.Settings.ExportPath = work & Path.DirectorySeparatorChar
                        Dim slot = NextTickSecond()
@@ -82,9 +87,9 @@ Public Class BackgroundTests
                        ' As the download settings do on every change.
                        PremiumTime.AutoDownload.ChkTimeDownload()
 
-                       Assert.True(WaitFor(Function() frm.NotifyIcon2.BalloonTipText <> "", 12000), "no balloon")
+                       Assert.True(WaitFor(Function() frm.NotifyIcon2.BalloonTipText.StartsWith("Device No."), 12000), "no balloon")
                        Assert.Equal("Device No. 1 Log Count : 2 Completed !!" & vbNewLine & "Device No. 2 Log Count : 1 Completed !!" & vbNewLine & "Device No. 3 Connect Fail !!", frm.NotifyIcon2.BalloonTipText)
-                       Dim logs = Rows("SELECT Badgenumber, SENSORID FROM CHECKINOUT ORDER BY CHECKTIME").Cast(Of DataRow).Select(Function(r) r(0).ToString & "@" & r(1).ToString).ToArray()
+                       Dim logs = Rows("SELECT Badgenumber, SENSORID FROM CHECKINOUT ORDER BY CHECKTIME").Select(Function(r) r(0).ToString & "@" & r(1).ToString).ToArray()
                        Assert.Equal(New String() {"31@2", "21@1", "21@1"}, logs)
                        Dim export = Directory.GetFiles(work, "AutoLog_*.txt").Single()
                        Dim lines = File.ReadAllLines(export)
@@ -137,19 +142,23 @@ Public Class BackgroundTests
                        monitor = Program.OpenForm(Of PremiumTime.frm_Monitor)()
                        Assert.NotNull(monitor)
                        Dim port = FreePort()
+                       ' A port number the network has not: the monitor stays stopped.
+                       monitor.nmUDP.Value = 70000
+                       monitor.btnStart.PerformClick()
+                       Assert.Equal("Start", monitor.btnStart.Text)
                        monitor.nmUDP.Value = port
                        monitor.chkInsert.Checked = True
                        monitor.btnStart.PerformClick()
                        Assert.Equal("Stop", monitor.btnStart.Text)
                        Using sender As New TcpClient("127.0.0.1", port)
-                           Dim text = "1,21,1,0,2026-12-15 08:01:02" & vbLf & "2,31,2,1,2026-12-15 08:02:03" & vbLf & "0,14,1,0,2026-12-15 08:03:04" & vbLf
-                           Dim bytes = Text.Encoding.ASCII.GetBytes(text)
+                           Dim punches = "1,21,1,0,2026-12-15 08:01:02" & vbLf & "2,31,2,1,2026-12-15 08:02:03" & vbLf & "0,14,1,0,2026-12-15 08:03:04" & vbLf
+                           Dim bytes = Text.Encoding.ASCII.GetBytes(punches)
                            sender.GetStream().Write(bytes, 0, bytes.Length)
                        End Using
                        Assert.True(WaitFor(Function() monitor.dgvRealtime.Rows.Count = 3, 5000), "punches not shown")
                        ' A punch of device 0 is shown but not written.
                        Assert.Equal(New String() {"T", "T", "F"}, monitor.dgvRealtime.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(7).Value.ToString).ToArray())
-                       Dim logs = Rows("SELECT Badgenumber, SENSORID, CHECKTIME FROM CHECKINOUT ORDER BY CHECKTIME").Cast(Of DataRow).Select(Function(r) r(0).ToString & "@" & r(1).ToString & " " & CDate(r(2)).ToString("HH:mm:ss")).ToArray()
+                       Dim logs = Rows("SELECT Badgenumber, SENSORID, CHECKTIME FROM CHECKINOUT ORDER BY CHECKTIME").Select(Function(r) r(0).ToString & "@" & r(1).ToString & " " & CDate(r(2)).ToString("HH:mm:ss")).ToArray()
                        Assert.Equal(New String() {"21@1 08:01:02", "31@2 08:02:03"}, logs)
                        monitor.btnStart.PerformClick()
                        Assert.Equal("Start", monitor.btnStart.Text)
@@ -195,19 +204,23 @@ Public Class BackgroundTests
                        Program.Start()
                        ' Lets the first tick's own check (to the unused address) go by.
                        UI.Pump(1500)
-                       Dim current = Application.ProductVersion
-                       Dim parts = current.Split("."c)
-                       parts(parts.Length - 1) = CStr(CInt(parts(parts.Length - 1)) + 1)
-                       For Each offer In {String.Join(".", parts), current}
-                           Using site As New UpdateSite(offer)
+                       ' The program's version as the update check reads it (Application.ProductVersion
+                       ' of the program's assembly); a copy of the stand-in site that offers just that.
+                       Dim current = CType(Attribute.GetCustomAttribute(GetType(PremiumTime.Upgrade).Assembly, GetType(Reflection.AssemblyInformationalVersionAttribute)), Reflection.AssemblyInformationalVersionAttribute).InformationalVersion
+                       Dim stubSite = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "UpdateSite"))
+                       Dim currentSite = Path.Combine(Environment.CurrentDirectory, "site")
+                       Directory.CreateDirectory(Path.Combine(currentSite, "newpro", "download", "auto_update"))
+                       File.WriteAllText(Path.Combine(currentSite, "newpro", "download", "auto_update", "Pmupdate.txt"), "[Program]" & vbCrLf & "Version = " & current & vbCrLf)
+                       For Each siteFolder In {stubSite, currentSite}
+                           Using site As New UpdateSite(siteFolder)
                                PremiumTime.My.Settings.UpdateSite = site.Address
                                UI.Messages.Clear()
                                UI.Answer(DialogResult.No)
                                Program.Main.btupdateprogram.PerformClick()
                                Assert.True(WaitFor(Function() site.Requests.Contains("/newpro/download/auto_update/Pmupdate.txt"), 5000))
                                UI.Pump(1500)
-                               If offer = current Then
-                                   Assert.Empty(UI.Messages)
+                               If siteFolder = currentSite Then
+                                   Assert.True(UI.Messages.Count = 0, "update offered for the program's own version " & current)
                                Else
                                    Assert.Equal(New String() {"Found new update program, Do you want to update?"}, UI.Messages.ToArray())
                                End If
@@ -236,16 +249,16 @@ Public Class BackgroundTests
         Return port
     End Function
 
-    ' An update site on this machine offering the given program version; it records the paths asked for.
+    ' Serves a folder as the update site on this machine and records the paths asked for.
     Private Class UpdateSite
         Implements IDisposable
         Private ReadOnly listener As New HttpListener
         Public ReadOnly Requests As New List(Of String)
         Public ReadOnly Address As String
-        Private ReadOnly version As String
+        Private ReadOnly folder As String
 
-        Public Sub New(version As String)
-            Me.version = version
+        Public Sub New(folder As String)
+            Me.folder = folder
             Dim port = FreePort()
             Address = "http://127.0.0.1:" & port
             listener.Prefixes.Add(Address & "/")
@@ -265,9 +278,13 @@ Public Class BackgroundTests
             SyncLock Requests
                 Requests.Add(p)
             End SyncLock
-            Dim body As String = ""
-            If p = "/newpro/download/auto_update/Pmupdate.txt" Then body = "[Program]" & vbCrLf & "Version = " & version & vbCrLf
-            Dim bytes = Text.Encoding.ASCII.GetBytes(body)
+            Dim file = Path.Combine(folder, p.TrimStart("/"c))
+            Dim bytes As Byte() = {}
+            If IO.File.Exists(file) Then
+                bytes = IO.File.ReadAllBytes(file)
+            ElseIf Not Directory.Exists(file) Then
+                context.Response.StatusCode = 404
+            End If
             context.Response.ContentLength64 = bytes.Length
             context.Response.OutputStream.Write(bytes, 0, bytes.Length)
             context.Response.Close()

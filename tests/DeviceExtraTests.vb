@@ -33,8 +33,6 @@ Public Class DeviceExtraTests
         Implements IDisposable
         Public File As String
         Public Port As Integer
-        ' The commands the device answered, in order.
-        Public ReadOnly Commands As New List(Of String)
         Private proc As Process
 
         Public Sub New(ParamArray lines() As String)
@@ -57,8 +55,7 @@ Public Class DeviceExtraTests
             ' The device says it listens before it takes connections; then it names each command.
             Dim listening As New Threading.ManualResetEventSlim
             AddHandler proc.OutputDataReceived, Sub(s, e)
-                                                    If e.Data Is Nothing Then Exit Sub
-                                                    If e.Data.StartsWith("listening") Then listening.Set() Else SyncLock Commands : Commands.Add(e.Data) : End SyncLock
+                                                    If e.Data IsNot Nothing AndAlso e.Data.StartsWith("listening") Then listening.Set()
                                                 End Sub
             proc.Start()
             proc.BeginOutputReadLine()
@@ -73,6 +70,7 @@ Public Class DeviceExtraTests
             If Not proc.HasExited Then proc.Kill()
             proc.WaitForExit()
             proc.Dispose()
+            IO.File.Delete(File)
         End Sub
     End Class
 
@@ -430,9 +428,176 @@ Public Class DeviceExtraTests
                                           b.MaskedTextBox2.Text = "15"
                                           b.Button1.PerformClick()
                                       End Sub)
-                       IO.File.WriteAllText("/tmp/svl/diag2.txt", String.Join("|", If(shown, {})) & vbLf & String.Join(vbLf, UI.Messages))
                        Assert.Equal({"08:00+", "12:30", "00:00"}, shown)
+                       Assert.Contains("Completed !!", UI.Messages)
                        Assert.Equal({"1,1,08:00", "2,0,12:30", "3,0,09:15"}, DeviceLines(file, "bell").ToArray())
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
+    End Sub
+#End Region
+
+#Region "Time zone"
+    ' Opens Time Zone on the connected device, lets the action drive gardezo_AccDoor, closes it.
+    Private Shared Sub WithTimeZone(frm As PremiumTime.frm_Main, drive As Action(Of PremiumTime.gardezo_AccDoor))
+        UI.Answer(New Action(Of Form)(Sub(f)
+                                          f.BeginInvoke(New Action(Sub()
+                                                                       Try
+                                                                           drive(CType(f, PremiumTime.gardezo_AccDoor))
+                                                                       Finally
+                                                                           f.DialogResult = DialogResult.Cancel
+                                                                       End Try
+                                                                   End Sub))
+                                      End Sub))
+        Assert.True(frm.ToolStripButton3.Enabled)
+        frm.ToolStripButton3.PerformClick()
+    End Sub
+
+    Private Shared Function Sections(acc As PremiumTime.gardezo_AccDoor) As String()
+        Return acc.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(1).Value.ToString() & "-" & r.Cells(2).Value.ToString()).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub TimeZoneWrittenAndReadBack()
+        UI.Run(Sub()
+                   Try
+                       MakeDevice(SdkDevice("10.9.1.21", 5005), "serial=T210")
+                       Program.Start()
+                       Dim frm = OpenManager()
+                       AddDevices(frm, {5, "Door", "Ci210-C", "10.9.1.21", 5005})
+                       Connect(frm, 5)
+                       WithTimeZone(frm, Sub(acc)
+                                             acc.NumericUpDown1.Value = 2
+                                             acc.Button1.PerformClick()
+                                             Assert.Equal(8, Sections(acc).Length)
+                                             acc.DataGridView1.Rows(0).Cells(1).Value = "08:00"
+                                             acc.DataGridView1.Rows(0).Cells(2).Value = "17:30"
+                                             acc.Button2.PerformClick()
+                                         End Sub)
+                       Assert.Equal({PremiumTime.mdtext.txtSuccess}, UI.Messages.ToArray())
+                       ' A new dialog reads zone 2 back from the device; zone 1 is untouched.
+                       Dim zone2 As String() = Nothing, zone1 As String() = Nothing
+                       WithTimeZone(frm, Sub(acc)
+                                             acc.NumericUpDown1.Value = 2
+                                             acc.Button1.PerformClick()
+                                             zone2 = Sections(acc)
+                                             acc.NumericUpDown1.Value = 1
+                                             acc.Button1.PerformClick()
+                                             zone1 = Sections(acc)
+                                         End Sub)
+                       Assert.Equal("08:00-17:30", zone2(0))
+                       Assert.Equal("00:00-00:00", zone2(1))
+                       Assert.Equal("00:00-00:00", zone1(0))
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
+    End Sub
+#End Region
+
+#Region "Photo logs"
+    <Fact>
+    Public Sub PhotoLogsDownloadedAndViewed()
+        UI.Run(Sub()
+                   Try
+                       ' A 2x1 PNG for each punch.
+                       Dim png As String
+                       Using bmp As New Drawing.Bitmap(2, 1), ms As New MemoryStream()
+                           bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
+                           png = Convert.ToBase64String(ms.ToArray())
+                       End Using
+                       MakeDevice(SdkDevice("10.9.1.20", 5005), "serial=P820", "logimage=20261214-080100-11," & png, "logimage=20261214-120500-12," & png)
+                       Program.Start()
+                       Dim frm = OpenManager()
+                       AddDevices(frm, {2, "Photo", "CMi820-C", "10.9.1.20", 5005})
+                       Connect(frm, 2)
+                       frm.Button19.PerformClick()
+                       Assert.Equal({"20261214-080100-11", "20261214-120500-12"}, frm.CheckedListBox1.Items.Cast(Of Object).Select(Function(i) i.ToString().TrimEnd(ChrW(0), " "c)).ToArray())
+                       frm.Button4.PerformClick()
+                       WaitFor(frm, "Finish")
+                       Assert.Equal({"11 2026121408010011", "12 2026121412050012"}, Column("SELECT Badgenumber, DATEIMG FROM IMGONLINE ORDER BY Badgenumber").ToArray())
+                       Dim stored = CType(PremiumTime.FunctionMain.GetData("SELECT IMAG1 FROM IMGONLINE WHERE Badgenumber='11'").Rows(0)(0), Byte())
+                       Assert.Equal(png, Convert.ToBase64String(stored))
+                       ' View Image shows the downloaded pictures.
+                       frm.ToolStripButton1.PerformClick()
+                       Application.DoEvents()
+                       Dim viewer = Program.OpenForm(Of PremiumTime.gardezo_LogImage)()
+                       Assert.NotNull(viewer)
+                       Assert.Equal(2, viewer.ListBox1.Items.Count)
+                       Assert.Equal(New Drawing.Size(2, 1), viewer.PictureBox1.Image.Size)
+                       viewer.Close()
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
+    End Sub
+#End Region
+
+#Region "Download schedule"
+    Private Shared Function Slots() As String()
+        Dim dt = PremiumTime.FunctionMain.GetData("SELECT MachineNumber, TimeNo, TimeCheck, Enable FROM AutoLoadTime WHERE TimeCheck IS NOT NULL ORDER BY MachineNumber, TimeNo")
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & "/" & r(1).ToString() & " " & CDate(r(2)).ToString("HH:mm") & " " & r(3).ToString()).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ScheduleSavedForTwoDevicesStartedAndStopped()
+        UI.Run(Sub()
+                   Try
+                       Program.Start()
+                       Dim frm = OpenManager()
+                       AddDevices(frm, {1, "Front", "CMi820", "10.9.1.31", 5005}, {2, "Back", "C28T", "10.9.1.32", 5005})
+                       Dim afterBadTime As String() = Nothing, started As DataTable = Nothing, startState As String = Nothing, stopState As String = Nothing, shownPath As String = Nothing
+                       UI.Answer(New Action(Of Form)(Sub(f)
+                                                         f.BeginInvoke(New Action(Sub()
+                                                                                      Dim a = CType(f, PremiumTime.gardezo_AutoDowload)
+                                                                                      Try
+                                                                                          ' Save with no device clicked is refused.
+                                                                                          a.Button3.PerformClick()
+                                                                                          ClickRow(a.ListView1, 0)
+                                                                                          For Each day In {a.SundayCheck, a.MondayCheck, a.TuesdayCheck, a.WednesdayCheck, a.ThursdayCheck, a.FridayCheck, a.SaturdayCheck}
+                                                                                              day.Checked = True
+                                                                                          Next
+                                                                                          a.CheckTime1.Checked = True
+                                                                                          a.MaskedTextBox1.Text = "08" : a.MaskedTextBox2.Text = "30"
+                                                                                          a.CheckTime2.Checked = True
+                                                                                          a.MaskedTextBox6.Text = "17" : a.MaskedTextBox5.Text = "45"
+                                                                                          a.Button3.PerformClick()
+                                                                                          ' Device 2: hour 25 is refused without a word.
+                                                                                          ClickRow(a.ListView1, 1)
+                                                                                          a.CheckTime1.Checked = True
+                                                                                          a.MaskedTextBox1.Text = "25" : a.MaskedTextBox2.Text = "00"
+                                                                                          a.Button3.PerformClick()
+                                                                                          afterBadTime = Slots()
+                                                                                          a.MaskedTextBox1.Text = "12"
+                                                                                          a.Button3.PerformClick()
+                                                                                          ' Start and stop device 1.
+                                                                                          ClickRow(a.ListView1, 0)
+                                                                                          a.Button1.PerformClick()
+                                                                                          startState = a.DvSelectState.Text
+                                                                                          started = PremiumTime.MDIParentmain.dtTimeLoad
+                                                                                          a.Button2.PerformClick()
+                                                                                          stopState = a.DvSelectState.Text
+                                                                                          ' The export switch stores the shown folder.
+                                                                                          a.SaveChkB.Checked = False
+                                                                                          a.SaveChkB.Checked = True
+                                                                                          shownPath = a.txtPath.Text
+                                                                                      Finally
+                                                                                          f.DialogResult = DialogResult.Cancel
+                                                                                      End Try
+                                                                                  End Sub))
+                                                     End Sub))
+                       frm.ToolStripButton10.PerformClick()
+                       Assert.Equal({"Please select device !!"}, UI.Messages.ToArray())
+                       Assert.Equal({"1/1 08:30 True", "1/2 17:45 True"}, afterBadTime)
+                       Assert.Equal({"1/1 08:30 True", "1/2 17:45 True", "2/1 12:00 True"}, Slots())
+                       Assert.Equal("Start", startState)
+                       Assert.Equal({"1 08:30", "1 17:45"}, started.Rows.Cast(Of DataRow).Select(Function(r) r("MachineNumber").ToString() & " " & CDate(r("TimeCheck")).ToString("HH:mm")).ToArray())
+                       Assert.Equal("Stop", stopState)
+                       Assert.Equal({"1 False True True", "2 False False False"}, Column("SELECT MachineNumber, StartStatus, Sunday, Saturday FROM AutoLoadStart ORDER BY MachineNumber").ToArray())
+                       Assert.Null(PremiumTime.MDIParentmain.dtTimeLoad)
+                       Assert.True(PremiumTime.My.Settings.EnableExport)
+                       Assert.Equal(shownPath, PremiumTime.My.Settings.ExportPath)
                    Finally
                        Program.Stop()
                    End Try

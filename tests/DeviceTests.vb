@@ -510,7 +510,7 @@ Public Class DeviceTests
                        Assert.Equal(2, DeviceLines(CStr(Riss(4)), CInt(Riss(5)), "user").Count)
                        ' Device information list (it leaves the SB100 device on SBXPCDLL).
                        frm.Button18.PerformClick()
-                       Assert.Equal("", String.Join("|", frm.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text)))
+                       Assert.Equal("Manager Count=0|User Count=2|Finger Count=1|Card Count=1|Password Count=1|SLog Count=0|GLog Count=0", String.Join("|", frm.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text)))
                        frm.btDeletemachine.PerformClick()
                        ' zkemkeeper: clock, re-verify interval, clear logs.
                        Connect(frm, 3)
@@ -524,6 +524,58 @@ Public Class DeviceTests
                        Assert.Equal(7D, frm.NumericUpDown1.Value)
                        Confirmed(frm.Button15)
                        Assert.Empty(DeviceLines(CStr(Zk(4)), CInt(Zk(5)), "log"))
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub SyncLogAlertDeleteAfterSettingsAndExportLog()
+        UI.Run(Sub()
+                   Try
+                       MakeThreeDevices()
+                       Program.Start()
+                       Dim frm = OpenManager()
+                       AddDevices(frm, Zk)
+                       ' Clock sync: an hour out of range is saved as 00.
+                       frm.CheckBox3.Checked = True
+                       Assert.True(PremiumTime.My.Settings.SyncEnable)
+                       frm.MaskedTextBox1.Text = "2530"
+                       frm.ComboBox6.SelectedIndex = 7
+                       frm.Button34.PerformClick()
+                       Assert.Equal("00:30", PremiumTime.My.Settings.SyncTime)
+                       Assert.Equal("7", PremiumTime.My.Settings.SyncDay)
+                       Assert.True(PremiumTime.MDIParentmain.SyncEnable)
+                       Assert.Equal("00:30", PremiumTime.MDIParentmain.SyncTime.ToString("HH:mm"))
+                       frm.CheckBox3.Checked = False
+                       Assert.False(PremiumTime.My.Settings.SyncEnable)
+                       Assert.False(frm.Button34.Enabled)
+                       ' Log alert and delete after download.
+                       frm.ComboBox7.SelectedIndex = 2
+                       Assert.Equal(60, PremiumTime.My.Settings.LogAlert)
+                       frm.CheckBox4.Checked = True
+                       Assert.True(PremiumTime.My.Settings.DelWhenDone)
+                       ' Answering No to the delete-after warning downloads nothing.
+                       UI.Answer(DialogResult.No)
+                       SelectDevices(frm, 3)
+                       frm.ToolStripMenuItem4.PerformClick()
+                       UI.Pump(500)
+                       Assert.Empty(Punches())
+                       Assert.Equal(3, DeviceLines(CStr(Zk(4)), CInt(Zk(5)), "log").Count)
+                       ' Save the activity log of a connect to a file.
+                       Connect(frm, 3)
+                       Dim path = IO.Path.Combine(Environment.CurrentDirectory, "activity.txt")
+                       ' Mono's file dialog: type the name, press Save.
+                       UI.Answer(New Action(Of Form)(Sub(f)
+                                                         Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                                         Dim dlgType = GetType(FileDialog)
+                                                         CType(dlgType.GetField("fileNameComboBox", flags).GetValue(frm.SaveFileDialog1), Control).Text = path
+                                                         CType(dlgType.GetField("openSaveButton", flags).GetValue(frm.SaveFileDialog1), Button).PerformClick()
+                                                     End Sub))
+                       frm.Button33.PerformClick()
+                       Dim lines = File.ReadAllLines(path)
+                       Assert.Equal({"Connecting ...", "Connected !!"}, lines.Take(2))
+                       Assert.StartsWith("Date Export : ", lines.Last())
                    Finally
                        Program.Stop()
                    End Try

@@ -24,26 +24,10 @@ Public Class MasterDataTests
     End Sub
 
     ' An answer for a modal form: the steps run after the answer returns, inside the form's own
-    ' modal loop, so the message boxes they open are answered in turn. The form is kept for
-    ' Finish: under Mono a dialog left undisposed, whose message box still names it as owner,
-    ' crashes the process when the garbage collector finalizes the two.
-    Private Shared ReadOnly Dialogs As New List(Of Form)
-
+    ' modal loop, so the message boxes they open are answered in turn.
     Private Shared Function Steps(Of T As Form)(body As Action(Of T)) As Action(Of Form)
-        Return Sub(f)
-                   Dialogs.Add(f)
-                   f.BeginInvoke(New Action(Sub() body(CType(f, T))))
-               End Sub
+        Return Sub(f) f.BeginInvoke(New Action(Sub() body(CType(f, T))))
     End Function
-
-    Private Shared Sub Finish()
-        For Each f In Dialogs
-            'f.Dispose()
-        Next
-        Dialogs.Clear()
-        Program.Stop()
-        GC.Collect() : GC.WaitForPendingFinalizers() : GC.Collect()
-    End Sub
 
     ' A mouse click on a grid row, as the forms read it in CellMouseClick.
     Private Shared Sub ClickCell(grid As DataGridView, row As Integer)
@@ -94,7 +78,7 @@ Public Class MasterDataTests
                        Assert.Empty(Rows("SELECT * FROM USERINFO"))
                        Assert.Equal({"Saved successfully.", "Completed successfully.", "Do you want to delete now?"}, UI.Messages)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub
@@ -116,7 +100,7 @@ Public Class MasterDataTests
                        Assert.Equal({"OUR Acme Works 021234"}, Rows("SELECT COMID, COMNAMETH, PHONE FROM COMPANY"))
                        Assert.Equal({"Completed successfully."}, UI.Messages)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub
@@ -143,7 +127,7 @@ Public Class MasterDataTests
                        Assert.Equal({"Labour Day"}, Rows("SELECT HOLIDAYNAME FROM HOLIDAYS"))
                        Assert.Equal(1, frm.T1.Rows.Count)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub
@@ -180,7 +164,7 @@ Public Class MasterDataTests
                        Dim shown = calc.DataGridView4.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value.ToString() & " " & r.Cells(2).Value.ToString()).ToList()
                        Assert.Equal({"101 Sick", "102 Sick"}, shown)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub
@@ -205,7 +189,7 @@ Public Class MasterDataTests
                        Assert.Equal({"101 1", "102 " & sales, "103 " & sales}, Rows("SELECT Badgenumber, DEFAULTDEPTID FROM USERINFO ORDER BY Badgenumber"))
                        Assert.Equal({"Saved successfully."}, UI.Messages)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub
@@ -258,7 +242,7 @@ Public Class MasterDataTests
                        Assert.Equal(0, DeviceLogs())
                        Assert.Equal({PremiumTime.mdtext.m492, PremiumTime.mdtext.m492}, UI.Messages)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub
@@ -276,7 +260,7 @@ Public Class MasterDataTests
                        Program.Main.btabout.PerformClick()
                        Assert.StartsWith("About|Version ", shown)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub
@@ -338,7 +322,7 @@ Public Class MasterDataTests
                        Assert.Equal({"Please enter a numeric ID", "This ID already exists", "Please enter the holiday name", "Please make a selection.",
                                      "Please enter the company name", "Can't delete this company !!", "Please make a selection."}, UI.Messages)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub
@@ -362,7 +346,7 @@ Public Class MasterDataTests
                        Assert.True(PremiumTime.FunctionMain.CheckBeforeDelete())
                        Assert.Equal({"Invalid password"}, UI.Messages)
                    Finally
-                       Finish()
+                       Program.Stop()
                    End Try
                End Sub)
     End Sub

@@ -50,10 +50,16 @@ Public Module Program
         Return Application.OpenForms.OfType(Of T).FirstOrDefault()
     End Function
 
-    ' Closes the main window without its close prompt, so the next test starts a new one.
+    ' Closes the main window without its close prompt, and every other window left open, so the
+    ' next test starts anew.
     Public Sub [Stop]()
         If PremiumTime.My.MyProject.Forms.m_MDIParentmain IsNot Nothing Then
             PremiumTime.My.MyProject.Forms.MDIParentmain.Timer1.Stop()
+        End If
+        For Each frm In Application.OpenForms.Cast(Of Form).ToList()
+            frm.Dispose()
+        Next
+        If PremiumTime.My.MyProject.Forms.m_MDIParentmain IsNot Nothing Then
             PremiumTime.My.MyProject.Forms.MDIParentmain.Dispose()
         End If
     End Sub

@@ -55,10 +55,12 @@ Namespace Global.AxRealSvrOcxTcpLib
         Public Function OpenNetwork(ByVal port As Integer) As Integer
             SyncLock mListeners
                 If mListeners.ContainsKey(port) Then Return 1
-                Dim listener As New TcpListener(IPAddress.Loopback, port)
+                Dim listener As TcpListener
                 Try
+                    listener = New TcpListener(IPAddress.Loopback, port)
                     listener.Start()
-                Catch ex As SocketException
+                Catch ex As Exception
+                    ' Taken, or no port number (above 65535).
                     Return 0
                 End Try
                 mContext = SynchronizationContext.Current
