@@ -9,14 +9,6 @@ Imports Xunit
 <Collection("Program")>
 Public Class DatabaseTests
 
-    Private Shared Function Rows(sql As String) As DataTable
-        Return PremiumTime.FunctionMain.GetData(sql)
-    End Function
-
-    Private Shared Function Scalar(sql As String) As String
-        Return Rows(sql).Rows(0)(0).ToString()
-    End Function
-
     ' Employees 1, 2 and 10, all in department 1 (the column's default).
     Private Shared Sub AddEmployees()
         PremiumTime.FunctionMain.SetValue("INSERT INTO USERINFO (Badgenumber, Name) VALUES ('1', 'Anna Berg')")

@@ -101,49 +101,12 @@ Public Class DeviceExtraTests
         "log=101,2026-12-14 07:55:00,1,0,1", "log=102,2026-12-14 08:05:00,1,0,1",
         "log=101,2026-12-14 17:02:00,1,1,1", "log=103,2026-12-13 08:00:00,1,0,0"}
 
-    Private Shared Function OpenManager() As PremiumTime.frm_Main
-        Program.Main.ToolStripButton1.PerformClick()
-        Application.DoEvents()
-        Return Program.OpenForm(Of PremiumTime.frm_Main)()
-    End Function
-
-    ' Adds devices (number, alias, model, IP, port) through frm_Main ▸ Device.
-    Private Shared Sub AddDevices(frm As PremiumTime.frm_Main, ParamArray devices()() As Object)
-        UI.Answer(New Action(Of Form)(Sub(f)
-                                          f.BeginInvoke(New Action(Sub()
-                                                                       Dim dlg = CType(f, PremiumTime.gardezo_Device)
-                                                                       For Each d In devices
-                                                                           dlg.NumericUpDown1.Value = CInt(d(0))
-                                                                           dlg.TextBox1.Text = CStr(d(1))
-                                                                           dlg.ComboBox1.SelectedIndex = dlg.ComboBox1.Items.IndexOf(CStr(d(2)))
-                                                                           dlg.ComboBox2.SelectedIndex = 0
-                                                                           dlg.TextBox4.Text = CStr(d(3))
-                                                                           dlg.TextBox5.Text = CStr(d(4))
-                                                                           dlg.Button2.PerformClick()
-                                                                       Next
-                                                                       dlg.Button3.PerformClick()
-                                                                   End Sub))
-                                      End Sub))
-        frm.btAddmachine.PerformClick()
-        UI.Messages.Clear()
-    End Sub
-
-    ' Selects the device row with the given number and presses Connect.
-    Private Shared Sub Connect(frm As PremiumTime.frm_Main, number As Integer)
-        frm.ListView1.SelectedItems.Clear()
-        For Each item As ListViewItem In frm.ListView1.Items
-            If item.Text = CStr(number) Then item.Selected = True
-        Next
-        frm.btEditmachine.PerformClick()
-        Application.DoEvents()
-    End Sub
-
     ' Starts the program with the S-VL device added as number 1 and connected.
     Private Shared Function ConnectSvl(dev As SvlDevice) As PremiumTime.frm_Main
         Program.Start()
-        Dim frm = OpenManager()
-        AddDevices(frm, {1, "VL front", "CiF91S-VL", "127.0.0.1", dev.Port})
-        Connect(frm, 1)
+        Dim frm = DeviceTests.OpenManager()
+        DeviceTests.AddDevices(frm, {1, "VL front", "CiF91S-VL", "", "127.0.0.1", dev.Port})
+        DeviceTests.Connect(frm, 1)
         Assert.Equal("Connected !!", Log(frm).Last())
         Return frm
     End Function
@@ -390,9 +353,9 @@ Public Class DeviceExtraTests
                        Dim file = SdkDevice("10.9.1.63", 5005)
                        MakeDevice(file, "serial=B263", "bell=1,1,07:30", "bell=2,1,16:45")
                        Program.Start()
-                       Dim frm = OpenManager()
-                       AddDevices(frm, {3, "Bell263", "CiF263", "10.9.1.63", 5005})
-                       Connect(frm, 3)
+                       Dim frm = DeviceTests.OpenManager()
+                       DeviceTests.AddDevices(frm, {3, "Bell263", "CiF263", "", "10.9.1.63", 5005})
+                       DeviceTests.Connect(frm, 3)
                        Dim shown As String() = Nothing
                        WithBells(frm, Sub(b)
                                           shown = b.ListView1.Items.Cast(Of ListViewItem).Take(3).Select(Function(i) i.SubItems(2).Text).ToArray()
@@ -417,9 +380,9 @@ Public Class DeviceExtraTests
                        Dim file = SdkDevice("10.9.1.18", 5005)
                        MakeDevice(file, "serial=B818", "bell=1,1,08:00", "bell=2,0,12:30")
                        Program.Start()
-                       Dim frm = OpenManager()
-                       AddDevices(frm, {4, "Bell818", "CMi818", "10.9.1.18", 5005})
-                       Connect(frm, 4)
+                       Dim frm = DeviceTests.OpenManager()
+                       DeviceTests.AddDevices(frm, {4, "Bell818", "CMi818", "", "10.9.1.18", 5005})
+                       DeviceTests.Connect(frm, 4)
                        Dim shown As String() = Nothing
                        WithBells(frm, Sub(b)
                                           shown = b.ListView1.Items.Cast(Of ListViewItem).Take(3).Select(Function(i) i.SubItems(2).Text & If(i.Checked, "+", "")).ToArray()
@@ -464,9 +427,9 @@ Public Class DeviceExtraTests
                    Try
                        MakeDevice(SdkDevice("10.9.1.21", 5005), "serial=T210")
                        Program.Start()
-                       Dim frm = OpenManager()
-                       AddDevices(frm, {5, "Door", "Ci210-C", "10.9.1.21", 5005})
-                       Connect(frm, 5)
+                       Dim frm = DeviceTests.OpenManager()
+                       DeviceTests.AddDevices(frm, {5, "Door", "Ci210-C", "", "10.9.1.21", 5005})
+                       DeviceTests.Connect(frm, 5)
                        WithTimeZone(frm, Sub(acc)
                                              acc.NumericUpDown1.Value = 2
                                              acc.Button1.PerformClick()
@@ -509,9 +472,9 @@ Public Class DeviceExtraTests
                        End Using
                        MakeDevice(SdkDevice("10.9.1.20", 5005), "serial=P820", "logimage=20261214-080100-11," & png, "logimage=20261214-120500-12," & png)
                        Program.Start()
-                       Dim frm = OpenManager()
-                       AddDevices(frm, {2, "Photo", "CMi820-C", "10.9.1.20", 5005})
-                       Connect(frm, 2)
+                       Dim frm = DeviceTests.OpenManager()
+                       DeviceTests.AddDevices(frm, {2, "Photo", "CMi820-C", "", "10.9.1.20", 5005})
+                       DeviceTests.Connect(frm, 2)
                        frm.Button19.PerformClick()
                        Assert.Equal({"20261214-080100-11", "20261214-120500-12"}, frm.CheckedListBox1.Items.Cast(Of Object).Select(Function(i) i.ToString().TrimEnd(ChrW(0), " "c)).ToArray())
                        frm.Button4.PerformClick()
@@ -545,8 +508,8 @@ Public Class DeviceExtraTests
         UI.Run(Sub()
                    Try
                        Program.Start()
-                       Dim frm = OpenManager()
-                       AddDevices(frm, {1, "Front", "CMi820", "10.9.1.31", 5005}, {2, "Back", "C28T", "10.9.1.32", 5005})
+                       Dim frm = DeviceTests.OpenManager()
+                       DeviceTests.AddDevices(frm, {1, "Front", "CMi820", "", "10.9.1.31", 5005}, {2, "Back", "C28T", "", "10.9.1.32", 5005})
                        Dim afterBadTime As String() = Nothing, started As DataTable = Nothing, startState As String = Nothing, stopState As String = Nothing, shownPath As String = Nothing
                        UI.Answer(New Action(Of Form)(Sub(f)
                                                          f.BeginInvoke(New Action(Sub()

@@ -32,7 +32,7 @@ Public Class DeviceTests
     Private Shared ReadOnly Zk As Object() = {3, "Gate", "C100", "Other", "10.9.0.3", 4370}
 
     ' Opens the device manager from the main toolbar.
-    Private Shared Function OpenManager() As PremiumTime.frm_Main
+    Friend Shared Function OpenManager() As PremiumTime.frm_Main
         Program.Main.ToolStripButton1.PerformClick()
         Application.DoEvents()
         Return Program.OpenForm(Of PremiumTime.frm_Main)()
@@ -50,7 +50,7 @@ Public Class DeviceTests
     End Sub
 
     ' Adds devices through frm_Main ▸ Device and closes the dialog, which reloads the list.
-    Private Shared Sub AddDevices(frm As PremiumTime.frm_Main, ParamArray devices()() As Object)
+    Friend Shared Sub AddDevices(frm As PremiumTime.frm_Main, ParamArray devices()() As Object)
         UI.Answer(New Action(Of Form)(Sub(f)
                                           f.BeginInvoke(New Action(Sub()
                                                                        For Each d In devices
@@ -64,7 +64,7 @@ Public Class DeviceTests
     End Sub
 
     ' Selects the device row with the given number and presses Connect.
-    Private Shared Sub Connect(frm As PremiumTime.frm_Main, number As Integer)
+    Friend Shared Sub Connect(frm As PremiumTime.frm_Main, number As Integer)
         frm.ListView1.SelectedItems.Clear()
         For Each item As ListViewItem In frm.ListView1.Items
             If item.Text = CStr(number) Then item.Selected = True

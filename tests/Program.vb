@@ -45,6 +45,15 @@ Public Module Program
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tree, {EventArgs.Empty})
     End Sub
 
+    ' The rows a query gives (Nothing for none), and the first value of the first row.
+    Public Function Rows(sql As String) As DataTable
+        Return PremiumTime.FunctionMain.GetData(sql)
+    End Function
+
+    Public Function Scalar(sql As String) As String
+        Return Rows(sql).Rows(0)(0).ToString()
+    End Function
+
     ' The open form of the given type, or Nothing.
     Public Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).FirstOrDefault()

@@ -8,14 +8,6 @@ Imports Xunit
 <Collection("Program")>
 Public Class ShiftTests
 
-    Private Shared Function Rows(sql As String) As DataTable
-        Return PremiumTime.FunctionMain.GetData(sql)
-    End Function
-
-    Private Shared Function Scalar(sql As String) As String
-        Return Rows(sql).Rows(0)(0).ToString()
-    End Function
-
     ' Runs sql with the given dates for its ? placeholders, in order.
     Private Shared Sub Exec(sql As String, ParamArray dates() As Date)
         Dim values As New Dictionary(Of String, Object)
