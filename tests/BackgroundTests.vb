@@ -218,7 +218,7 @@ Public Class BackgroundTests
                                UI.Answer(DialogResult.No)
                                Program.Main.btupdateprogram.PerformClick()
                                Assert.True(WaitFor(Function() site.Requests.Contains("/newpro/download/auto_update/Pmupdate.txt"), 5000))
-                               UI.Pump(1500)
+                               If siteFolder = stubSite Then WaitFor(Function() UI.Messages.Count > 0, 5000) Else UI.Pump(1500)
                                If siteFolder = currentSite Then
                                    Assert.True(UI.Messages.Count = 0, "update offered for the program's own version " & current)
                                Else
