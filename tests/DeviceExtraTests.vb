@@ -111,6 +111,19 @@ Public Class DeviceExtraTests
         Return frm
     End Function
 
+    ' Runs body with the program started and the S-VL device stand-in connected as number 1.
+    Private Shared Sub OnSvl(body As Action(Of PremiumTime.frm_Main, SvlDevice))
+        Using dev As New SvlDevice(SvlLines)
+            UI.Run(Sub()
+                       Try
+                           body(ConnectSvl(dev), dev)
+                       Finally
+                           Program.Stop()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
     Private Shared Function Log(frm As PremiumTime.frm_Main) As List(Of String)
         Return frm.recordListBox.Items.Cast(Of Object).Select(Function(i) If(TypeOf i Is ListViewItem, CType(i, ListViewItem).Text, i.ToString())).ToList()
     End Function
@@ -143,44 +156,30 @@ Public Class DeviceExtraTests
 #Region "S-VL"
     <Fact>
     Public Sub SvlConnectShowsCountsAndSetsClock()
-        Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           Dim frm = ConnectSvl(dev)
-                           Assert.Equal({"3", "4", "SVL0001", "VL-2.3"}, {frm.txtNumUser.Text, frm.txtNumGLog.Text, frm.txtserialnumber.Text, frm.txtfirmware.Text})
-                           ' Connecting sets the device clock to the PC's.
-                           Dim clock = Date.ParseExact(dev.Lines("clock")(0), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                           Assert.InRange(clock, Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
-                           frm.btDeletemachine.PerformClick()
-                           Assert.Equal("n/a", frm.txtNumUser.Text)
-                           Assert.Empty(UI.Messages)
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
-        End Using
+        OnSvl(Sub(frm, dev)
+                 Assert.Equal({"3", "4", "SVL0001", "VL-2.3"}, {frm.txtNumUser.Text, frm.txtNumGLog.Text, frm.txtserialnumber.Text, frm.txtfirmware.Text})
+                 ' Connecting sets the device clock to the PC's.
+                 Dim clock = Date.ParseExact(dev.Lines("clock")(0), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                 Assert.InRange(clock, Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
+                 frm.btDeletemachine.PerformClick()
+                 Assert.Equal("n/a", frm.txtNumUser.Text)
+                 Assert.Empty(UI.Messages)
+              End Sub)
     End Sub
     <Fact>
     Public Sub SvlDownloadNewLogsTakesEachLogOnce()
-        Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           Dim frm = ConnectSvl(dev)
-                           frm.ToolStripMenuItem4.PerformClick()
-                           WaitFor(frm, "Log = 3")
-                           Assert.Equal({"101 2026-12-14 07:55:00", "102 2026-12-14 08:05:00", "101 2026-12-14 17:02:00"},
-                                        Column("SELECT Badgenumber, CHECKTIME FROM CHECKINOUT ORDER BY CHECKTIME").Select(Function(r) r.Split(" "c)(0) & " " & CDate(r.Substring(4)).ToString("yyyy-MM-dd HH:mm:ss")).ToArray())
-                           Assert.All(dev.Lines("log"), Sub(l) Assert.EndsWith(",0", l))
-                           ' The device hands out new logs only once.
-                           frm.recordListBox.Items.Clear()
-                           frm.ToolStripMenuItem4.PerformClick()
-                           WaitFor(frm, "Log = 0")
-                           Assert.Equal("3", PremiumTime.FunctionMain.GetValue("SELECT COUNT(*) FROM CHECKINOUT"))
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
-        End Using
+        OnSvl(Sub(frm, dev)
+                 frm.ToolStripMenuItem4.PerformClick()
+                 WaitFor(frm, "Log = 3")
+                 Assert.Equal({"101 2026-12-14 07:55:00", "102 2026-12-14 08:05:00", "101 2026-12-14 17:02:00"},
+                              Column("SELECT Badgenumber, CHECKTIME FROM CHECKINOUT ORDER BY CHECKTIME").Select(Function(r) r.Split(" "c)(0) & " " & CDate(r.Substring(4)).ToString("yyyy-MM-dd HH:mm:ss")).ToArray())
+                 Assert.All(dev.Lines("log"), Sub(l) Assert.EndsWith(",0", l))
+                 ' The device hands out new logs only once.
+                 frm.recordListBox.Items.Clear()
+                 frm.ToolStripMenuItem4.PerformClick()
+                 WaitFor(frm, "Log = 0")
+                 Assert.Equal("3", PremiumTime.FunctionMain.GetValue("SELECT COUNT(*) FROM CHECKINOUT"))
+              End Sub)
     End Sub
 
     ' Get User List, then Download User Info: the users, the fingerprint and the password reach
@@ -195,131 +194,89 @@ Public Class DeviceExtraTests
 
     <Fact>
     Public Sub SvlDownloadUsers()
-        Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           Dim frm = ConnectSvl(dev)
-                           DownloadUsers(frm)
-                           ' User 103 holds no credential and is not taken.
-                           Assert.Equal({"101 Malee 4321 ", "102 Boss  0098765432"}, Column("SELECT UserMachineNumber, UMS_Name, Password, CardNumber FROM UserMachineInformation ORDER BY UserMachineNumber").ToArray())
-                           Assert.Equal("FP101AB", Text.Encoding.ASCII.GetString(CType(PremiumTime.FunctionMain.GetData("SELECT Finger_TEMPLATE0 FROM FingerTEMPLATE").Rows(0)(0), Byte())))
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
-        End Using
+        OnSvl(Sub(frm, dev)
+                 DownloadUsers(frm)
+                 ' User 103 holds no credential and is not taken.
+                 Assert.Equal({"101 Malee 4321 ", "102 Boss  0098765432"}, Column("SELECT UserMachineNumber, UMS_Name, Password, CardNumber FROM UserMachineInformation ORDER BY UserMachineNumber").ToArray())
+                 Assert.Equal("FP101AB", Text.Encoding.ASCII.GetString(CType(PremiumTime.FunctionMain.GetData("SELECT Finger_TEMPLATE0 FROM FingerTEMPLATE").Rows(0)(0), Byte())))
+              End Sub)
     End Sub
 
     <Fact>
     Public Sub SvlUploadUserToEmptiedDevice()
-        Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           Dim frm = ConnectSvl(dev)
-                           DownloadUsers(frm)
-                           ' The device loses its users; user 101 goes back from the database.
-                           IO.File.WriteAllLines(dev.File, IO.File.ReadAllLines(dev.File).Where(Function(l) Not l.StartsWith("user=") And Not l.StartsWith("finger=")))
-                           frm.TabControl1.SelectedIndex = 1
-                           For i = 0 To frm.CheckedListBox2.Items.Count - 1
-                               frm.CheckedListBox2.SetItemChecked(i, frm.CheckedListBox2.Items(i).ToString().StartsWith("ID:101 "))
-                           Next
-                           frm.recordListBox.Items.Clear()
-                           frm.Button9.PerformClick()
-                           ' The upload thread then commits through the FK623 library, a Windows
-                           ' DLL that is not here, and ends there without its Finish line.
-                           WaitFor(frm, PremiumTime.mdtext.m210)
-                           Assert.Equal({"101,0,1,,4321,Malee"}, dev.Lines("user").ToArray())
-                           Assert.Equal({"101,0,46503130314142"}, dev.Lines("finger").ToArray())
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
-        End Using
+        OnSvl(Sub(frm, dev)
+                 DownloadUsers(frm)
+                 ' The device loses its users; user 101 goes back from the database.
+                 IO.File.WriteAllLines(dev.File, IO.File.ReadAllLines(dev.File).Where(Function(l) Not l.StartsWith("user=") And Not l.StartsWith("finger=")))
+                 frm.TabControl1.SelectedIndex = 1
+                 For i = 0 To frm.CheckedListBox2.Items.Count - 1
+                     frm.CheckedListBox2.SetItemChecked(i, frm.CheckedListBox2.Items(i).ToString().StartsWith("ID:101 "))
+                 Next
+                 frm.recordListBox.Items.Clear()
+                 frm.Button9.PerformClick()
+                 ' The upload thread then commits through the FK623 library, a Windows
+                 ' DLL that is not here, and ends there without its Finish line.
+                 WaitFor(frm, PremiumTime.mdtext.m210)
+                 Assert.Equal({"101,0,1,,4321,Malee"}, dev.Lines("user").ToArray())
+                 Assert.Equal({"101,0,46503130314142"}, dev.Lines("finger").ToArray())
+              End Sub)
     End Sub
 
     <Fact>
     Public Sub SvlDeleteUser()
-        Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           Dim frm = ConnectSvl(dev)
-                           frm.Button1.PerformClick()
-                           For i = 0 To frm.CheckedListBox1.Items.Count - 1
-                               frm.CheckedListBox1.SetItemChecked(i, frm.CheckedListBox1.Items(i).ToString().Contains("103"))
-                           Next
-                           UI.Answer(ConfirmCode)
-                           frm.Button29.PerformClick()
-                           Assert.Equal({"101", "102"}, dev.Lines("user").Select(Function(l) l.Split(","c)(0)).ToArray())
-                           Assert.Equal(2, frm.CheckedListBox1.Items.Count)
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
-        End Using
+        OnSvl(Sub(frm, dev)
+                 frm.Button1.PerformClick()
+                 For i = 0 To frm.CheckedListBox1.Items.Count - 1
+                     frm.CheckedListBox1.SetItemChecked(i, frm.CheckedListBox1.Items(i).ToString().Contains("103"))
+                 Next
+                 UI.Answer(ConfirmCode)
+                 frm.Button29.PerformClick()
+                 Assert.Equal({"101", "102"}, dev.Lines("user").Select(Function(l) l.Split(","c)(0)).ToArray())
+                 Assert.Equal(2, frm.CheckedListBox1.Items.Count)
+              End Sub)
     End Sub
 
     <Fact>
     Public Sub SvlSetClock()
-        Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           Dim frm = ConnectSvl(dev)
-                           IO.File.WriteAllLines(dev.File, IO.File.ReadAllLines(dev.File).Select(Function(l) If(l.StartsWith("clock="), "clock=2020-01-01 08:00:00", l)))
-                           frm.TabControl1.SelectedIndex = 2
-                           frm.Button13.PerformClick()
-                           Dim clock = Date.ParseExact(dev.Lines("clock")(0), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                           Assert.InRange(clock, Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
-                           Assert.InRange(CDate(frm.operateTextBox.Text), Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
-        End Using
+        OnSvl(Sub(frm, dev)
+                 IO.File.WriteAllLines(dev.File, IO.File.ReadAllLines(dev.File).Select(Function(l) If(l.StartsWith("clock="), "clock=2020-01-01 08:00:00", l)))
+                 frm.TabControl1.SelectedIndex = 2
+                 frm.Button13.PerformClick()
+                 Dim clock = Date.ParseExact(dev.Lines("clock")(0), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                 Assert.InRange(clock, Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
+                 Assert.InRange(CDate(frm.operateTextBox.Text), Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
+              End Sub)
     End Sub
 
     <Fact>
     Public Sub SvlGetAndSetVerifyModeAndInterval()
-        Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           Dim frm = ConnectSvl(dev)
-                           ' Device mode 3 is the combo's third entry.
-                           frm.TabControl1.SelectedIndex = 2
-                           frm.Button23.PerformClick()
-                           Assert.Equal(2, frm.ComboBox4.SelectedIndex)
-                           frm.ComboBox4.SelectedIndex = 4
-                           frm.Button22.PerformClick()
-                           Assert.Contains("13,6", dev.Lines("info"))
-                           Assert.Contains("8,5", dev.Lines("info"))
-                           frm.Button25.PerformClick()
-                           Assert.Equal(5, frm.NumericUpDown1.Value)
-                           frm.NumericUpDown1.Value = 9
-                           frm.Button24.PerformClick()
-                           Assert.Equal({"8,9", "13,6"}, dev.Lines("info").ToArray())
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
-        End Using
+        OnSvl(Sub(frm, dev)
+                 ' Device mode 3 is the combo's third entry.
+                 frm.TabControl1.SelectedIndex = 2
+                 frm.Button23.PerformClick()
+                 Assert.Equal(2, frm.ComboBox4.SelectedIndex)
+                 frm.ComboBox4.SelectedIndex = 4
+                 frm.Button22.PerformClick()
+                 Assert.Contains("13,6", dev.Lines("info"))
+                 Assert.Contains("8,5", dev.Lines("info"))
+                 frm.Button25.PerformClick()
+                 Assert.Equal(5, frm.NumericUpDown1.Value)
+                 frm.NumericUpDown1.Value = 9
+                 frm.Button24.PerformClick()
+                 Assert.Equal({"8,9", "13,6"}, dev.Lines("info").ToArray())
+              End Sub)
     End Sub
 
     <Fact>
     Public Sub SvlRemoteEnrolment()
-        Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           Dim frm = ConnectSvl(dev)
-                           Assert.True(frm.Button21.Enabled)
-                           frm.TabControl1.SelectedIndex = 1
-                           frm.txtid.Value = 104
-                           frm.Button21.PerformClick()
-                           Assert.Equal({"104,fp"}, dev.Lines("enroll").ToArray())
-                           Assert.EndsWith(PremiumTime.mdtext.m500 & " !!", Log(frm).Last())
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
-        End Using
+        OnSvl(Sub(frm, dev)
+                 Assert.True(frm.Button21.Enabled)
+                 frm.TabControl1.SelectedIndex = 1
+                 frm.txtid.Value = 104
+                 frm.Button21.PerformClick()
+                 Assert.Equal({"104,fp"}, dev.Lines("enroll").ToArray())
+                 Assert.EndsWith(PremiumTime.mdtext.m500 & " !!", Log(frm).Last())
+              End Sub)
     End Sub
 #End Region
 
