@@ -25,44 +25,13 @@ Public Class Gardezo_employeeMove
             ErrorLog(ex)
         End Try
         Try
-            CallDp()
+            frm_employee.CallDp(TreeView1)
         Catch ex As Exception
             ErrorLog(ex)
         End Try
         MDIParentmain.DisConnectDB()
     End Sub
 
-    ''' <summary>
-    ''' Company nodes are named by COMID and department nodes by DEPTID, with 'OUR' first, as in
-    ''' the department tree of Gardezo_EmployeetoDept.
-    ''' </summary>
-    Private Sub CallDp()
-        TreeView1.Nodes.Clear()
-        Dim dt As DataTable = GetData("SELECT * FROM COMPANY")
-        Dim dt2 As DataTable = GetData("SELECT * FROM DEPARTMENTS")
-
-        Dim dr As DataRow() = dt.Select("COMID = 'OUR'")
-        Dim theNewRow As DataRow = dt.NewRow()
-        theNewRow.ItemArray = dr(0).ItemArray
-        dt.Rows.Remove(dr(0))
-        dt.Rows.InsertAt(theNewRow, 0)
-
-        For Each row As DataRow In dt.Rows
-            Dim node1 As New TreeNode
-            node1.Text = row("COMNAMETH").ToString
-            node1.Name = row("COMID").ToString
-            If dt2 IsNot Nothing Then
-                For Each row2 As DataRow In dt2.Select("COMID ='" & row("COMID").ToString.Replace("'", "''") & "'")
-                    Dim node2 As New TreeNode
-                    node2.Text = row2("DEPTNAME").ToString
-                    node2.Name = row2("DEPTID").ToString
-                    node1.Nodes.Add(node2)
-                Next
-            End If
-            TreeView1.Nodes.Add(node1)
-        Next
-        TreeView1.ExpandAll()
-    End Sub
 
     Private Sub ButonAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButonAdd.Click
         ' Only a department node (numeric name) can receive employees.

@@ -39,7 +39,7 @@ Public Class frm_Vocation
         DateTimePicker1.Value = Date.Today
         DateTimePicker2.Value = Date.Today.AddHours(23).AddMinutes(59)
         Try
-            CallDp()
+            frm_employee.CallDp(TreeView1)
         Catch ex As Exception
             ErrorLog(ex)
         End Try
@@ -53,36 +53,6 @@ Public Class frm_Vocation
         MDIParentmain.DisConnectDB()
     End Sub
 
-    ''' <summary>
-    ''' Company nodes are named by COMID and department nodes by DEPTID, with 'OUR' first.
-    ''' </summary>
-    Private Sub CallDp()
-        TreeView1.Nodes.Clear()
-        Dim dt As DataTable = GetData("SELECT * FROM COMPANY")
-        Dim dt2 As DataTable = GetData("SELECT * FROM DEPARTMENTS")
-
-        Dim dr As DataRow() = dt.Select("COMID = 'OUR'")
-        Dim theNewRow As DataRow = dt.NewRow()
-        theNewRow.ItemArray = dr(0).ItemArray
-        dt.Rows.Remove(dr(0))
-        dt.Rows.InsertAt(theNewRow, 0)
-
-        For Each row As DataRow In dt.Rows
-            Dim node1 As New TreeNode
-            node1.Text = row("COMNAMETH").ToString
-            node1.Name = row("COMID").ToString
-            If dt2 IsNot Nothing Then
-                For Each row2 As DataRow In dt2.Select("COMID ='" & row("COMID").ToString.Replace("'", "''") & "'")
-                    Dim node2 As New TreeNode
-                    node2.Text = row2("DEPTNAME").ToString
-                    node2.Name = row2("DEPTID").ToString
-                    node1.Nodes.Add(node2)
-                Next
-            End If
-            TreeView1.Nodes.Add(node1)
-        Next
-        TreeView1.ExpandAll()
-    End Sub
 
     Private Sub CallLeaveClass()
         Dim dt As DataTable = GetData("SELECT REPORTSYMBOL, LEAVENAME FROM LEAVECLASS")

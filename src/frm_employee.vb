@@ -52,7 +52,7 @@ Public Class frm_employee
             ErrorLog(ex)
         End Try
         Try
-            CallDp()
+            CallDp(TreeView1)
         Catch ex As Exception
             ErrorLog(ex)
         End Try
@@ -68,10 +68,11 @@ Public Class frm_employee
     End Sub
 
     ''' <summary>
-    ''' Company nodes are named by COMID and department nodes by DEPTID, with 'OUR' first.
+    ''' Company nodes are named by COMID and department nodes by DEPTID, with 'OUR' first. frm_Vocation
+    ''' and Gardezo_employeeMove fill their trees with it too.
     ''' </summary>
-    Private Sub CallDp()
-        TreeView1.Nodes.Clear()
+    Friend Shared Sub CallDp(ByVal tree As TreeView)
+        tree.Nodes.Clear()
         Dim dt As DataTable = GetData("SELECT * FROM COMPANY")
         Dim dt2 As DataTable = GetData("SELECT * FROM DEPARTMENTS")
 
@@ -93,9 +94,9 @@ Public Class frm_employee
                     node1.Nodes.Add(node2)
                 Next
             End If
-            TreeView1.Nodes.Add(node1)
+            tree.Nodes.Add(node1)
         Next
-        TreeView1.ExpandAll()
+        tree.ExpandAll()
     End Sub
 
     ''' <summary>
