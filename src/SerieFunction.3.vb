@@ -69,8 +69,8 @@ Partial Public Class SerieFunction
                             ' The array stores the one-based finger number, so slot 0 holds 1.
                             uInfo.FINGER(idx) = idx + 1
                         End If
-                        uInfo.CARD = (idx = 11)
-                        uInfo.PASS = (idx = 10 Or idx = 15)
+                        uInfo.CARD = uInfo.CARD Or (idx = 11)
+                        uInfo.PASS = uInfo.PASS Or (idx = 10 Or idx = 15)
                     Next
                     UserInfoList.Add(uInfo)
                 Next

@@ -384,7 +384,7 @@ Partial Public Class frm_Main
                     ' SaveChange is called only for the series-6 and F63-family SDKs, after their
                     ' uploads.
                     If Serie.Contains("6") Then OCXFWATTEND.SaveChange()
-                    If SerieFunction.F63 Or Serie.Contains("Series S") Or Serie.Contains("Easy express") Then F63Dll.SaveChange()
+                    If SerieFunction.F63 Or (Serie.Contains("Series S") And Not Serie.Contains("S-VL")) Or Serie.Contains("Easy express") Then F63Dll.SaveChange()
 
                 End If
 

@@ -453,9 +453,8 @@ Partial Public Class frm_Main
         If Serie.Contains("6") Then
             OCXFWATTEND.SaveChange()
         End If
-        ' The "Series S" test also matches "Series S-VL", so S-VL uploads are committed through
-        ' F63Dll.
-        If (SerieFunction.F63 Or Serie.Contains("Series S") Or Serie.Contains("Easy express")) Then
+        ' S-VL needs no commit: "Series S-VL" also holds "Series S", so it is left out here.
+        If (SerieFunction.F63 Or (Serie.Contains("Series S") And Not Serie.Contains("S-VL")) Or Serie.Contains("Easy express")) Then
             F63Dll.SaveChange()
         End If
 

@@ -122,8 +122,8 @@ Partial Public Class frm_Main
                     tmpUser.Privilege = EMachineNo
                     tmpEnroll = New Riss.Devices.Enroll
                     tmpEnroll.DIN = tmpUser.DIN
-                    tmpEnroll.EnrollType = Riss.Devices.EnrollType.Password
-                    tmpEnroll.Password = Card
+                    tmpEnroll.EnrollType = Riss.Devices.EnrollType.Card
+                    tmpEnroll.CardID = Card
                     tmpUser.Enrolls.Add(tmpEnroll)
                     If Dll.SetFingerPassCard(tmpUser) Then
                         CardBool = True

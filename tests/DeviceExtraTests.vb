@@ -214,11 +214,12 @@ Public Class DeviceExtraTests
                  Next
                  frm.recordListBox.Items.Clear()
                  frm.Button9.PerformClick()
-                 ' The upload thread then commits through the FK623 library, a Windows
-                 ' DLL that is not here, and ends there without its Finish line.
-                 WaitFor(frm, PremiumTime.mdtext.m210)
+                 WaitFor(frm, "Finish")
                  Assert.Equal({"101,0,1,,4321,Malee"}, dev.Lines("user").ToArray())
                  Assert.Equal({"101,0,46503130314142"}, dev.Lines("finger").ToArray())
+                 ' User Customize puts a new user on the clock too.
+                 DeviceTests.UploadCustomUser(frm, 104, "Dao", "5555", "")
+                 Assert.Contains(dev.Lines("user"), Function(l) l.StartsWith("104,0,1,,5555"))
               End Sub)
     End Sub
 

@@ -155,6 +155,20 @@ Public Class DeviceTests
         WaitFor(frm, "Finish")
     End Sub
 
+    ' Fills User Customize on the upload page with a plain user, and uploads it after saving it to
+    ' the database.
+    Friend Shared Sub UploadCustomUser(frm As PremiumTime.frm_Main, id As Integer, name As String, password As String, card As String)
+        frm.TabControl1.SelectedIndex = 1
+        frm.RadioButton4.Checked = True
+        frm.txtid.Value = id
+        frm.txtname.Text = name
+        frm.TextBox4.Text = password
+        frm.TextBox5.Text = card
+        frm.ComboBox5.SelectedIndex = 0
+        UI.Answer(DialogResult.Yes)
+        frm.Button28.PerformClick()
+    End Sub
+
     Private Shared Function Log(frm As PremiumTime.frm_Main) As List(Of String)
         Return frm.recordListBox.Items.Cast(Of Object).Select(Function(i) If(TypeOf i Is ListViewItem, CType(i, ListViewItem).Text, i.ToString())).ToList()
     End Function
@@ -200,7 +214,7 @@ Public Class DeviceTests
     ' Three devices with users and logs; the Riss device's clock runs an hour behind.
     Private Shared Sub MakeThreeDevices()
         MakeDevice(CStr(Riss(4)), CInt(Riss(5)), "serial=R820", "firmware=V8.1", "clock=2020-01-01 08:00:00",
-                   "user=11,0,1,,1111,Anna", "finger=11,0,0A0B0C", "user=12,1,1,0012345678,,Boss",
+                   "user=11,0,1,,1111,Anna", "finger=11,0,0A0B0C", "user=12,1,1,0012345678,1212,Boss",
                    "log=11,2026-12-14 08:01:00,1,0,1", "log=12,2026-12-14 08:02:00,1,0,1")
         MakeDevice(CStr(Sbxpc(4)), CInt(Sbxpc(5)), "serial=S28", "user=21,0,1,,2121,Ben", "finger=21,3,ABCD",
                    "log=21,2026-12-14 09:00:00,1,0,1")
@@ -344,10 +358,10 @@ Public Class DeviceTests
                            Assert.DoesNotContain(Log(frm), Function(l) l.Contains("Failed"))
                            frm.btDeletemachine.PerformClick()
                        Next
-                       Assert.Equal({"ID:11 Privilege:User Fp:1 Pass Enable:True", "ID:12 Privilege:S.Manager Card Enable:True",
+                       Assert.Equal({"ID:11 Privilege:User Fp:1 Pass Enable:True", "ID:12 Privilege:S.Manager Pass Card Enable:True",
                                      "ID:21 Privilege:User Fp:4 Pass Enable:True", "ID:31 Privilege:User Card Enable:True"}, browsed)
                        ' Names are the user numbers: the device lists carry no names.
-                       Assert.Equal({"11 11  1111 User", "12 12 0012345678  S.Manager"}, DbUsers(1))
+                       Assert.Equal({"11 11  1111 User", "12 12 0012345678 1212 S.Manager"}, DbUsers(1))
                        Assert.Equal({"0:0A0B0C"}, DbFingers(1, 11))
                        Assert.Equal({"21 21  2121 User"}, DbUsers(2))
                        Assert.Equal({"31 31 555  User"}, DbUsers(3))
@@ -405,12 +419,7 @@ Public Class DeviceTests
                        frm.txtid.Value = 40
                        frm.Button27.PerformClick()
                        Assert.Equal({"Not found information !!"}, UI.Messages)
-                       frm.txtname.Text = "Dan"
-                       frm.TextBox4.Text = "4040"
-                       frm.TextBox5.Text = "99887766"
-                       frm.ComboBox5.SelectedIndex = 0
-                       UI.Answer(DialogResult.Yes)
-                       frm.Button28.PerformClick()
+                       UploadCustomUser(frm, 40, "Dan", "4040", "99887766")
                        Assert.Equal({"40 Dan 99887766 4040 User"}, DbUsers(2))
                        Assert.Contains("40,0,1,99887766,4040,Dan", DeviceLines(CStr(Sbxpc(4)), CInt(Sbxpc(5)), "user"))
                        ' Searching finds it again.
@@ -418,6 +427,11 @@ Public Class DeviceTests
                        frm.Button27.PerformClick()
                        Assert.Equal("Dan", frm.txtname.Text)
                        Assert.Equal("99887766", frm.TextBox5.Text)
+                       ' On the Riss model the card goes up as a card, and the password stays.
+                       AddDevices(frm, Riss)
+                       Connect(frm, 1)
+                       UploadCustomUser(frm, 151, "Eve", "4321", "0000555502")
+                       Assert.Contains(DeviceLines(CStr(Riss(4)), CInt(Riss(5)), "user"), Function(l) l.StartsWith("151,0,1,0000555502,4321,"))
                    Finally
                        Program.Stop()
                    End Try
@@ -510,7 +524,7 @@ Public Class DeviceTests
                        Assert.Equal(2, DeviceLines(CStr(Riss(4)), CInt(Riss(5)), "user").Count)
                        ' Device information list (it leaves the SB100 device on SBXPCDLL).
                        frm.Button18.PerformClick()
-                       Assert.Equal("Manager Count=0|User Count=2|Finger Count=1|Card Count=1|Password Count=1|SLog Count=0|GLog Count=0", String.Join("|", frm.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text)))
+                       Assert.Equal("Manager Count=0|User Count=2|Finger Count=1|Card Count=1|Password Count=2|SLog Count=0|GLog Count=0", String.Join("|", frm.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text)))
                        frm.btDeletemachine.PerformClick()
                        ' zkemkeeper: clock, re-verify interval, clear logs.
                        Connect(frm, 3)
