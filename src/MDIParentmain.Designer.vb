@@ -164,6 +164,8 @@ Partial Class MDIParentmain
         Me.MenuStrip.BackColor = System.Drawing.Color.WhiteSmoke
         Me.MenuStrip.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.MenuStrip.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.ActiveSQLToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+                    Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
         Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btdata, Me.bthelp, Me.btatt, Me.Btshift, Me.btTZone, Me.ToolStripMenuItem1, Me.ActiveSQLToolStripMenuItem})
         Me.MenuStrip.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip.Name = "MenuStrip"
@@ -465,8 +467,6 @@ Partial Class MDIParentmain
         'ActiveSQLToolStripMenuItem
         '
         Me.ActiveSQLToolStripMenuItem.Name = "ActiveSQLToolStripMenuItem"
-        Me.ActiveSQLToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-                    Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
         Me.ActiveSQLToolStripMenuItem.Size = New System.Drawing.Size(68, 20)
         Me.ActiveSQLToolStripMenuItem.Text = "ActiveSQL"
         Me.ActiveSQLToolStripMenuItem.Visible = False

@@ -288,4 +288,31 @@ Public Class DatabaseTests
                End Sub)
     End Sub
 
+    ' Ctrl+Shift+Q in the main window shows the code to send for SQL Server mode, the same code
+    ' each time (it comes from the board's serial number); the licence check still refuses.
+    <Fact>
+    Public Sub SqlLicenceRequestCodeOpensWithCtrlShiftQ()
+        UI.Run(Sub()
+                   Try
+                       Dim frm = Program.Start()
+                       Dim codes As New List(Of String)
+                       Dim readCode = New Action(Of Form)(Sub(f)
+                                                              codes.Add(CType(f, PremiumTime.Gardezo_AcSQL).TextBox1.Text)
+                                                              f.DialogResult = DialogResult.Cancel
+                                                          End Sub)
+                       UI.Answer(readCode, readCode)
+                       Dim processCmdKey = GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                       For i = 1 To 2
+                           Dim msg = Message.Create(frm.Handle, &H100, New IntPtr(Keys.Q), IntPtr.Zero)
+                           Assert.True(CBool(processCmdKey.Invoke(frm, {msg, Keys.Control Or Keys.Shift Or Keys.Q})))
+                       Next
+                       Assert.Equal(2, codes.Count)
+                       Assert.NotEmpty(codes(0))
+                       Assert.Equal(codes(0), codes(1))
+                       Assert.False(PremiumTime.FunctionMain.ActiveSQL())
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
+    End Sub
 End Class

@@ -93,15 +93,17 @@ Public Class LoginTests
     Public Sub LanguageSwitchRelabelsRebuildsTheTreeAndClosesChildren()
         Dim folder = Application.StartupPath
         Dim made As New List(Of String)
-        For Each name In {"LEN2011.ini", "LTH2011.ini", "Slanguage.dat"}
+        For Each name In {"LEN2011.ini", "LTH2011.ini", "LLao2011.ini", "Slanguage.dat"}
             Dim target = Path.Combine(folder, name)
             If Not File.Exists(target) Then
                 made.Add(target)
                 If name.EndsWith(".ini") Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), target)
             End If
         Next
-        Dim thai = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LTH2011.ini")).
+        Dim texts = Function(file As String) IO.File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, file)).
             Where(Function(l) l.StartsWith("m43=") OrElse l.StartsWith("m22=")).ToDictionary(Function(l) l.Split("="c)(0), Function(l) l.Substring(4))
+        Dim thai = texts("LTH2011.ini")
+        Dim lao = texts("LLao2011.ini")
         UI.Run(Sub()
                    Try
                        Dim frm = Program.Start()
@@ -114,6 +116,11 @@ Public Class LoginTests
                        Assert.Equal(thai("m22"), frm.TreeView1.Nodes(0).Text)
                        Assert.Equal(4, frm.TreeView1.Nodes.Count)
                        Assert.Equal("Language=1", File.ReadAllText(Path.Combine(folder, "Slanguage.dat")).Trim())
+
+                       frm.ToolStripMenuItem11.PerformClick()
+                       Assert.Equal(lao("m43"), frm.ToolStripButton1.Text)
+                       Assert.Equal(lao("m22"), frm.TreeView1.Nodes(0).Text)
+                       Assert.Equal("Language=3", File.ReadAllText(Path.Combine(folder, "Slanguage.dat")).Trim())
 
                        frm.ToolStripMenuItem10.PerformClick()
                        Assert.Equal("Time Clocks", frm.ToolStripButton1.Text)
