@@ -739,7 +739,7 @@ Public Class frm_ExportText
     End Sub
     Private Sub SetLabelbox(ByVal [text] As String, ByVal obj As Label)
         Try
-            If obj.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New SetLabelCallback(AddressOf SetLabelbox)
                 Me.Invoke(d, New Object() {[text], obj})
             Else
@@ -751,7 +751,7 @@ Public Class frm_ExportText
     End Sub
     Private Sub SetButtonEnable(ByVal [text] As Boolean, ByVal obj As Button)
         Try
-            If obj.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New ButtonEnable(AddressOf SetButtonEnable)
                 Me.Invoke(d, New Object() {[text], obj})
             Else
@@ -763,7 +763,7 @@ Public Class frm_ExportText
     End Sub
     Private Sub SetPanelvisible(ByVal [text] As Boolean, ByVal obj As Panel)
         Try
-            If obj.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New Panelvisible(AddressOf SetPanelvisible)
                 Me.Invoke(d, New Object() {[text], obj})
             Else

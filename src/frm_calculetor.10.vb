@@ -426,7 +426,7 @@ Partial Public Class frm_calculetor
     ''' </summary>
     Private Sub SetPanelvisible(ByVal text As Boolean, ByVal obj As Panel)
         Try
-            If obj.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New Panelvisible(AddressOf SetPanelvisible)
                 Me.Invoke(d, New Object() {text, obj})
             Else
@@ -441,7 +441,7 @@ Partial Public Class frm_calculetor
     ''' </summary>
     Private Sub SetLabelbox(ByVal [text] As String, ByVal obj As Label)
         Try
-            If obj.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New SetLabelCallback(AddressOf SetLabelbox)
                 Me.Invoke(d, New Object() {[text], obj})
             Else
@@ -456,7 +456,7 @@ Partial Public Class frm_calculetor
     ''' </summary>
     Private Sub SetButtonEnable(ByVal [text] As Boolean, ByVal obj As Button)
         Try
-            If obj.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New ButtonEnable(AddressOf SetButtonEnable)
                 Me.Invoke(d, New Object() {[text], obj})
             Else

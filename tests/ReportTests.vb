@@ -47,6 +47,17 @@ Public Class ReportTests
         selectAll.PerformClick()
     End Sub
 
+    ' Opens Attendance Records from the main window with department 1's employees ticked and the
+    ' given range.
+    Private Shared Function OpenRecords(first As Date, last As Date) As PremiumTime.frm_ExportText
+        Program.Main.ToolStripButton3.PerformClick()
+        Dim frm = Program.OpenForm(Of PremiumTime.frm_ExportText)()
+        PickAllEmployees(frm.TreeView1, frm.btselectall)
+        frm.DateTimePicker1.Value = first
+        frm.DateTimePicker2.Value = last
+        Return frm
+    End Function
+
     ' Lets a worker thread run until the button it disabled is enabled again.
     Private Shared Sub WaitFor(done As Func(Of Boolean), Optional ms As Integer = 20000)
         Dim until = DateTime.Now.AddMilliseconds(ms)
@@ -122,10 +133,7 @@ Public Class ReportTests
                        Program.Main.ToolStripButton4.PerformClick()
                        Dim frm = Program.OpenForm(Of PremiumTime.frm_calculetor)()
                        PickAllEmployees(frm.TreeView1, frm.btselectall)
-                       ' Tab 6 runs before tab 5: run the other way round in this test host, Mono ends
-                       ' the process with a stack overflow during tab 6 (not seen in the program run
-                       ' by hand).
-                       For Each t In {0, 1, 2, 3, 4, 6, 5}
+                       For t = 0 To 6
                            frm.TabControl2.SelectedIndex = t
                            frm.DateTimePicker1.Value = New Date(2026, 12, 1)
                            frm.DateTimePicker2.Value = New Date(2026, 12, 4, 23, 59, 0)
@@ -169,10 +177,53 @@ Public Class ReportTests
                        frm.btsearh.PerformClick()
                        UI.Pump(300)
                        Assert.False(frm.btsearh.Enabled)
+                       ' The progress panel with Stop shows, and belongs to the window's thread.
+                       Assert.True(frm.Panel3.Visible)
+                       Assert.False(frm.Panel3.InvokeRequired)
                        frm.Button3.PerformClick()
                        WaitFor(Function() frm.btsearh.Enabled, 5000)
                        ' The grid is bound only when the whole range is done.
                        Assert.Equal(0, frm.DataGridView8.Rows.Count)
+                   Finally
+                       Program.Stop()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' Searching again on a tab gives the same grid again, on every tab of the calculation and of
+    ' the attendance records.
+    <Fact>
+    Public Sub SearchingAgainGivesTheGridAgain()
+        UI.Run(Sub()
+                   Try
+                       StartSeeded()
+                       Program.Main.ToolStripButton4.PerformClick()
+                       Dim calc = Program.OpenForm(Of PremiumTime.frm_calculetor)()
+                       PickAllEmployees(calc.TreeView1, calc.btselectall)
+                       calc.DateTimePicker1.Value = New Date(2026, 12, 1)
+                       calc.DateTimePicker2.Value = New Date(2026, 12, 4, 23, 59, 0)
+                       Dim calcGrids = {calc.DataGridView2, calc.DataGridView5, calc.DataGridView8, calc.DataGridView9, calc.DataGridView4, calc.DataGridView10, calc.DataGridView11}
+                       For t = 0 To 6
+                           calc.TabControl2.SelectedIndex = t
+                           Dim counts As New List(Of Integer)
+                           For i = 1 To 3
+                               calc.btsearh.PerformClick()
+                               WaitFor(Function() calc.btsearh.Enabled)
+                               counts.Add(calcGrids(t).Rows.Count)
+                           Next
+                           Assert.True(counts(0) > 0, "tab " & t)
+                           Assert.Equal({counts(0), counts(0), counts(0)}, counts.ToArray())
+                       Next
+                       Dim rec = OpenRecords(New Date(2026, 12, 1), New Date(2026, 12, 2))
+                       Dim recGrids = {rec.DataGridView1, rec.DataGridView2, rec.DataGridView5}
+                       For t = 0 To 2
+                           rec.TabControl1.SelectedIndex = t
+                           For i = 1 To 3
+                               rec.btsearh.PerformClick()
+                               WaitFor(Function() rec.btsearh.Enabled AndAlso recGrids(t).Rows.Count > 0)
+                           Next
+                       Next
+                       Assert.Equal({8, 8}, {rec.DataGridView1.Rows.Count, rec.DataGridView2.Rows.Count})
                    Finally
                        Program.Stop()
                    End Try
@@ -188,11 +239,7 @@ Public Class ReportTests
                    Try
                        StartSeeded()
                        kept.AddRange({"OutputSyn.bin", "OutputCol.bin"}.Where(Function(n) File.Exists(Path.Combine(Application.StartupPath, n))))
-                       Program.Main.ToolStripButton3.PerformClick()
-                       Dim frm = Program.OpenForm(Of PremiumTime.frm_ExportText)()
-                       PickAllEmployees(frm.TreeView1, frm.btselectall)
-                       frm.DateTimePicker1.Value = New Date(2026, 12, 1)
-                       frm.DateTimePicker2.Value = New Date(2026, 12, 2)
+                       Dim frm = OpenRecords(New Date(2026, 12, 1), New Date(2026, 12, 2))
                        Dim grids = {frm.DataGridView1, frm.DataGridView2, frm.DataGridView5}
                        For t = 0 To 2
                            frm.TabControl1.SelectedIndex = t
@@ -236,16 +283,67 @@ Public Class ReportTests
         Assert.Equal(txt, File.ReadAllLines(Path.Combine(dir, "rec.doc")).Skip(1).ToArray())
     End Sub
 
+    ' The export layout chosen once (type, open-after-export, columns, number format, separator)
+    ' shows again when Export is opened the next time, and exports the same file.
+    <Fact>
+    Public Sub ExportLayoutIsKeptForTheNextExport()
+        Dim dir = Path.Combine(Path.GetTempPath(), "rt-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim shown As New List(Of String)
+        UI.Run(Sub()
+                   Try
+                       StartSeeded()
+                       Dim frm = OpenRecords(New Date(2026, 12, 1), New Date(2026, 12, 2))
+                       frm.btsearh.PerformClick()
+                       WaitFor(Function() frm.btsearh.Enabled AndAlso frm.DataGridView1.Rows.Count > 0)
+                       UI.Answer(New Action(Of Form)(Sub(dlg)
+                                                         Dim ex = CType(dlg, PremiumTime.Gardezo_exporttxt)
+                                                         ex.RadioButton3.Checked = True
+                                                         ex.CheckBox1.Checked = False
+                                                         ex.TabControl1.SelectedIndex = 1
+                                                         For Each col In {"Name", "Enroll No."}
+                                                             ex.ListBox1.SelectedItem = col
+                                                             ex.btadd1.PerformClick()
+                                                         Next
+                                                         ex.TextBox4.Text = "000"
+                                                         ex.TabControl1.SelectedIndex = 3
+                                                         ex.ListBox3.SelectedIndex = 0
+                                                         ex.ChkBetweenBack.Checked = True
+                                                         ex.rdBSym.Checked = True
+                                                         ex.tbBvalue.Text = ";"
+                                                         PremiumTime.My.Settings.strex = Path.Combine(dir, "first.doc")
+                                                         ex.txtsendtext.PerformClick()
+                                                         ex.DialogResult = DialogResult.Cancel
+                                                     End Sub),
+                                 New Action(Of Form)(Sub(dlg)
+                                                         Dim ex = CType(dlg, PremiumTime.Gardezo_exporttxt)
+                                                         shown.AddRange({ex.RadioButton3.Checked, ex.CheckBox1.Checked, ex.TextBox4.Text, ex.Label1.Text})
+                                                         shown.AddRange(ex.ListBox2.Items.Cast(Of String))
+                                                         PremiumTime.My.Settings.strex = Path.Combine(dir, "second.doc")
+                                                         ex.txtsendtext.PerformClick()
+                                                         ex.DialogResult = DialogResult.Cancel
+                                                     End Sub))
+                       frm.ToolStripButton10.PerformClick()
+                       frm.ToolStripButton10.PerformClick()
+                   Finally
+                       Program.Stop()
+                       For Each name In {"OutputSyn.bin", "OutputCol.bin"}
+                           File.Delete(Path.Combine(Application.StartupPath, name))
+                       Next
+                   End Try
+               End Sub)
+        Dim first = File.ReadAllLines(Path.Combine(dir, "first.doc"))
+        Assert.Contains("Anna Berg;001", first)
+        Assert.Equal({"True", "False", "000", "Anna Berg;001", "Name", "Enroll No."}, shown.ToArray())
+        Assert.Equal(first, File.ReadAllLines(Path.Combine(dir, "second.doc")))
+    End Sub
+
     <Fact>
     Public Sub AttendanceRecordsIgnoreAnEndBeforeTheStart()
         UI.Run(Sub()
                    Try
                        StartSeeded()
-                       Program.Main.ToolStripButton3.PerformClick()
-                       Dim frm = Program.OpenForm(Of PremiumTime.frm_ExportText)()
-                       PickAllEmployees(frm.TreeView1, frm.btselectall)
-                       frm.DateTimePicker1.Value = New Date(2026, 12, 2)
-                       frm.DateTimePicker2.Value = New Date(2026, 12, 1)
+                       Dim frm = OpenRecords(New Date(2026, 12, 2), New Date(2026, 12, 1))
                        frm.btsearh.PerformClick()
                        UI.Pump(1000)
                        Assert.Equal(0, frm.DataGridView1.Rows.Count)
@@ -285,10 +383,7 @@ Public Class ReportTests
                        PickAllEmployees(frm.TreeView1, frm.btselectall)
                        frm.DateTimePicker1.Value = New Date(2026, 12, 1)
                        frm.DateTimePicker2.Value = New Date(2026, 12, 4, 23, 59, 0)
-                       ' Tab 6 runs before tab 5: run the other way round in this test host, Mono ends
-                       ' the process with a stack overflow during tab 6 (not seen in the program run
-                       ' by hand).
-                       For Each t In {0, 1, 2, 3, 4, 6, 5}
+                       For t = 0 To 6
                            frm.TabControl2.SelectedIndex = t
                            frm.btsearh.PerformClick()
                            WaitFor(Function() frm.btsearh.Enabled)
