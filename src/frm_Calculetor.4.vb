@@ -262,8 +262,7 @@ Partial Public Class frm_calculetor
 
                         strEndDateTime = " AND STARTSPECDAY <= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# AND ENDSPECDAY >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "#"
                         If Not dtHoliday Is Nothing Then
-                            ' The holiday date is matched as exact dd/MM/yyyy text, so it must be
-                            ' stored in that exact form.
+                            ' The holiday date is matched as a #MM/dd/yyyy# date.
                             SpecDate = dtHoliday.Select("STARTTIME = #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                         End If
 

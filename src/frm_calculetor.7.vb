@@ -266,8 +266,7 @@ Partial Public Class frm_calculetor
                             Next
 
                             If TableHolidays IsNot Nothing Then
-                                ' A holiday matches when STARTTIME equals the date written as
-                                ' dd/MM/yyyy.
+                                ' A holiday matches when STARTTIME equals the date, as #MM/dd/yyyy#.
                                 CoNghi = TableHolidays.Select("STARTTIME = #" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                             End If
                             ' A holiday leaves the shift loop after run names are collected

@@ -67,66 +67,58 @@ Public Class BackgroundTests
 
     <Fact>
     Public Sub DownloadSlotDueNowFetchesBothDevicesWritesAutoLogAndShowsBalloon()
-        UI.Run(Sub()
-                   Try
-                       Dim frm = Program.Start()
-                       Dim work = Environment.CurrentDirectory
-                       AddDevice(Front, "user=21,0,1,,,Anan", "log=21,2026-12-14 08:01:00,1,0,1", "log=21,2026-12-14 17:02:00,1,1,1", "log=22,2026-12-14 08:05:00,1,0,0")
-                       AddDevice(Gate, "user=31,0,1,,,Boon", "log=31,2026-12-14 07:55:00,1,0,1")
-                       ' A third device set to download at the same time that has no device file.
-                       AddDevice({3, "Lost", "C100", "Other", "10.9.11.3", 4370})
-                       ' One of the punches is in the database already (received in real time): it is not added twice.
-                       Assert.True(PremiumTime.FunctionMain.SetValueWithDate("INSERT INTO CHECKINOUT (Badgenumber,CHECKTIME,SENSORID,VERIFYCODE,sn) VALUES ('21',@TIME,'1','0','S')", New Dictionary(Of String, Object) From {{"@TIME", #12/14/2026 08:01:00#}}))
-                       PremiumTime.My.Settings.EnableExport = True
-                       PremiumTime.My.Settings.ExportPath = work & Path.DirectorySeparatorChar
-                       Dim slot = NextTickSecond()
-                       For Each number In {1, 2, 3}
-                           Assert.True(PremiumTime.FunctionMain.SetValue("INSERT INTO AutoLoadStart VALUES (" & number & ",'True','True','True','True','True','True','True','True')"))
-                           Assert.True(PremiumTime.FunctionMain.SetValueWithDate("INSERT INTO AutoLoadTime VALUES (" & number & ",1,@TIME,'True')", New Dictionary(Of String, Object) From {{"@TIME", slot}}))
-                       Next
-                       ' As the download settings do on every change.
-                       PremiumTime.AutoDownload.ChkTimeDownload()
+        Program.Run(Sub()
+                        Dim frm = Program.Start()
+                        Dim work = Environment.CurrentDirectory
+                        AddDevice(Front, "user=21,0,1,,,Anan", "log=21,2026-12-14 08:01:00,1,0,1", "log=21,2026-12-14 17:02:00,1,1,1", "log=22,2026-12-14 08:05:00,1,0,0")
+                        AddDevice(Gate, "user=31,0,1,,,Boon", "log=31,2026-12-14 07:55:00,1,0,1")
+                        ' A third device set to download at the same time that has no device file.
+                        AddDevice({3, "Lost", "C100", "Other", "10.9.11.3", 4370})
+                        ' One of the punches is in the database already (received in real time): it is not added twice.
+                        Assert.True(PremiumTime.FunctionMain.SetValueWithDate("INSERT INTO CHECKINOUT (Badgenumber,CHECKTIME,SENSORID,VERIFYCODE,sn) VALUES ('21',@TIME,'1','0','S')", New Dictionary(Of String, Object) From {{"@TIME", #12/14/2026 08:01:00#}}))
+                        PremiumTime.My.Settings.EnableExport = True
+                        PremiumTime.My.Settings.ExportPath = work & Path.DirectorySeparatorChar
+                        Dim slot = NextTickSecond()
+                        For Each number In {1, 2, 3}
+                            Assert.True(PremiumTime.FunctionMain.SetValue("INSERT INTO AutoLoadStart VALUES (" & number & ",'True','True','True','True','True','True','True','True')"))
+                            Assert.True(PremiumTime.FunctionMain.SetValueWithDate("INSERT INTO AutoLoadTime VALUES (" & number & ",1,@TIME,'True')", New Dictionary(Of String, Object) From {{"@TIME", slot}}))
+                        Next
+                        ' As the download settings do on every change.
+                        PremiumTime.AutoDownload.ChkTimeDownload()
 
-                       Assert.True(WaitFor(Function() frm.NotifyIcon2.BalloonTipText.StartsWith("Device No."), 12000), "no balloon")
-                       Assert.Equal("Device No. 1 Log Count : 2 Completed !!" & vbNewLine & "Device No. 2 Log Count : 1 Completed !!" & vbNewLine & "Device No. 3 Connect Fail !!", frm.NotifyIcon2.BalloonTipText)
-                       Dim logs = Rows("SELECT Badgenumber, SENSORID FROM CHECKINOUT ORDER BY CHECKTIME").Select(Function(r) r(0).ToString & "@" & r(1).ToString).ToArray()
-                       Assert.Equal(New String() {"31@2", "21@1", "21@1"}, logs)
-                       Dim export = Directory.GetFiles(work, "AutoLog_*.txt").Single()
-                       Dim lines = File.ReadAllLines(export)
-                       Assert.Equal(5, lines.Length)
-                       Assert.All(lines.Take(3), Sub(l) Assert.EndsWith(vbTab & "Done", l))
-                       Assert.StartsWith("Date Export Finish : ", lines(4))
-                       ' The device marks what it handed over.
-                       Assert.Contains("log=21,2026-12-14 08:01:00,1,0,0", File.ReadAllLines(DeviceFile(Front)))
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+                        Assert.True(WaitFor(Function() frm.NotifyIcon2.BalloonTipText.StartsWith("Device No."), 12000), "no balloon")
+                        Assert.Equal("Device No. 1 Log Count : 2 Completed !!" & vbNewLine & "Device No. 2 Log Count : 1 Completed !!" & vbNewLine & "Device No. 3 Connect Fail !!", frm.NotifyIcon2.BalloonTipText)
+                        Dim logs = Rows("SELECT Badgenumber, SENSORID FROM CHECKINOUT ORDER BY CHECKTIME").Select(Function(r) r(0).ToString & "@" & r(1).ToString).ToArray()
+                        Assert.Equal(New String() {"31@2", "21@1", "21@1"}, logs)
+                        Dim export = Directory.GetFiles(work, "AutoLog_*.txt").Single()
+                        Dim lines = File.ReadAllLines(export)
+                        Assert.Equal(5, lines.Length)
+                        Assert.All(lines.Take(3), Sub(l) Assert.EndsWith(vbTab & "Done", l))
+                        Assert.StartsWith("Date Export Finish : ", lines(4))
+                        ' The device marks what it handed over.
+                        Assert.Contains("log=21,2026-12-14 08:01:00,1,0,0", File.ReadAllLines(DeviceFile(Front)))
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub ClockSyncSetsEveryDeviceClockAtSyncTime()
-        UI.Run(Sub()
-                   Try
-                       Program.Start()
-                       AddDevice(Front, "clock=2020-01-01 00:00:00")
-                       AddDevice(Gate, "clock=2020-01-01 00:00:00")
-                       ' The sync setting holds hours and minutes only: the next minute, every day.
-                       Dim due = Date.Now.AddSeconds(2).AddMinutes(1)
-                       PremiumTime.My.Settings.SyncEnable = True
-                       PremiumTime.My.Settings.SyncTime = due.ToString("HH:mm")
-                       PremiumTime.My.Settings.SyncDay = "7"
-                       PremiumTime.AutoDownload.GetSyncTime(PremiumTime.MDIParentmain.SyncEnable, PremiumTime.MDIParentmain.SyncTime, PremiumTime.MDIParentmain.SyncDay)
-                       Dim clock = Function(d As Object()) File.ReadAllLines(DeviceFile(d)).First(Function(l) l.StartsWith("clock="))
-                       Assert.True(WaitFor(Function() clock(Front) <> "clock=2020-01-01 00:00:00" AndAlso clock(Gate) <> "clock=2020-01-01 00:00:00", 66000), "clocks not set")
-                       For Each d In {Front, Gate}
-                           Dim set0 = Date.ParseExact(clock(d).Substring(6), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                           Assert.InRange(set0, due.Date.AddHours(due.Hour).AddMinutes(due.Minute), Date.Now)
-                       Next
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Program.Start()
+                        AddDevice(Front, "clock=2020-01-01 00:00:00")
+                        AddDevice(Gate, "clock=2020-01-01 00:00:00")
+                        ' The sync setting holds hours and minutes only: the next minute, every day.
+                        Dim due = Date.Now.AddSeconds(2).AddMinutes(1)
+                        PremiumTime.My.Settings.SyncEnable = True
+                        PremiumTime.My.Settings.SyncTime = due.ToString("HH:mm")
+                        PremiumTime.My.Settings.SyncDay = "7"
+                        PremiumTime.AutoDownload.GetSyncTime(PremiumTime.MDIParentmain.SyncEnable, PremiumTime.MDIParentmain.SyncTime, PremiumTime.MDIParentmain.SyncDay)
+                        Dim clock = Function(d As Object()) File.ReadAllLines(DeviceFile(d)).First(Function(l) l.StartsWith("clock="))
+                        Assert.True(WaitFor(Function() clock(Front) <> "clock=2020-01-01 00:00:00" AndAlso clock(Gate) <> "clock=2020-01-01 00:00:00", 66000), "clocks not set")
+                        For Each d In {Front, Gate}
+                            Dim set0 = Date.ParseExact(clock(d).Substring(6), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                            Assert.InRange(set0, due.Date.AddHours(due.Hour).AddMinutes(due.Minute), Date.Now)
+                        Next
+                    End Sub)
     End Sub
 
     <Fact>
@@ -172,66 +164,58 @@ Public Class BackgroundTests
 
     <Fact>
     Public Sub UsbImportAsksForDeviceThenReadsTheChosenFileWithTheDeviceHelper()
-        UI.Run(Sub()
-                   Try
-                       Program.Start()
-                       AddDevice(Front)
-                       Program.Main.ToolStripButton7.PerformClick()
-                       Dim usb = Program.OpenForm(Of PremiumTime.Gardezo_USB)()
-                       Assert.Equal(New String() {"1 : Front (C28T)"}, usb.ComboBox1.Items.Cast(Of String).ToArray())
-                       usb.Button2.PerformClick()
-                       Assert.Equal(New String() {"Please Select Device"}, UI.Messages.ToArray())
-                       usb.ComboBox1.SelectedIndex = 0
-                       ' The file the chooser (Button1) puts in the box.
-                       Dim glog = Path.Combine(Environment.CurrentDirectory, "AGL_001.dat")
-                       File.WriteAllText(glog, "")
-                       usb.TextBox1.Text = glog
-                       UI.Messages.Clear()
-                       usb.Button2.PerformClick()
-                       ' The device series' log-file reader is a Windows DLL: here the file cannot be read.
-                       Assert.Equal(New String() {"Can not read file " & glog}, UI.Messages.ToArray())
-                       Assert.Equal(0, Rows("SELECT * FROM CHECKINOUT").Count)
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Program.Start()
+                        AddDevice(Front)
+                        Program.Main.ToolStripButton7.PerformClick()
+                        Dim usb = Program.OpenForm(Of PremiumTime.Gardezo_USB)()
+                        Assert.Equal(New String() {"1 : Front (C28T)"}, usb.ComboBox1.Items.Cast(Of String).ToArray())
+                        usb.Button2.PerformClick()
+                        Assert.Equal(New String() {"Please Select Device"}, UI.Messages.ToArray())
+                        usb.ComboBox1.SelectedIndex = 0
+                        ' The file the chooser (Button1) puts in the box.
+                        Dim glog = Path.Combine(Environment.CurrentDirectory, "AGL_001.dat")
+                        File.WriteAllText(glog, "")
+                        usb.TextBox1.Text = glog
+                        UI.Messages.Clear()
+                        usb.Button2.PerformClick()
+                        ' The device series' log-file reader is a Windows DLL: here the file cannot be read.
+                        Assert.Equal(New String() {"Can not read file " & glog}, UI.Messages.ToArray())
+                        Assert.Equal(0, Rows("SELECT * FROM CHECKINOUT").Count)
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub UpdateIsOfferedForANewerVersionAndNotForTheCurrentOne()
-        UI.Run(Sub()
-                   Try
-                       Program.Start()
-                       ' Lets the first tick's own check (to the unused address) go by.
-                       UI.Pump(1500)
-                       ' The program's version as the update check reads it (Application.ProductVersion
-                       ' of the program's assembly); a copy of the stand-in site that offers just that.
-                       Dim current = CType(Attribute.GetCustomAttribute(GetType(PremiumTime.Upgrade).Assembly, GetType(Reflection.AssemblyInformationalVersionAttribute)), Reflection.AssemblyInformationalVersionAttribute).InformationalVersion
-                       Dim stubSite = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "UpdateSite"))
-                       Dim currentSite = Path.Combine(Environment.CurrentDirectory, "site")
-                       Directory.CreateDirectory(Path.Combine(currentSite, "newpro", "download", "auto_update"))
-                       File.WriteAllText(Path.Combine(currentSite, "newpro", "download", "auto_update", "Pmupdate.txt"), "[Program]" & vbCrLf & "Version = " & current & vbCrLf)
-                       For Each siteFolder In {stubSite, currentSite}
-                           Using site As New UpdateSite(siteFolder)
-                               PremiumTime.My.Settings.UpdateSite = site.Address
-                               UI.Messages.Clear()
-                               UI.Answer(DialogResult.No)
-                               Program.Main.btupdateprogram.PerformClick()
-                               Assert.True(WaitFor(Function() site.Requests.Contains("/newpro/download/auto_update/Pmupdate.txt"), 5000))
-                               If siteFolder = stubSite Then WaitFor(Function() UI.Messages.Count > 0, 5000) Else UI.Pump(1500)
-                               If siteFolder = currentSite Then
-                                   Assert.True(UI.Messages.Count = 0, "update offered for the program's own version " & current)
-                               Else
-                                   Assert.Equal(New String() {"Found new update program, Do you want to update?"}, UI.Messages.ToArray())
-                               End If
-                               ' Nothing past the question is fetched.
-                               Assert.DoesNotContain("/newpro/download/auto_update/upg8.zip", site.Requests)
-                           End Using
-                       Next
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Program.Start()
+                        ' Lets the first tick's own check (to the unused address) go by.
+                        UI.Pump(1500)
+                        ' The program's version as the update check reads it (Application.ProductVersion
+                        ' of the program's assembly); a copy of the stand-in site that offers just that.
+                        Dim current = CType(Attribute.GetCustomAttribute(GetType(PremiumTime.Upgrade).Assembly, GetType(Reflection.AssemblyInformationalVersionAttribute)), Reflection.AssemblyInformationalVersionAttribute).InformationalVersion
+                        Dim stubSite = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "UpdateSite"))
+                        Dim currentSite = Path.Combine(Environment.CurrentDirectory, "site")
+                        Directory.CreateDirectory(Path.Combine(currentSite, "newpro", "download", "auto_update"))
+                        File.WriteAllText(Path.Combine(currentSite, "newpro", "download", "auto_update", "Pmupdate.txt"), "[Program]" & vbCrLf & "Version = " & current & vbCrLf)
+                        For Each siteFolder In {stubSite, currentSite}
+                            Using site As New UpdateSite(siteFolder)
+                                PremiumTime.My.Settings.UpdateSite = site.Address
+                                UI.Messages.Clear()
+                                UI.Answer(DialogResult.No)
+                                Program.Main.btupdateprogram.PerformClick()
+                                Assert.True(WaitFor(Function() site.Requests.Contains("/newpro/download/auto_update/Pmupdate.txt"), 5000))
+                                If siteFolder = stubSite Then WaitFor(Function() UI.Messages.Count > 0, 5000) Else UI.Pump(1500)
+                                If siteFolder = currentSite Then
+                                    Assert.True(UI.Messages.Count = 0, "update offered for the program's own version " & current)
+                                Else
+                                    Assert.Equal(New String() {"Found new update program, Do you want to update?"}, UI.Messages.ToArray())
+                                End If
+                                ' Nothing past the question is fetched.
+                                Assert.DoesNotContain("/newpro/download/auto_update/upg8.zip", site.Requests)
+                            End Using
+                        Next
+                    End Sub)
     End Sub
 
     ' The realtime monitor opener runs regsvr32; its stand-in is in the repository's stubs folder.

@@ -107,34 +107,17 @@ Public Class DeviceExtraTests
         Dim frm = DeviceTests.OpenManager()
         DeviceTests.AddDevices(frm, {1, "VL front", "CiF91S-VL", "", "127.0.0.1", dev.Port})
         DeviceTests.Connect(frm, 1)
-        Assert.Equal("Connected !!", Log(frm).Last())
+        Assert.Equal("Connected !!", DeviceTests.Log(frm).Last())
         Return frm
     End Function
 
     ' Runs body with the program started and the S-VL device stand-in connected as number 1.
     Private Shared Sub OnSvl(body As Action(Of PremiumTime.frm_Main, SvlDevice))
         Using dev As New SvlDevice(SvlLines)
-            UI.Run(Sub()
-                       Try
-                           body(ConnectSvl(dev), dev)
-                       Finally
-                           Program.Stop()
-                       End Try
-                   End Sub)
+            Program.Run(Sub()
+                            body(ConnectSvl(dev), dev)
+                        End Sub)
         End Using
-    End Sub
-
-    Private Shared Function Log(frm As PremiumTime.frm_Main) As List(Of String)
-        Return frm.recordListBox.Items.Cast(Of Object).Select(Function(i) If(TypeOf i Is ListViewItem, CType(i, ListViewItem).Text, i.ToString())).ToList()
-    End Function
-
-    ' Lets a worker thread run until the form's log shows the text.
-    Private Shared Sub WaitFor(frm As PremiumTime.frm_Main, text As String)
-        Dim until = Date.Now.AddSeconds(60)
-        While Not Log(frm).Any(Function(l) l.Contains(text)) AndAlso Date.Now < until
-            UI.Pump(100)
-        End While
-        Assert.Contains(Log(frm), Function(l) l.Contains(text))
     End Sub
 
     Private Shared Function Column(sql As String) As List(Of String)
@@ -144,13 +127,7 @@ Public Class DeviceExtraTests
     End Function
 
     ' Answers the password confirmation of a delete by typing the code it shows.
-    Private Shared ReadOnly ConfirmCode As Action(Of Form) = Sub(f)
-                                                                 f.BeginInvoke(New Action(Sub()
-                                                                                              Dim c = CType(f, PremiumTime.Gardezo_ConfirmPass)
-                                                                                              c.txtpass.Text = c.lblcode.Text
-                                                                                              c.btok.PerformClick()
-                                                                                          End Sub))
-                                                             End Sub
+    Private Shared ReadOnly ConfirmCode As Action(Of Form) = Steps(DeviceTests.TypeCode)
 #End Region
 
 #Region "S-VL"
@@ -170,14 +147,14 @@ Public Class DeviceExtraTests
     Public Sub SvlDownloadNewLogsTakesEachLogOnce()
         OnSvl(Sub(frm, dev)
                  frm.ToolStripMenuItem4.PerformClick()
-                 WaitFor(frm, "Log = 3")
+                 DeviceTests.WaitFor(frm, "Log = 3")
                  Assert.Equal({"101 2026-12-14 07:55:00", "102 2026-12-14 08:05:00", "101 2026-12-14 17:02:00"},
                               Column("SELECT Badgenumber, CHECKTIME FROM CHECKINOUT ORDER BY CHECKTIME").Select(Function(r) r.Split(" "c)(0) & " " & CDate(r.Substring(4)).ToString("yyyy-MM-dd HH:mm:ss")).ToArray())
                  Assert.All(dev.Lines("log"), Sub(l) Assert.EndsWith(",0", l))
                  ' The device hands out new logs only once.
                  frm.recordListBox.Items.Clear()
                  frm.ToolStripMenuItem4.PerformClick()
-                 WaitFor(frm, "Log = 0")
+                 DeviceTests.WaitFor(frm, "Log = 0")
                  Assert.Equal("3", PremiumTime.FunctionMain.GetValue("SELECT COUNT(*) FROM CHECKINOUT"))
               End Sub)
     End Sub
@@ -189,7 +166,7 @@ Public Class DeviceExtraTests
         Assert.Equal(3, frm.CheckedListBox1.Items.Count)
         frm.CheckBox1.Checked = True
         frm.Button2.PerformClick()
-        WaitFor(frm, "Finish")
+        DeviceTests.WaitFor(frm, "Finish")
     End Sub
 
     <Fact>
@@ -214,7 +191,7 @@ Public Class DeviceExtraTests
                  Next
                  frm.recordListBox.Items.Clear()
                  frm.Button9.PerformClick()
-                 WaitFor(frm, "Finish")
+                 DeviceTests.WaitFor(frm, "Finish")
                  Assert.Equal({"101,0,1,,4321,Malee"}, dev.Lines("user").ToArray())
                  Assert.Equal({"101,0,46503130314142"}, dev.Lines("finger").ToArray())
                  ' User Customize puts a new user on the clock too.
@@ -276,7 +253,7 @@ Public Class DeviceExtraTests
                  frm.txtid.Value = 104
                  frm.Button21.PerformClick()
                  Assert.Equal({"104,fp"}, dev.Lines("enroll").ToArray())
-                 Assert.EndsWith(PremiumTime.mdtext.m500 & " !!", Log(frm).Last())
+                 Assert.EndsWith(PremiumTime.mdtext.m500 & " !!", DeviceTests.Log(frm).Last())
               End Sub)
     End Sub
 #End Region
@@ -289,169 +266,137 @@ Public Class DeviceExtraTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list, {EventArgs.Empty})
     End Sub
 
-    ' Opens Bell Setting on the connected device, lets the action drive the dialog and closes it.
-    Private Shared Sub WithBells(frm As PremiumTime.frm_Main, drive As Action(Of PremiumTime.gardezo_BellTime))
-        UI.Answer(New Action(Of Form)(Sub(f)
-                                          f.BeginInvoke(New Action(Sub()
-                                                                       Try
-                                                                           drive(CType(f, PremiumTime.gardezo_BellTime))
-                                                                       Finally
-                                                                           f.DialogResult = DialogResult.Cancel
-                                                                       End Try
-                                                                   End Sub))
-                                      End Sub))
-        Assert.True(frm.ToolStripButton4.Enabled)
-        frm.ToolStripButton4.PerformClick()
+    ' Presses a tool of the connected device's window, lets the action drive the dialog it opens
+    ' and closes it.
+    Private Shared Sub WithDialog(Of T As Form)(tool As ToolStripButton, drive As Action(Of T))
+        UI.Answer(Steps(Of T)(Sub(f)
+                                  Try
+                                      drive(f)
+                                  Finally
+                                      f.DialogResult = DialogResult.Cancel
+                                  End Try
+                              End Sub))
+        Assert.True(tool.Enabled)
+        tool.PerformClick()
     End Sub
 
     <Fact>
     Public Sub BellTimesReadAndSetOnSbxpc()
-        UI.Run(Sub()
-                   Try
-                       Dim file = SdkDevice("10.9.1.63", 5005)
-                       MakeDevice(file, "serial=B263", "bell=1,1,07:30", "bell=2,1,16:45")
-                       Program.Start()
-                       Dim frm = DeviceTests.OpenManager()
-                       DeviceTests.AddDevices(frm, {3, "Bell263", "CiF263", "", "10.9.1.63", 5005})
-                       DeviceTests.Connect(frm, 3)
-                       Dim shown As String() = Nothing
-                       WithBells(frm, Sub(b)
-                                          shown = b.ListView1.Items.Cast(Of ListViewItem).Take(3).Select(Function(i) i.SubItems(2).Text).ToArray()
-                                          ClickRow(b.ListView1, 2)
-                                          b.MaskedTextBox1.Text = "09"
-                                          b.MaskedTextBox2.Text = "15"
-                                          b.Button1.PerformClick()
-                                      End Sub)
-                       Assert.Equal({"07:30", "16:45", "00:00"}, shown)
-                       Assert.Equal({"Set belltime complete."}, UI.Messages.ToArray())
-                       Assert.Equal({"1,1,07:30", "2,1,16:45", "3,0,09:15"}, DeviceLines(file, "bell").ToArray())
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Dim file = SdkDevice("10.9.1.63", 5005)
+                        MakeDevice(file, "serial=B263", "bell=1,1,07:30", "bell=2,1,16:45")
+                        Program.Start()
+                        Dim frm = DeviceTests.OpenManager()
+                        DeviceTests.AddDevices(frm, {3, "Bell263", "CiF263", "", "10.9.1.63", 5005})
+                        DeviceTests.Connect(frm, 3)
+                        Dim shown As String() = Nothing
+                        WithDialog(Of PremiumTime.gardezo_BellTime)(frm.ToolStripButton4, Sub(b)
+                                           shown = b.ListView1.Items.Cast(Of ListViewItem).Take(3).Select(Function(i) i.SubItems(2).Text).ToArray()
+                                           ClickRow(b.ListView1, 2)
+                                           b.MaskedTextBox1.Text = "09"
+                                           b.MaskedTextBox2.Text = "15"
+                                           b.Button1.PerformClick()
+                                       End Sub)
+                        Assert.Equal({"07:30", "16:45", "00:00"}, shown)
+                        Assert.Equal({"Set belltime complete."}, UI.Messages.ToArray())
+                        Assert.Equal({"1,1,07:30", "2,1,16:45", "3,0,09:15"}, DeviceLines(file, "bell").ToArray())
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub BellTimesReadAndSetOnRiss()
-        UI.Run(Sub()
-                   Try
-                       Dim file = SdkDevice("10.9.1.18", 5005)
-                       MakeDevice(file, "serial=B818", "bell=1,1,08:00", "bell=2,0,12:30")
-                       Program.Start()
-                       Dim frm = DeviceTests.OpenManager()
-                       DeviceTests.AddDevices(frm, {4, "Bell818", "CMi818", "", "10.9.1.18", 5005})
-                       DeviceTests.Connect(frm, 4)
-                       Dim shown As String() = Nothing
-                       WithBells(frm, Sub(b)
-                                          shown = b.ListView1.Items.Cast(Of ListViewItem).Take(3).Select(Function(i) i.SubItems(2).Text & If(i.Checked, "+", "")).ToArray()
-                                          ClickRow(b.ListView1, 2)
-                                          b.MaskedTextBox1.Text = "09"
-                                          b.MaskedTextBox2.Text = "15"
-                                          b.Button1.PerformClick()
-                                      End Sub)
-                       Assert.Equal({"08:00+", "12:30", "00:00"}, shown)
-                       Assert.Contains("Completed !!", UI.Messages)
-                       Assert.Equal({"1,1,08:00", "2,0,12:30", "3,0,09:15"}, DeviceLines(file, "bell").ToArray())
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Dim file = SdkDevice("10.9.1.18", 5005)
+                        MakeDevice(file, "serial=B818", "bell=1,1,08:00", "bell=2,0,12:30")
+                        Program.Start()
+                        Dim frm = DeviceTests.OpenManager()
+                        DeviceTests.AddDevices(frm, {4, "Bell818", "CMi818", "", "10.9.1.18", 5005})
+                        DeviceTests.Connect(frm, 4)
+                        Dim shown As String() = Nothing
+                        WithDialog(Of PremiumTime.gardezo_BellTime)(frm.ToolStripButton4, Sub(b)
+                                           shown = b.ListView1.Items.Cast(Of ListViewItem).Take(3).Select(Function(i) i.SubItems(2).Text & If(i.Checked, "+", "")).ToArray()
+                                           ClickRow(b.ListView1, 2)
+                                           b.MaskedTextBox1.Text = "09"
+                                           b.MaskedTextBox2.Text = "15"
+                                           b.Button1.PerformClick()
+                                       End Sub)
+                        Assert.Equal({"08:00+", "12:30", "00:00"}, shown)
+                        Assert.Contains("Completed !!", UI.Messages)
+                        Assert.Equal({"1,1,08:00", "2,0,12:30", "3,0,09:15"}, DeviceLines(file, "bell").ToArray())
+                    End Sub)
     End Sub
 #End Region
 
 #Region "Time zone"
-    ' Opens Time Zone on the connected device, lets the action drive gardezo_AccDoor, closes it.
-    Private Shared Sub WithTimeZone(frm As PremiumTime.frm_Main, drive As Action(Of PremiumTime.gardezo_AccDoor))
-        UI.Answer(New Action(Of Form)(Sub(f)
-                                          f.BeginInvoke(New Action(Sub()
-                                                                       Try
-                                                                           drive(CType(f, PremiumTime.gardezo_AccDoor))
-                                                                       Finally
-                                                                           f.DialogResult = DialogResult.Cancel
-                                                                       End Try
-                                                                   End Sub))
-                                      End Sub))
-        Assert.True(frm.ToolStripButton3.Enabled)
-        frm.ToolStripButton3.PerformClick()
-    End Sub
-
     Private Shared Function Sections(acc As PremiumTime.gardezo_AccDoor) As String()
         Return acc.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(1).Value.ToString() & "-" & r.Cells(2).Value.ToString()).ToArray()
     End Function
 
     <Fact>
     Public Sub TimeZoneWrittenAndReadBack()
-        UI.Run(Sub()
-                   Try
-                       MakeDevice(SdkDevice("10.9.1.21", 5005), "serial=T210")
-                       Program.Start()
-                       Dim frm = DeviceTests.OpenManager()
-                       DeviceTests.AddDevices(frm, {5, "Door", "Ci210-C", "", "10.9.1.21", 5005})
-                       DeviceTests.Connect(frm, 5)
-                       WithTimeZone(frm, Sub(acc)
-                                             acc.NumericUpDown1.Value = 2
-                                             acc.Button1.PerformClick()
-                                             Assert.Equal(8, Sections(acc).Length)
-                                             acc.DataGridView1.Rows(0).Cells(1).Value = "08:00"
-                                             acc.DataGridView1.Rows(0).Cells(2).Value = "17:30"
-                                             acc.Button2.PerformClick()
-                                         End Sub)
-                       Assert.Equal({PremiumTime.mdtext.txtSuccess}, UI.Messages.ToArray())
-                       ' A new dialog reads zone 2 back from the device; zone 1 is untouched.
-                       Dim zone2 As String() = Nothing, zone1 As String() = Nothing
-                       WithTimeZone(frm, Sub(acc)
-                                             acc.NumericUpDown1.Value = 2
-                                             acc.Button1.PerformClick()
-                                             zone2 = Sections(acc)
-                                             acc.NumericUpDown1.Value = 1
-                                             acc.Button1.PerformClick()
-                                             zone1 = Sections(acc)
-                                         End Sub)
-                       Assert.Equal("08:00-17:30", zone2(0))
-                       Assert.Equal("00:00-00:00", zone2(1))
-                       Assert.Equal("00:00-00:00", zone1(0))
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        MakeDevice(SdkDevice("10.9.1.21", 5005), "serial=T210")
+                        Program.Start()
+                        Dim frm = DeviceTests.OpenManager()
+                        DeviceTests.AddDevices(frm, {5, "Door", "Ci210-C", "", "10.9.1.21", 5005})
+                        DeviceTests.Connect(frm, 5)
+                        WithDialog(Of PremiumTime.gardezo_AccDoor)(frm.ToolStripButton3, Sub(acc)
+                                              acc.NumericUpDown1.Value = 2
+                                              acc.Button1.PerformClick()
+                                              Assert.Equal(8, Sections(acc).Length)
+                                              acc.DataGridView1.Rows(0).Cells(1).Value = "08:00"
+                                              acc.DataGridView1.Rows(0).Cells(2).Value = "17:30"
+                                              acc.Button2.PerformClick()
+                                          End Sub)
+                        Assert.Equal({PremiumTime.mdtext.txtSuccess}, UI.Messages.ToArray())
+                        ' A new dialog reads zone 2 back from the device; zone 1 is untouched.
+                        Dim zone2 As String() = Nothing, zone1 As String() = Nothing
+                        WithDialog(Of PremiumTime.gardezo_AccDoor)(frm.ToolStripButton3, Sub(acc)
+                                              acc.NumericUpDown1.Value = 2
+                                              acc.Button1.PerformClick()
+                                              zone2 = Sections(acc)
+                                              acc.NumericUpDown1.Value = 1
+                                              acc.Button1.PerformClick()
+                                              zone1 = Sections(acc)
+                                          End Sub)
+                        Assert.Equal("08:00-17:30", zone2(0))
+                        Assert.Equal("00:00-00:00", zone2(1))
+                        Assert.Equal("00:00-00:00", zone1(0))
+                    End Sub)
     End Sub
 #End Region
 
 #Region "Photo logs"
     <Fact>
     Public Sub PhotoLogsDownloadedAndViewed()
-        UI.Run(Sub()
-                   Try
-                       ' A 2x1 PNG for each punch.
-                       Dim png As String
-                       Using bmp As New Drawing.Bitmap(2, 1), ms As New MemoryStream()
-                           bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
-                           png = Convert.ToBase64String(ms.ToArray())
-                       End Using
-                       MakeDevice(SdkDevice("10.9.1.20", 5005), "serial=P820", "logimage=20261214-080100-11," & png, "logimage=20261214-120500-12," & png)
-                       Program.Start()
-                       Dim frm = DeviceTests.OpenManager()
-                       DeviceTests.AddDevices(frm, {2, "Photo", "CMi820-C", "", "10.9.1.20", 5005})
-                       DeviceTests.Connect(frm, 2)
-                       frm.Button19.PerformClick()
-                       Assert.Equal({"20261214-080100-11", "20261214-120500-12"}, frm.CheckedListBox1.Items.Cast(Of Object).Select(Function(i) i.ToString().TrimEnd(ChrW(0), " "c)).ToArray())
-                       frm.Button4.PerformClick()
-                       WaitFor(frm, "Finish")
-                       Assert.Equal({"11 2026121408010011", "12 2026121412050012"}, Column("SELECT Badgenumber, DATEIMG FROM IMGONLINE ORDER BY Badgenumber").ToArray())
-                       Dim stored = CType(PremiumTime.FunctionMain.GetData("SELECT IMAG1 FROM IMGONLINE WHERE Badgenumber='11'").Rows(0)(0), Byte())
-                       Assert.Equal(png, Convert.ToBase64String(stored))
-                       ' View Image shows the downloaded pictures.
-                       frm.ToolStripButton1.PerformClick()
-                       Application.DoEvents()
-                       Dim viewer = Program.OpenForm(Of PremiumTime.gardezo_LogImage)()
-                       Assert.NotNull(viewer)
-                       Assert.Equal(2, viewer.ListBox1.Items.Count)
-                       Assert.Equal(New Drawing.Size(2, 1), viewer.PictureBox1.Image.Size)
-                       viewer.Close()
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        ' A 2x1 PNG for each punch.
+                        Dim png As String
+                        Using bmp As New Drawing.Bitmap(2, 1), ms As New MemoryStream()
+                            bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
+                            png = Convert.ToBase64String(ms.ToArray())
+                        End Using
+                        MakeDevice(SdkDevice("10.9.1.20", 5005), "serial=P820", "logimage=20261214-080100-11," & png, "logimage=20261214-120500-12," & png)
+                        Program.Start()
+                        Dim frm = DeviceTests.OpenManager()
+                        DeviceTests.AddDevices(frm, {2, "Photo", "CMi820-C", "", "10.9.1.20", 5005})
+                        DeviceTests.Connect(frm, 2)
+                        frm.Button19.PerformClick()
+                        Assert.Equal({"20261214-080100-11", "20261214-120500-12"}, frm.CheckedListBox1.Items.Cast(Of Object).Select(Function(i) i.ToString().TrimEnd(ChrW(0), " "c)).ToArray())
+                        frm.Button4.PerformClick()
+                        DeviceTests.WaitFor(frm, "Finish")
+                        Assert.Equal({"11 2026121408010011", "12 2026121412050012"}, Column("SELECT Badgenumber, DATEIMG FROM IMGONLINE ORDER BY Badgenumber").ToArray())
+                        Dim stored = CType(PremiumTime.FunctionMain.GetData("SELECT IMAG1 FROM IMGONLINE WHERE Badgenumber='11'").Rows(0)(0), Byte())
+                        Assert.Equal(png, Convert.ToBase64String(stored))
+                        ' View Image shows the downloaded pictures.
+                        frm.ToolStripButton1.PerformClick()
+                        Application.DoEvents()
+                        Dim viewer = Program.OpenForm(Of PremiumTime.gardezo_LogImage)()
+                        Assert.NotNull(viewer)
+                        Assert.Equal(2, viewer.ListBox1.Items.Count)
+                        Assert.Equal(New Drawing.Size(2, 1), viewer.PictureBox1.Image.Size)
+                        viewer.Close()
+                    End Sub)
     End Sub
 #End Region
 
@@ -463,66 +408,62 @@ Public Class DeviceExtraTests
 
     <Fact>
     Public Sub ScheduleSavedForTwoDevicesStartedAndStopped()
-        UI.Run(Sub()
-                   Try
-                       Program.Start()
-                       Dim frm = DeviceTests.OpenManager()
-                       DeviceTests.AddDevices(frm, {1, "Front", "CMi820", "", "10.9.1.31", 5005}, {2, "Back", "C28T", "", "10.9.1.32", 5005})
-                       Dim afterBadTime As String() = Nothing, started As DataTable = Nothing, startState As String = Nothing, stopState As String = Nothing, shownPath As String = Nothing
-                       UI.Answer(New Action(Of Form)(Sub(f)
-                                                         f.BeginInvoke(New Action(Sub()
-                                                                                      Dim a = CType(f, PremiumTime.gardezo_AutoDowload)
-                                                                                      Try
-                                                                                          ' Save with no device clicked is refused.
-                                                                                          a.Button3.PerformClick()
-                                                                                          ClickRow(a.ListView1, 0)
-                                                                                          For Each day In {a.SundayCheck, a.MondayCheck, a.TuesdayCheck, a.WednesdayCheck, a.ThursdayCheck, a.FridayCheck, a.SaturdayCheck}
-                                                                                              day.Checked = True
-                                                                                          Next
-                                                                                          a.CheckTime1.Checked = True
-                                                                                          a.MaskedTextBox1.Text = "08" : a.MaskedTextBox2.Text = "30"
-                                                                                          a.CheckTime2.Checked = True
-                                                                                          a.MaskedTextBox6.Text = "17" : a.MaskedTextBox5.Text = "45"
-                                                                                          a.Button3.PerformClick()
-                                                                                          ' Device 2: hour 25 is refused without a word.
-                                                                                          ClickRow(a.ListView1, 1)
-                                                                                          a.CheckTime1.Checked = True
-                                                                                          a.MaskedTextBox1.Text = "25" : a.MaskedTextBox2.Text = "00"
-                                                                                          a.Button3.PerformClick()
-                                                                                          afterBadTime = Slots()
-                                                                                          a.MaskedTextBox1.Text = "12"
-                                                                                          a.Button3.PerformClick()
-                                                                                          ' Start and stop device 1.
-                                                                                          ClickRow(a.ListView1, 0)
-                                                                                          a.Button1.PerformClick()
-                                                                                          startState = a.DvSelectState.Text
-                                                                                          started = PremiumTime.MDIParentmain.dtTimeLoad
-                                                                                          a.Button2.PerformClick()
-                                                                                          stopState = a.DvSelectState.Text
-                                                                                          ' The export switch stores the shown folder.
-                                                                                          a.SaveChkB.Checked = False
-                                                                                          a.SaveChkB.Checked = True
-                                                                                          shownPath = a.txtPath.Text
-                                                                                      Finally
-                                                                                          f.DialogResult = DialogResult.Cancel
-                                                                                      End Try
-                                                                                  End Sub))
-                                                     End Sub))
-                       frm.ToolStripButton10.PerformClick()
-                       Assert.Equal({"Please select device !!"}, UI.Messages.ToArray())
-                       Assert.Equal({"1/1 08:30 True", "1/2 17:45 True"}, afterBadTime)
-                       Assert.Equal({"1/1 08:30 True", "1/2 17:45 True", "2/1 12:00 True"}, Slots())
-                       Assert.Equal("Start", startState)
-                       Assert.Equal({"1 08:30", "1 17:45"}, started.Rows.Cast(Of DataRow).Select(Function(r) r("MachineNumber").ToString() & " " & CDate(r("TimeCheck")).ToString("HH:mm")).ToArray())
-                       Assert.Equal("Stop", stopState)
-                       Assert.Equal({"1 False True True", "2 False False False"}, Column("SELECT MachineNumber, StartStatus, Sunday, Saturday FROM AutoLoadStart ORDER BY MachineNumber").ToArray())
-                       Assert.Null(PremiumTime.MDIParentmain.dtTimeLoad)
-                       Assert.True(PremiumTime.My.Settings.EnableExport)
-                       Assert.Equal(shownPath, PremiumTime.My.Settings.ExportPath)
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Program.Start()
+                        Dim frm = DeviceTests.OpenManager()
+                        DeviceTests.AddDevices(frm, {1, "Front", "CMi820", "", "10.9.1.31", 5005}, {2, "Back", "C28T", "", "10.9.1.32", 5005})
+                        Dim afterBadTime As String() = Nothing, started As DataTable = Nothing, startState As String = Nothing, stopState As String = Nothing, shownPath As String = Nothing
+                        UI.Answer(New Action(Of Form)(Sub(f)
+                                                          f.BeginInvoke(New Action(Sub()
+                                                                                       Dim a = CType(f, PremiumTime.gardezo_AutoDowload)
+                                                                                       Try
+                                                                                           ' Save with no device clicked is refused.
+                                                                                           a.Button3.PerformClick()
+                                                                                           ClickRow(a.ListView1, 0)
+                                                                                           For Each day In {a.SundayCheck, a.MondayCheck, a.TuesdayCheck, a.WednesdayCheck, a.ThursdayCheck, a.FridayCheck, a.SaturdayCheck}
+                                                                                               day.Checked = True
+                                                                                           Next
+                                                                                           a.CheckTime1.Checked = True
+                                                                                           a.MaskedTextBox1.Text = "08" : a.MaskedTextBox2.Text = "30"
+                                                                                           a.CheckTime2.Checked = True
+                                                                                           a.MaskedTextBox6.Text = "17" : a.MaskedTextBox5.Text = "45"
+                                                                                           a.Button3.PerformClick()
+                                                                                           ' Device 2: hour 25 is refused without a word.
+                                                                                           ClickRow(a.ListView1, 1)
+                                                                                           a.CheckTime1.Checked = True
+                                                                                           a.MaskedTextBox1.Text = "25" : a.MaskedTextBox2.Text = "00"
+                                                                                           a.Button3.PerformClick()
+                                                                                           afterBadTime = Slots()
+                                                                                           a.MaskedTextBox1.Text = "12"
+                                                                                           a.Button3.PerformClick()
+                                                                                           ' Start and stop device 1.
+                                                                                           ClickRow(a.ListView1, 0)
+                                                                                           a.Button1.PerformClick()
+                                                                                           startState = a.DvSelectState.Text
+                                                                                           started = PremiumTime.MDIParentmain.dtTimeLoad
+                                                                                           a.Button2.PerformClick()
+                                                                                           stopState = a.DvSelectState.Text
+                                                                                           ' The export switch stores the shown folder.
+                                                                                           a.SaveChkB.Checked = False
+                                                                                           a.SaveChkB.Checked = True
+                                                                                           shownPath = a.txtPath.Text
+                                                                                       Finally
+                                                                                           f.DialogResult = DialogResult.Cancel
+                                                                                       End Try
+                                                                                   End Sub))
+                                                      End Sub))
+                        frm.ToolStripButton10.PerformClick()
+                        Assert.Equal({"Please select device !!"}, UI.Messages.ToArray())
+                        Assert.Equal({"1/1 08:30 True", "1/2 17:45 True"}, afterBadTime)
+                        Assert.Equal({"1/1 08:30 True", "1/2 17:45 True", "2/1 12:00 True"}, Slots())
+                        Assert.Equal("Start", startState)
+                        Assert.Equal({"1 08:30", "1 17:45"}, started.Rows.Cast(Of DataRow).Select(Function(r) r("MachineNumber").ToString() & " " & CDate(r("TimeCheck")).ToString("HH:mm")).ToArray())
+                        Assert.Equal("Stop", stopState)
+                        Assert.Equal({"1 False True True", "2 False False False"}, Column("SELECT MachineNumber, StartStatus, Sunday, Saturday FROM AutoLoadStart ORDER BY MachineNumber").ToArray())
+                        Assert.Null(PremiumTime.MDIParentmain.dtTimeLoad)
+                        Assert.True(PremiumTime.My.Settings.EnableExport)
+                        Assert.Equal(shownPath, PremiumTime.My.Settings.ExportPath)
+                    End Sub)
     End Sub
 #End Region
 

@@ -51,40 +51,32 @@ Public Class LoginTests
 
     <Fact>
     Public Sub AdministratorLogsInAfterAWrongPasswordIsRefused()
-        UI.Run(Sub()
-                   Try
-                       Program.Start()
-                       AddAdministrator()
-                       Dim frm = Restart(LogIn("101", "wrong"), DialogResult.OK, LogIn("101", "101"))
-                       Assert.Equal({"Invalid user name or password."}, UI.Messages)
-                       Assert.EndsWith("Logged in by : Anna Admin", frm.Text)
-                       Assert.True(frm.ToolStripButton6.Visible)
-                       Assert.True(frm.TreeView1.Enabled)
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Program.Start()
+                        AddAdministrator()
+                        Dim frm = Restart(LogIn("101", "wrong"), DialogResult.OK, LogIn("101", "101"))
+                        Assert.Equal({"Invalid user name or password."}, UI.Messages)
+                        Assert.EndsWith("Logged in by : Anna Admin", frm.Text)
+                        Assert.True(frm.ToolStripButton6.Visible)
+                        Assert.True(frm.TreeView1.Enabled)
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub GuestGetsTheReducedInterface()
-        UI.Run(Sub()
-                   Try
-                       Program.Start()
-                       AddAdministrator()
-                       Dim frm = Restart(New Action(Of Form)(Sub(f) CType(f, PremiumTime.frm_login).btguest.PerformClick()))
-                       Assert.EndsWith("Logged in by : Guest", frm.Text)
-                       Assert.False(frm.ToolStripButton1.Visible)
-                       Assert.False(frm.btemployee.Visible)
-                       Assert.False(frm.ToolStripDropDownButton2.Visible)
-                       Assert.False(frm.ToolStripButton5.Visible)
-                       Assert.False(frm.ToolStripButton6.Visible)
-                       Assert.False(frm.TreeView1.Enabled)
-                       Assert.True(frm.ToolStripButton3.Visible)
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Program.Start()
+                        AddAdministrator()
+                        Dim frm = Restart(New Action(Of Form)(Sub(f) CType(f, PremiumTime.frm_login).btguest.PerformClick()))
+                        Assert.EndsWith("Logged in by : Guest", frm.Text)
+                        Assert.False(frm.ToolStripButton1.Visible)
+                        Assert.False(frm.btemployee.Visible)
+                        Assert.False(frm.ToolStripDropDownButton2.Visible)
+                        Assert.False(frm.ToolStripButton5.Visible)
+                        Assert.False(frm.ToolStripButton6.Visible)
+                        Assert.False(frm.TreeView1.Enabled)
+                        Assert.True(frm.ToolStripButton3.Visible)
+                    End Sub)
     End Sub
 
     ' The language menu stores the bare file name, which the texts are read from in the program's

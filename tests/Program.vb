@@ -38,11 +38,30 @@ Public Module Program
         Return frm
     End Function
 
+    ' Runs body on the UI thread and stops the program afterwards, whatever happened.
+    Public Sub Run(body As Action)
+        UI.Run(Sub()
+                   Try
+                       body()
+                   Finally
+                       [Stop]()
+                   End Try
+               End Sub)
+    End Sub
+
     ' Double-clicks the node of the main window's tree that has the given key (C1, A2, B1 …).
     Public Sub OpenNode(key As String)
         Dim tree = Main.TreeView1
         tree.SelectedNode = tree.Nodes.Find(key, True)(0)
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tree, {EventArgs.Empty})
+    End Sub
+
+    ' A mouse click on a grid row, as the forms read it in CellMouseClick.
+    Public Sub ClickCell(grid As DataGridView, row As Integer)
+        grid.ClearSelection()
+        grid.Rows(row).Selected = True
+        Dim args As New DataGridViewCellMouseEventArgs(0, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+        GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {args})
     End Sub
 
     ' The rows a query gives (Nothing for none), and the first value of the first row.

@@ -127,107 +127,95 @@ Public Class ReportTests
 
     <Fact>
     Public Sub CalculationTabsCountWorkLateEarlyOvertimeHolidayAndLeave()
-        UI.Run(Sub()
-                   Try
-                       StartSeeded()
-                       Program.Main.ToolStripButton4.PerformClick()
-                       Dim frm = Program.OpenForm(Of PremiumTime.frm_calculetor)()
-                       PickAllEmployees(frm.TreeView1, frm.btselectall)
-                       For t = 0 To 6
-                           frm.TabControl2.SelectedIndex = t
-                           frm.DateTimePicker1.Value = New Date(2026, 12, 1)
-                           frm.DateTimePicker2.Value = New Date(2026, 12, 4, 23, 59, 0)
-                           frm.btsearh.PerformClick()
-                           WaitFor(Function() frm.btsearh.Enabled)
-                       Next
-                       ' Raw punches and punches per day.
-                       Assert.Equal(8, frm.DataGridView2.Rows.Count)
-                       Assert.Equal({"07:55", "17:45"}, Cells(frm.DataGridView5, 0).Skip(5).ToArray())
-                       ' Shift-based: worked time less the 60 minutes of break, overtime after
-                       ' 17:30, late and early against 08:00-17:00, the holiday and the leave.
-                       Dim anna1 = Cells(frm.DataGridView8, 0), anna2 = Cells(frm.DataGridView8, 1)
-                       Assert.Equal({"08:50", "00:15", "07:55", "17:45"}, {anna1(5), anna1(9), anna1(11), anna1(12)})
-                       Assert.Equal({"07:40", "00:10", "00:10"}, {anna2(5), anna2(13), anna2(14)})
-                       Assert.Equal("Founders day", Cells(frm.DataGridView8, 2)(15))
-                       Assert.Equal("Absent", Cells(frm.DataGridView8, 3)(15))
-                       Assert.Equal("Sick leave (flu)", Cells(frm.DataGridView8, 7)(15))
-                       ' Summary of tab 2, the leave list, the counts and the month.
-                       Assert.Equal({"16:30", "00:10", "00:10", "", "00:15"}, Cells(frm.DataGridView9, 0).Skip(3).ToArray())
-                       Assert.Equal({"2", "Ben Carter", "Sick leave"}, Cells(frm.DataGridView4, 0).Take(3).ToArray())
-                       Assert.Equal({"4", "3", "2", "0", "1", "10", "1", "10", "1", "0", "15"}, Cells(frm.DataGridView10, 0).Skip(4).Take(11).ToArray())
-                       Assert.Equal({"4", "3", "2", "1", "0", "5"}, Cells(frm.DataGridView10, 1).Skip(4).Take(6).ToArray())
-                       Assert.Equal({"December 2026", "31", "22", "2", "0", "20"}, Cells(frm.DataGridView11, 0).Skip(3).Take(6).ToArray())
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        StartSeeded()
+                        Program.Main.ToolStripButton4.PerformClick()
+                        Dim frm = Program.OpenForm(Of PremiumTime.frm_calculetor)()
+                        PickAllEmployees(frm.TreeView1, frm.btselectall)
+                        For t = 0 To 6
+                            frm.TabControl2.SelectedIndex = t
+                            frm.DateTimePicker1.Value = New Date(2026, 12, 1)
+                            frm.DateTimePicker2.Value = New Date(2026, 12, 4, 23, 59, 0)
+                            frm.btsearh.PerformClick()
+                            WaitFor(Function() frm.btsearh.Enabled)
+                        Next
+                        ' Raw punches and punches per day.
+                        Assert.Equal(8, frm.DataGridView2.Rows.Count)
+                        Assert.Equal({"07:55", "17:45"}, Cells(frm.DataGridView5, 0).Skip(5).ToArray())
+                        ' Shift-based: worked time less the 60 minutes of break, overtime after
+                        ' 17:30, late and early against 08:00-17:00, the holiday and the leave.
+                        Dim anna1 = Cells(frm.DataGridView8, 0), anna2 = Cells(frm.DataGridView8, 1)
+                        Assert.Equal({"08:50", "00:15", "07:55", "17:45"}, {anna1(5), anna1(9), anna1(11), anna1(12)})
+                        Assert.Equal({"07:40", "00:10", "00:10"}, {anna2(5), anna2(13), anna2(14)})
+                        Assert.Equal("Founders day", Cells(frm.DataGridView8, 2)(15))
+                        Assert.Equal("Absent", Cells(frm.DataGridView8, 3)(15))
+                        Assert.Equal("Sick leave (flu)", Cells(frm.DataGridView8, 7)(15))
+                        ' Summary of tab 2, the leave list, the counts and the month.
+                        Assert.Equal({"16:30", "00:10", "00:10", "", "00:15"}, Cells(frm.DataGridView9, 0).Skip(3).ToArray())
+                        Assert.Equal({"2", "Ben Carter", "Sick leave"}, Cells(frm.DataGridView4, 0).Take(3).ToArray())
+                        Assert.Equal({"4", "3", "2", "0", "1", "10", "1", "10", "1", "0", "15"}, Cells(frm.DataGridView10, 0).Skip(4).Take(11).ToArray())
+                        Assert.Equal({"4", "3", "2", "1", "0", "5"}, Cells(frm.DataGridView10, 1).Skip(4).Take(6).ToArray())
+                        Assert.Equal({"December 2026", "31", "22", "2", "0", "20"}, Cells(frm.DataGridView11, 0).Skip(3).Take(6).ToArray())
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub CalculationStopEndsARunningSearch()
-        UI.Run(Sub()
-                   Try
-                       StartSeeded()
-                       Program.Main.ToolStripButton4.PerformClick()
-                       Dim frm = Program.OpenForm(Of PremiumTime.frm_calculetor)()
-                       PickAllEmployees(frm.TreeView1, frm.btselectall)
-                       frm.TabControl2.SelectedIndex = 2
-                       frm.DateTimePicker1.Value = New Date(1990, 1, 1)
-                       frm.DateTimePicker2.Value = New Date(2026, 12, 31)
-                       frm.btsearh.PerformClick()
-                       UI.Pump(300)
-                       Assert.False(frm.btsearh.Enabled)
-                       ' The progress panel with Stop shows, and belongs to the window's thread.
-                       Assert.True(frm.Panel3.Visible)
-                       Assert.False(frm.Panel3.InvokeRequired)
-                       frm.Button3.PerformClick()
-                       WaitFor(Function() frm.btsearh.Enabled, 5000)
-                       ' The grid is bound only when the whole range is done.
-                       Assert.Equal(0, frm.DataGridView8.Rows.Count)
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        StartSeeded()
+                        Program.Main.ToolStripButton4.PerformClick()
+                        Dim frm = Program.OpenForm(Of PremiumTime.frm_calculetor)()
+                        PickAllEmployees(frm.TreeView1, frm.btselectall)
+                        frm.TabControl2.SelectedIndex = 2
+                        frm.DateTimePicker1.Value = New Date(1990, 1, 1)
+                        frm.DateTimePicker2.Value = New Date(2026, 12, 31)
+                        frm.btsearh.PerformClick()
+                        UI.Pump(300)
+                        Assert.False(frm.btsearh.Enabled)
+                        ' The progress panel with Stop shows, and belongs to the window's thread.
+                        Assert.True(frm.Panel3.Visible)
+                        Assert.False(frm.Panel3.InvokeRequired)
+                        frm.Button3.PerformClick()
+                        WaitFor(Function() frm.btsearh.Enabled, 5000)
+                        ' The grid is bound only when the whole range is done.
+                        Assert.Equal(0, frm.DataGridView8.Rows.Count)
+                    End Sub)
     End Sub
 
     ' Searching again on a tab gives the same grid again, on every tab of the calculation and of
     ' the attendance records.
     <Fact>
     Public Sub SearchingAgainGivesTheGridAgain()
-        UI.Run(Sub()
-                   Try
-                       StartSeeded()
-                       Program.Main.ToolStripButton4.PerformClick()
-                       Dim calc = Program.OpenForm(Of PremiumTime.frm_calculetor)()
-                       PickAllEmployees(calc.TreeView1, calc.btselectall)
-                       calc.DateTimePicker1.Value = New Date(2026, 12, 1)
-                       calc.DateTimePicker2.Value = New Date(2026, 12, 4, 23, 59, 0)
-                       Dim calcGrids = {calc.DataGridView2, calc.DataGridView5, calc.DataGridView8, calc.DataGridView9, calc.DataGridView4, calc.DataGridView10, calc.DataGridView11}
-                       For t = 0 To 6
-                           calc.TabControl2.SelectedIndex = t
-                           Dim counts As New List(Of Integer)
-                           For i = 1 To 3
-                               calc.btsearh.PerformClick()
-                               WaitFor(Function() calc.btsearh.Enabled)
-                               counts.Add(calcGrids(t).Rows.Count)
-                           Next
-                           Assert.True(counts(0) > 0, "tab " & t)
-                           Assert.Equal({counts(0), counts(0), counts(0)}, counts.ToArray())
-                       Next
-                       Dim rec = OpenRecords(New Date(2026, 12, 1), New Date(2026, 12, 2))
-                       Dim recGrids = {rec.DataGridView1, rec.DataGridView2, rec.DataGridView5}
-                       For t = 0 To 2
-                           rec.TabControl1.SelectedIndex = t
-                           For i = 1 To 3
-                               rec.btsearh.PerformClick()
-                               WaitFor(Function() rec.btsearh.Enabled AndAlso recGrids(t).Rows.Count > 0)
-                           Next
-                       Next
-                       Assert.Equal({8, 8}, {rec.DataGridView1.Rows.Count, rec.DataGridView2.Rows.Count})
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        StartSeeded()
+                        Program.Main.ToolStripButton4.PerformClick()
+                        Dim calc = Program.OpenForm(Of PremiumTime.frm_calculetor)()
+                        PickAllEmployees(calc.TreeView1, calc.btselectall)
+                        calc.DateTimePicker1.Value = New Date(2026, 12, 1)
+                        calc.DateTimePicker2.Value = New Date(2026, 12, 4, 23, 59, 0)
+                        Dim calcGrids = {calc.DataGridView2, calc.DataGridView5, calc.DataGridView8, calc.DataGridView9, calc.DataGridView4, calc.DataGridView10, calc.DataGridView11}
+                        For t = 0 To 6
+                            calc.TabControl2.SelectedIndex = t
+                            Dim counts As New List(Of Integer)
+                            For i = 1 To 3
+                                calc.btsearh.PerformClick()
+                                WaitFor(Function() calc.btsearh.Enabled)
+                                counts.Add(calcGrids(t).Rows.Count)
+                            Next
+                            Assert.True(counts(0) > 0, "tab " & t)
+                            Assert.Equal({counts(0), counts(0), counts(0)}, counts.ToArray())
+                        Next
+                        Dim rec = OpenRecords(New Date(2026, 12, 1), New Date(2026, 12, 2))
+                        Dim recGrids = {rec.DataGridView1, rec.DataGridView2, rec.DataGridView5}
+                        For t = 0 To 2
+                            rec.TabControl1.SelectedIndex = t
+                            For i = 1 To 3
+                                rec.btsearh.PerformClick()
+                                WaitFor(Function() rec.btsearh.Enabled AndAlso recGrids(t).Rows.Count > 0)
+                            Next
+                        Next
+                        Assert.Equal({8, 8}, {rec.DataGridView1.Rows.Count, rec.DataGridView2.Rows.Count})
+                    End Sub)
     End Sub
 
     <Fact>

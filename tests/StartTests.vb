@@ -4,17 +4,13 @@ Imports Xunit
 Public Class StartTests
     <Fact>
     Public Sub StartOpensMainWindowOnTheNewDatabase()
-        UI.Run(Sub()
-                   Try
-                       Dim frm = Program.Start()
-                       Assert.True(IO.File.Exists(IO.Path.Combine(Environment.CurrentDirectory, "db", "Pm2014.mdb")))
-                       Assert.True(PremiumTime.MDIParentmain.DBConnStatus)
-                       Assert.True(frm.Timer1.Enabled)
-                       Assert.EndsWith("Supervisor", frm.Text)
-                       Assert.Equal("Time Clocks", frm.ToolStripButton1.Text)
-                   Finally
-                       Program.Stop()
-                   End Try
-               End Sub)
+        Program.Run(Sub()
+                        Dim frm = Program.Start()
+                        Assert.True(IO.File.Exists(IO.Path.Combine(Environment.CurrentDirectory, "db", "Pm2014.mdb")))
+                        Assert.True(PremiumTime.MDIParentmain.DBConnStatus)
+                        Assert.True(frm.Timer1.Enabled)
+                        Assert.EndsWith("Supervisor", frm.Text)
+                        Assert.Equal("Time Clocks", frm.ToolStripButton1.Text)
+                    End Sub)
     End Sub
 End Class

@@ -65,6 +65,12 @@ Public Module UI
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
+    ' An answer for a modal form: the steps run after the answer returns, inside the form's own
+    ' modal loop, so the message boxes they open are answered in turn.
+    Public Function Steps(Of T As Form)(body As Action(Of T)) As Action(Of Form)
+        Return Sub(f) f.BeginInvoke(New Action(Sub() body(CType(f, T))))
+    End Function
+
     ' Lets the UI thread process its messages for the given time, e.g. while a worker thread runs.
     Public Sub Pump(milliseconds As Integer)
         Dim until = DateTime.Now.AddMilliseconds(milliseconds)
