@@ -397,7 +397,7 @@ Public Class AutoDownload
         If Not _dt Is Nothing Then
             ' Matches on badge and exact time to the second. DataTable date literals are read
             ' month first, so day 5 of month 3 is written as 03/05.
-            If _dt.Select("Badgenumber='" & EnrollNumber & "' AND CHECKTIME =#" & Time.ToString("MM/dd/yyyy HH:mm:ss") & "#").Length = 0 Then
+            If _dt.Select("Badgenumber='" & EnrollNumber & "' AND CHECKTIME =#" & Time.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#").Length = 0 Then
                 If clsConn.InsertLog(Machinenumber, EnrollNumber, Time, VerifyMode) = True Then
                     Return True
                 End If

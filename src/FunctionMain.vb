@@ -86,7 +86,7 @@ Module FunctionMain
             SQL = " SELECT  CHECKINOUT.CHECKTIME"
             SQL &= " FROM CHECKINOUT INNER JOIN USERINFO ON CHECKINOUT.Badgenumber = USERINFO.Badgenumber"
             SQL &= " WHERE (USERINFO.Badgenumber=? )"
-            SQL &= " And (CHECKINOUT.CHECKTIME  between #" & sDate.ToString("MM/dd/yyyy") & " " & st & "# And #" & sDate.ToString("MM/dd/yyyy") & " " & sp & "#) ORDER BY CHECKTIME ASC"
+            SQL &= " And (CHECKINOUT.CHECKTIME  between #" & sDate.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & " " & st & "# And #" & sDate.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & " " & sp & "#) ORDER BY CHECKTIME ASC"
             Dim da As New OleDbDataAdapter(SQL, DBConn)
             da.SelectCommand.Parameters.AddWithValue("@Badgenumber", If(sBnum, ""))
             Dim dt As New DataSet
