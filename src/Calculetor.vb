@@ -133,31 +133,31 @@ Module Calculetor
             Dim sTime, sTime2 As String
             sTime = drTime.Rows(0)(colStart)
             sTime2 = drTime.Rows(0)(colEnd)
-            ' ShortTime gives 24-hour hh:mm, which the HH:mm ParseExact below expects.
-            sTime = DayCheckInOut.ToString("MM/dd/yyyy") & " " & FormatDateTime(sTime, DateFormat.ShortTime)
-            sTime2 = DayCheckInOut.ToString("MM/dd/yyyy") & " " & FormatDateTime(sTime2, DateFormat.ShortTime)
-            ' In OUT mode a shift starting before 20:00 gets its search window stretched 24 hours
-            ' past the end time.
+            ' The text is written as en-US MM/dd/yyyy HH:mm, which the ParseExact below expects.
+            sTime = DayCheckInOut.ToString("MM/dd/yyyy", enUS) & " " & CDate(sTime).ToString("HH:mm", enUS)
+            sTime2 = DayCheckInOut.ToString("MM/dd/yyyy", enUS) & " " & CDate(sTime2).ToString("HH:mm", enUS)
+            ' In OUT mode a shift starting at 20:00 or later gets its search window stretched 24
+            ' hours past the end time.
             If sMode = "OUT" Then
                 Dim dtTimeIn As DateTime
                 Dim dtTimeIn2 As DateTime
                 dtTimeIn = DateTime.ParseExact(sTime, "MM/dd/yyyy HH:mm", enUS)
                 dtTimeIn2 = dtTimeIn.AddHours(addHour)
-                If dtTimeIn2.Hour < 20 Then
+                If dtTimeIn2.Hour >= 20 Then
                     addHour = 24
                 End If
             End If
             ' The single quote in the badge is doubled and dates go as MM/dd/yyyy inside #
             ' literals; ORDER BY makes the first row the earliest scan and the last row the
             ' latest.
-            myTable = GetData("SELECT * FROM CHECKINOUT WHERE Badgenumber = '" & Replace(Badgenumber, "'", "''") & "' AND CHECKTIME BETWEEN  #" & DateTime.ParseExact(sTime, "MM/dd/yyyy HH:mm", enUS).ToString(sqlDateFormat) & "# AND #" & DateTime.ParseExact(sTime2, "MM/dd/yyyy HH:mm", enUS).AddHours(addHour).ToString(sqlDateFormat) & "# ORDER BY CHECKTIME")
+            myTable = GetData("SELECT * FROM CHECKINOUT WHERE Badgenumber = '" & Replace(Badgenumber, "'", "''") & "' AND CHECKTIME BETWEEN  #" & DateTime.ParseExact(sTime, "MM/dd/yyyy HH:mm", enUS).ToString(sqlDateFormat, enUS) & "# AND #" & DateTime.ParseExact(sTime2, "MM/dd/yyyy HH:mm", enUS).AddHours(addHour).ToString(sqlDateFormat, enUS) & "# ORDER BY CHECKTIME")
             If myTable Is Nothing Then Return ""
             If myTable.Rows.Count = 0 Then Return ""
             If sMode = "IN" Then
                 Dim _CheckTime As Date = myTable.Rows(0).Item("CHECKTIME")
                 GetTimeIN_OUT = _CheckTime.ToString("HH:mm")
             ElseIf sMode = "OUT" Then
-                Dim _CheckTime As Date = myTable(myTable.Rows.Count - 1).Item("CHECKTIME")
+                Dim _CheckTime As Date = myTable.Rows(myTable.Rows.Count - 1).Item("CHECKTIME")
                 GetTimeIN_OUT = _CheckTime.ToString("HH:mm")
             End If
         Catch ex As Exception
@@ -184,8 +184,8 @@ Module Calculetor
             TimeIn = FormatDateTime(drCheckIn(0)("CHECKTIME"), DateFormat.ShortTime)
         End If
 
-        ' TimeOut is the last scan at or after TimeCheckOut, filtered by time alone.
-        Dim drCheckOut() As DataRow = dtTime.Select("CHECKTIME >= #" & TimeCheckOut & "#", "CHECKTIME")
+        ' TimeOut is the last scan for the badge at or after TimeCheckOut.
+        Dim drCheckOut() As DataRow = dtTime.Select(" Badgenumber = '" & Replace(Badgenumber, "'", "''") & "' AND CHECKTIME >= #" & TimeCheckOut & "#", "CHECKTIME")
         If drCheckOut Is Nothing OrElse drCheckOut.Length = 0 Then
             TimeOut = ""
         Else
