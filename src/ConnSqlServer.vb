@@ -23,6 +23,7 @@ Public Class ConnSqlServer
     ''' </summary>
     Public Function CreateConn() As Boolean
         Try
+            If ObjConn IsNot Nothing Then ObjConn.Dispose()
             ObjConn = New SqlConnection
             Select Case Authen
                 Case AUTHEN_WINDOW
@@ -102,6 +103,13 @@ Public Class ConnSqlServer
         ' ObjConn must already be open. The result is Nothing when no row comes back, and
         ' DBNull when the first column is NULL.
         With New SqlCommand(strQuery, ObjConn)
+            If obj IsNot Nothing Then
+                For Each item In obj.Item
+                    If obj.WithArray Then .Parameters.Add(item.Key, SqlDbType.Image).Value = item.Value
+                    If obj.WithByte Then .Parameters.Add(item.Key, SqlDbType.Image).Value = item.Value
+                    If obj.WithDatetime Then .Parameters.Add(item.Key, SqlDbType.DateTime).Value = item.Value
+                Next
+            End If
             result = .ExecuteScalar()
         End With
         Return result
