@@ -44,8 +44,11 @@ Public Class Dia_frmGp
                     InsertMainMenu()
                 Catch ex As Exception
                     FunctionMain.ErrorLog(ex)
+                    mNewNodeNameGP = Nothing
+                    FunctionMain.MsgboxError()
+                    Exit Sub
                 End Try
-                ' Runs even if the insert failed.
+                ' Runs only when the insert succeeded.
                 Me.Close()
             Else
                 MessageBox.Show("ชื่อของกลุ่มซ้ำ กรุณากรอกข้อมูลใหม่")
@@ -74,7 +77,7 @@ Public Class Dia_frmGp
             Sqlcmd.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -95,6 +98,7 @@ Public Class Dia_frmGp
             End If
 
         Catch ex As Exception
+            Throw
         End Try
     End Function
 
