@@ -148,7 +148,7 @@ Partial Public Class Gardezo_exporttxt
             Dim objDoc As Object = Nothing
             Try
                 ' Word is driven late-bound through COM, so it must be installed; if it cannot be
-                ' created the outer Catch leaves without a message.
+                ' created the outer Catch logs and reports the error.
                 appWord = CreateObject("Word.Application")
                 objDoc = appWord.Documents.Add
 
@@ -173,25 +173,28 @@ Partial Public Class Gardezo_exporttxt
                     Try
                         objDoc.SaveAs(My.Settings.strex)
                     Catch ex As Exception
-
+                        ErrorLog(ex)
+                        MsgBox(ex.Message)
                     End Try
 
                 Else
                     Dim op As New SaveFileDialog
                     op.Filter = "Documents|*.doc"
-                    op.ShowDialog()
+                    If op.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
                     Dim dName As String = op.FileName
                     My.Settings.strex = dName
                     My.Settings.Save()
                     Try
                         objDoc.SaveAs(dName)
                     Catch ex As Exception
-
+                        ErrorLog(ex)
+                        MsgBox(ex.Message)
                     End Try
                 End If
 
             Catch ex As Exception
-
+                ErrorLog(ex)
+                MsgBox(ex.Message)
                 Exit Sub
             End Try
 
