@@ -189,6 +189,7 @@ Public Class Gardezo_EmployeetoDept
             ' throws and the outer Catch ends the click without deleting.
             If IDdept = 1 Then
                 MsgBox(m410, MsgBoxStyle.Exclamation)
+                MDIParentmain.DisConnectDB()
                 Return
             End If
             If MsgBox(m198 & HeaderMsg, MsgBoxStyle.OkCancel, "") = MsgBoxResult.Ok Then
@@ -199,10 +200,13 @@ Public Class Gardezo_EmployeetoDept
                     ' INNER JOIN in SearchEmployee would drop them from every list.
                     sSql = "Update  USERINFO SET"
                     sSql &= " DEFAULTDEPTID='1' "
-                    sSql &= " Where DEFAULTDEPTID=" & IDdept
+                    sSql &= " Where DEFAULTDEPTID=" & IDdept & " and DEFAULTDEPTID IN (SELECT DEPTID FROM DEPARTMENTS WHERE SUPDEPTID<>0)"
                     SetValue(sSql)
                 Catch ex As Exception
                     ErrorLog(ex)
+                    MsgboxError()
+                    MDIParentmain.DisConnectDB()
+                    Return
                 End Try
                 Try
                     Dim sSql As String = ""
@@ -311,9 +315,8 @@ Public Class Gardezo_EmployeetoDept
                     Catch ex As Exception
                     End Try
 
-                    ' CInt sits outside any Try. A null privilege stops the loop, and the outer
-                    ' Catch logs it, leaving the rows added so far.
-                    Select Case CInt(DS.Tables(0).Rows(id).Item("privilege"))
+                    ' A privilege that is not a number shows as Invalid.
+                    Select Case If(Microsoft.VisualBasic.Information.IsNumeric(DS.Tables(0).Rows(id).Item("privilege")), CInt(DS.Tables(0).Rows(id).Item("privilege")), -1)
                         Case 0
                             Try
                                 DataGridView2(5, DataGridView2.Rows.Count - 1).Value = "User"
