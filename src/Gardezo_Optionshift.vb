@@ -75,10 +75,10 @@ Public Class Gardezo_Optionshift
             Catch ex As Exception
             End Try
 
-            ComboBox1.DataSource = dsds.Tables(0)
             ' Column 0 is the id and column 1 the name, following the SELECT order.
             ComboBox1.ValueMember = dsds.Tables(0).Columns(0).ColumnName
             ComboBox1.DisplayMember = dsds.Tables(0).Columns(1).ColumnName
+            ComboBox1.DataSource = dsds.Tables(0)
 
         Else
             GoTo Line1
@@ -118,7 +118,7 @@ Line1:
             ' The stop day is saved as 23:59:59 on that day, so the whole last day falls inside
             ' the range.
             dtValues.Add("@TIMESTOP", New Date(sTimeStop.Year, sTimeStop.Month, sTimeStop.Day, 23, 59, 59))
-            For Each EMTemp As String In sValID.Replace("'", "").Split(",")
+            For Each EMTemp As String In sValID.Replace("'", "").Split(","c).Select(Function(sId) sId.Trim())
                 strSql = "INSERT INTO USER_OF_RUN (Badgenumber,NUM_OF_RUN_ID,STARTDATE,ENDDATE,ISNOTOF_RUN,ORDER_RUN)"
                 strSql += "VALUES('{0}','{1}',@TIMESTART,@TIMESTOP,'0','0');"
                 strSql = String.Format(strSql, EMTemp, ComboBox1.SelectedValue.ToString)
@@ -126,7 +126,8 @@ Line1:
                 SetValueWithDate(strSql, dtValues)
             Next
         Catch ex As Exception
-
+            MDIParentmain.DisConnectDB()
+            Throw
         End Try
         MDIParentmain.DisConnectDB()
     End Sub
@@ -158,7 +159,7 @@ Line1:
         ' If the existing shifts were never loaded, no clash is checked and every employee passes.
         If ShipTemp IsNot Nothing Then
             Dim dfd As Boolean = True
-            For Each EMTemp As String In sValID.Replace("'", "").Trim.Split(",")
+            For Each EMTemp As String In sValID.Replace("'", "").Split(","c).Select(Function(sId) sId.Trim())
                 dfd = True
                 For Each word As DataRow In ShipTemp.Select("Badgenumber = '" & EMTemp & "'")
                     ' Any shared day counts as a clash: the four tests cover the new range
