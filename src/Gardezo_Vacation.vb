@@ -207,11 +207,13 @@ Public Class Gardezo_Vacation
                             ' Matches records on the old code and rewrites them to the new one.
                             strQuery = "UPDATE USER_SPEDAY SET REPORTSYMBL='" & txtcode.Text.Replace("'", "''") & "' WHERE REPORTSYMBL = '" & ReportSymbol.Replace("'", "''") & "'"
                             SetValue(strQuery)
+                            MsgBox(txtSuccess, , HeaderMsg)
+                            EDitEnable("")
+                            txtClear()
+                            callValue()
+                        Else
+                            MsgboxError()
                         End If
-                        MsgBox(txtSuccess, , HeaderMsg)
-                        EDitEnable("")
-                        txtClear()
-                        callValue()
                     Catch ex As Exception
                         ErrorLog(ex)
                     End Try
@@ -267,14 +269,14 @@ Public Class Gardezo_Vacation
             ' name and 2 the hidden LEAVEID read back on row click.
             StrQuery = "Select REPORTSYMBOL,LEAVENAME,LEAVEID" & " from LEAVECLASS "
             DsQuery = GetDataDS(StrQuery, "", Nothing)
-            If DsQuery.Tables(0).Rows.Count <> 0 Then
+            ' GetDataDS gives Nothing when no leave type is left, and the list is then emptied.
+            If DsQuery IsNot Nothing Then
                 T1.DataSource = DsQuery.Tables(0)
                 T1.Columns(0).HeaderText = m153
                 T1.Columns(1).HeaderText = m154
                 T1.Columns(2).Visible = False
             Else
-                T1.Columns(0).HeaderText = m153
-                T1.Columns(1).HeaderText = m154
+                T1.DataSource = Nothing
             End If
         Catch ex As Exception
             ErrorLog(ex)
