@@ -206,6 +206,7 @@ Public Class Gardezo_addDept
     ''' </summary>
     Private Sub Timeview_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Timeview.CellClick
         Dim strDeptname As String
+        If Timeview.CurrentRow Is Nothing OrElse Timeview.CurrentRow.Cells(0).Value Is Nothing Then Exit Sub
         strDeptname = Timeview.CurrentRow.Cells(0).Value.ToString()
         txtdept.Text = strDeptname
     End Sub
