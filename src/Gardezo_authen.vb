@@ -94,6 +94,7 @@ Public Class Gardezo_authen
     End Sub
     Private Function SearchEmployee(ByVal sDept As String) As Boolean
         Try
+            ComboBox1.DataSource = Nothing
             ComboBox1.Items.Clear()
         Catch ex As Exception
             ErrorLog(ex)
@@ -188,6 +189,7 @@ Public Class Gardezo_authen
 
                     listAuthors.Items.Add(lstemp1)
                 Next
+                listAuthors.Columns.Clear()
                 listAuthors.Columns.Add("ชื่อ-สกุล", 100, HorizontalAlignment.Center)
                 listAuthors.Columns.Add("รหัสพนักงาน", 100, HorizontalAlignment.Center)
                 listAuthors.EndUpdate()
@@ -238,6 +240,7 @@ Public Class Gardezo_authen
                     Exit Sub
                 End If
             Catch ex As Exception
+                ErrorLog(ex)
             End Try
             Try
                 Call txtcl()
