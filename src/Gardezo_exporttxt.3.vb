@@ -150,6 +150,7 @@ Partial Public Class Gardezo_exporttxt
                 stream.Position = 0
             End Using
         Catch ex As Exception
+            Call ErrorLog(ex)
         End Try
 
     End Sub
