@@ -31,6 +31,8 @@ Partial Public Class Gardezo_exporttxt
         ' The thread runs under en-US while Excel is driven. oldCI keeps the user's culture for
         ' formatting grid dates, and it is restored at the end.
         objThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
+        Dim bShown As Boolean = False
+        Try
 
         objBook = objExcel.Workbooks.Add()
         objSheets = objBook.ActiveSheet
@@ -182,11 +184,13 @@ Partial Public Class Gardezo_exporttxt
 
                 ' OpenWrite creates the file if it is absent, so the Exists check below then finds
                 ' it. If the file is locked by another process, the exception is caught and the
-                ' export continues.
+                ' export stops with a message.
                 oFile2 = System.IO.File.OpenWrite(path)
                 oFile2.Close()
             Catch ex As Exception
                 bCanOverwrite = False
+                MsgBox(ex.Message)
+                Exit Function
             End Try
             ' The existing file is removed so that SaveAs writes to a path with no file in it.
             If System.IO.File.Exists(path) Then
@@ -194,13 +198,23 @@ Partial Public Class Gardezo_exporttxt
             End If
             objBook.SaveAs(path)
             objExcel.Visible = True
+            bShown = True
             releaseObject(objExcel)
             releaseObject(objBook)
             releaseObject(objSheets)
         End If
-        objThread.CurrentCulture = oldCI
+        Finally
+            If Not bShown Then
+                objExcel.DisplayAlerts = False
+                objExcel.Quit()
+                releaseObject(objExcel)
+            End If
+            objThread.CurrentCulture = oldCI
+        End Try
     End Function
     Private Function ExportToExcel(ByVal path As String) As Boolean
+        Dim oldCulture As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+        Dim oExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             ' An empty grid returns False before any Excel instance is created.
             If dgv.Columns.Count = 0 Or dgv.Rows.Count = 0 Then
@@ -226,7 +240,7 @@ Partial Public Class Gardezo_exporttxt
                 Next
                 dsexcel.Tables(0).Rows.Add(NewDR)
             Next
-            Dim oExcel As New Microsoft.Office.Interop.Excel.Application
+            oExcel = New Microsoft.Office.Interop.Excel.Application
             Dim ot As System.Threading.Thread
             ot = System.Threading.Thread.CurrentThread
             ot.CurrentCulture = New CultureInfo("en-US")
@@ -244,9 +258,8 @@ Partial Public Class Gardezo_exporttxt
             aCount = 0
             For Each dc1 In objDataTable.Columns
                 aCount = aCount + 1
-                ' Every header cell gets the same literal. The grid header text is not written to
-                ' row 1.
-                oExcel.Cells(1, aCount) = "อิอิ"
+                ' Each header cell gets the column name, taken from the grid header text.
+                oExcel.Cells(1, aCount) = dc1.ColumnName
             Next
             lCount = 0
             For Each dr In objDataTable.Rows
@@ -280,6 +293,14 @@ Partial Public Class Gardezo_exporttxt
             oExcel.Workbooks.Open(path)
             oExcel.Visible = True
         Catch ex As Exception
+            If oExcel IsNot Nothing AndAlso Not oExcel.Visible Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+                releaseObject(oExcel)
+            End If
+            MsgBox(ex.Message)
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = oldCulture
         End Try
 
     End Function

@@ -32,6 +32,14 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
         Public Property Visible As Boolean
 
+        Public Property DisplayAlerts As Boolean
+
+        ''' <summary>
+        ''' No Excel process runs beside the program, so quitting leaves nothing to close.
+        ''' </summary>
+        Public Sub Quit()
+        End Sub
+
     End Class
 
     Public Class Workbooks
