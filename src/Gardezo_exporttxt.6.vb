@@ -131,7 +131,8 @@ Partial Public Class Gardezo_exporttxt
                             sw.WriteLine(strOut(r))
                         End If
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
+                        Exit For
                     End Try
 
                 Next
