@@ -51,7 +51,7 @@ Partial Public Class Gardezo_exporttxt
                                                     ' starts over here at each row's first item.
                                                     textString = vbTab
                                                 ElseIf sa = "Sym" Then
-                                                    Dim sym As String = ColSpaceFormat(col.Index).SpaceFrontPara1
+                                                    Dim sym As String = ColSpaceFormat(i).SpaceFrontPara2
                                                     If Not sym Is Nothing Then
                                                         textString = sym.ToString
                                                     End If
@@ -89,7 +89,7 @@ Partial Public Class Gardezo_exporttxt
                                                     ' empty string.
                                                     textString += CInt(dgv.Rows(j).Cells(col.Index).Value).ToString("#" & TextBox4.Text.Trim) & vbTab
                                                 ElseIf sa = "Sym" Then
-                                                    Dim sym As String = ColSpaceFormat(col.Index).SpaceBetweenPara2
+                                                    Dim sym As String = ColSpaceFormat(i).SpaceBetweenPara2
                                                     If Not sym Is Nothing Then
                                                         textString += CInt(dgv.Rows(j).Cells(col.Index).Value).ToString("#" & TextBox4.Text.Trim) & sym.ToString
                                                     Else
@@ -122,7 +122,7 @@ Partial Public Class Gardezo_exporttxt
                                                 If tmp = "Tab" Then
                                                     textString += CInt(dgv.Rows(j).Cells(col.Index).Value).ToString("#" & TextBox4.Text.Trim) & vbTab
                                                 ElseIf tmp = "Sym" Then
-                                                    Dim sym As String = ColSpaceFormat(col.Index).SpaceBackPara2
+                                                    Dim sym As String = ColSpaceFormat(i).SpaceBackPara2
                                                     If Not sym Is Nothing Then
                                                         textString += CInt(dgv.Rows(j).Cells(col.Index).Value).ToString("#" & TextBox4.Text.Trim) & sym.ToString
                                                     Else
@@ -162,9 +162,8 @@ Partial Public Class Gardezo_exporttxt
                                                 ' since InStr is 1-based and CompareMethod.Text
                                                 ' ignores case; "dd/MM/yyyy HH:mm" becomes
                                                 ' "dd/MM/yyyy". If there is no "h", InStr returns 0,
-                                                ' Substring throws, and strDateExport keeps whatever
-                                                ' value it held before this row.
-                                                dateFormat = Trim(dateFormat.Substring(0, InStr(TextBox6.Text, "h", CompareMethod.Text) - 1))
+                                                ' and the whole format is kept.
+                                                If InStr(TextBox6.Text, "h", CompareMethod.Text) > 0 Then dateFormat = Trim(dateFormat.Substring(0, InStr(TextBox6.Text, "h", CompareMethod.Text) - 1))
                                                 Try
                                                     dateExport = DateTime.ParseExact(dgv.Rows(j).Cells(col.Index).Value, "dd/MM/yyyy", Nothing)
                                                 Catch ex As Exception
@@ -443,7 +442,7 @@ Partial Public Class Gardezo_exporttxt
                                                 If sa = "Tab" Then
                                                     textString = vbTab
                                                 ElseIf sa = "Sym" Then
-                                                    Dim sym As String = ColSpaceFormat(col.Index).SpaceFrontPara2
+                                                    Dim sym As String = ColSpaceFormat(i).SpaceFrontPara2
                                                     textString = sym.ToString
                                                 ElseIf sa = "Space" Then
                                                     Dim space As Integer = 0
@@ -454,7 +453,7 @@ Partial Public Class Gardezo_exporttxt
                                                     If space <> 0 Then
                                                         sp = SetSpace(space)
                                                     End If
-                                                    textString = sp & dgv.Rows(j).Cells(col.Index).Value.ToString
+                                                    textString = sp
                                                 End If
                                             End If
                                         End If
@@ -471,7 +470,7 @@ Partial Public Class Gardezo_exporttxt
                                                     ' that row.
                                                     textString = textString & dgv.Rows(j).Cells(col.Index).Value.ToString & vbTab
                                                 ElseIf sa = "Sym" Then
-                                                    Dim sym As String = ColSpaceFormat(col.Index).SpaceBetweenPara2
+                                                    Dim sym As String = ColSpaceFormat(i).SpaceBetweenPara2
                                                     textString = textString & dgv.Rows(j).Cells(col.Index).Value.ToString & sym.ToString
                                                 ElseIf sa = "Space" Then
                                                     Dim space As Integer = 0
@@ -504,7 +503,7 @@ Partial Public Class Gardezo_exporttxt
                                                 If sa = "Tab" Then
                                                     textString = textString & dgv.Rows(j).Cells(col.Index).Value.ToString & vbTab
                                                 ElseIf sa = "Sym" Then
-                                                    Dim sym As String = ColSpaceFormat(col.Index).SpaceBackPara2
+                                                    Dim sym As String = ColSpaceFormat(i).SpaceBackPara2
                                                     textString = textString & dgv.Rows(j).Cells(col.Index).Value.ToString & sym.ToString
                                                 ElseIf sa = "Space" Then
                                                     Dim space As Integer = 0
@@ -527,6 +526,8 @@ Partial Public Class Gardezo_exporttxt
                         End If
                     Next
                 Next
+                strSample(j) = textString
+                textString = ""
             Next
             Try
                 Label1.Text = strSample(0)
