@@ -69,9 +69,9 @@ Partial Public Class Gardezo_exporttxt
                 CheckBox1.Checked = True
             End Try
             Try
-                RadioButton1.Checked = False
+                RadioButton1.Checked = True
             Catch ex As Exception
-                RadioButton1.Checked = False
+                RadioButton1.Checked = True
             End Try
             Try
                 RadioButton2.Checked = False
@@ -353,7 +353,7 @@ Partial Public Class Gardezo_exporttxt
             ' Access date literals between # signs are read month-first, so the day is formatted
             ' as MM/dd/yyyy whatever the UI culture. st and sp are pasted in as text; only the
             ' badge number goes through a parameter. BETWEEN includes both ends.
-            Sql = Sql & " And (CHECKINOUT.CHECKTIME  between #" & sDate.ToString("MM/dd/yyyy") & " " & st & "# And #" & sDate.ToString("MM/dd/yyyy") & " " & sp & "#) ORDER BY CHECKTIME ASC"
+            Sql = Sql & " And (CHECKINOUT.CHECKTIME  between #" & sDate.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & " " & st & "# And #" & sDate.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & " " & sp & "#) ORDER BY CHECKTIME ASC"
             cmd = New OleDbDataAdapter(Sql, DBConn)
             ' OleDb binds ? placeholders by position, so the parameter name does not matter; a
             ' Nothing badge is sent as an empty string.
@@ -499,14 +499,14 @@ Partial Public Class Gardezo_exporttxt
 
     ''' <summary>
     ''' Overwrites Result. With front padding off or an unknown type it becomes just value. "Tab"
-    ''' puts nothing in front of value, "Sym" puts SpaceFrontPara2 in front, and "Space" puts that
+    ''' puts a tab in front of value, "Sym" puts SpaceFrontPara2 in front, and "Space" puts that
     ''' many spaces in front, e.g. "2" gives two spaces.
     ''' </summary>
     Private Sub SpaceFront(ByVal ColIndex As Integer, ByVal value As String, ByRef Result As String)
         If ColSpaceFormat(ColIndex).SpaceFront Then
             Select Case ColSpaceFormat(ColIndex).SpaceFrontPara1
                 Case "Tab"
-                    Result = value & Result
+                    Result = vbTab & value & Result
                 Case "Sym"
                     Dim a As String = ""
                     If ColSpaceFormat(ColIndex).SpaceFrontPara2 IsNot Nothing Then
