@@ -331,7 +331,7 @@ Public Class Gardezo_nonatt
             Next
 
             ' When no rows are selected, nothing is deleted.
-            If String.IsNullOrEmpty(cm_para) Then Exit Sub
+            If String.IsNullOrEmpty(cm_para) Then Exit Try
             cm_para = cm_para.Substring(0, cm_para.Length - 1)
 
             ' The badge is taken from the current row only. This relies on DataGridView1 holding
