@@ -78,15 +78,16 @@ Partial Public Class MDIParentmain
                         frm.MdiParent = Me
                         frm.Show()
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message, HeaderMsg)
                     End Try
 
                 Case "A1"
                     Try
                         ' Modal dialogs are not MDI children, so the current child form stays open
                         ' behind them.
-                        Dim frns As New Gardezo_nonatt
-                        frns.ShowDialog()
+                        Using frns As New Gardezo_nonatt
+                            frns.ShowDialog()
+                        End Using
 
                     Catch ex As Exception
 
@@ -107,15 +108,17 @@ Partial Public Class MDIParentmain
                     End Try
                 Case "B1"
                     Try
-                        Dim frm1 As New Gardezo_Table
-                        frm1.ShowDialog()
+                        Using frm1 As New Gardezo_Table
+                            frm1.ShowDialog()
+                        End Using
                     Catch ex As Exception
 
                     End Try
                 Case "B2"
                     Try
-                        Dim frm2 As New frm_Table
-                        frm2.ShowDialog()
+                        Using frm2 As New frm_Table
+                            frm2.ShowDialog()
+                        End Using
                     Catch ex As Exception
 
                     End Try
@@ -136,8 +139,9 @@ Partial Public Class MDIParentmain
 
                 Case "C1"
                     Try
-                        Dim frmc As New Gardezo_Company
-                        frmc.ShowDialog()
+                        Using frmc As New Gardezo_Company
+                            frmc.ShowDialog()
+                        End Using
                     Catch ex As Exception
 
                     End Try
@@ -157,8 +161,9 @@ Partial Public Class MDIParentmain
 
                 Case "C6"
                     Try
-                        Dim frm As New Gardezo_Vacation()
-                        frm.ShowDialog()
+                        Using frm As New Gardezo_Vacation()
+                            frm.ShowDialog()
+                        End Using
                     Catch ex As Exception
 
                     End Try
@@ -166,17 +171,19 @@ Partial Public Class MDIParentmain
 
 
                     Try
-                        Dim frm As New Gardezo_authen
-                        frm.ShowDialog()
+                        Using frm As New Gardezo_authen
+                            frm.ShowDialog()
+                        End Using
                     Catch ex As Exception
 
                     End Try
                 Case "C4"
                     Try
                         ' The same form is shown as an MDI child under A2.
-                        Dim frm As New frm_Vocation
+                        Using frm As New frm_Vocation
 
-                        frm.ShowDialog()
+                            frm.ShowDialog()
+                        End Using
                     Catch ex As Exception
 
                     End Try
@@ -230,19 +237,21 @@ Partial Public Class MDIParentmain
 
                 Case "C10"
 
-                    Dim fromd As New Gardezo_method
-                    Try
-                        fromd.ShowDialog()
-                    Catch ex As Exception
+                    Using fromd As New Gardezo_method
+                        Try
+                            fromd.ShowDialog()
+                        Catch ex As Exception
 
-                    End Try
+                        End Try
+                    End Using
                 Case "R1"
-                    Dim fromd As New pupup_reportofDay()
-                    Try
-                        fromd.ShowDialog()
-                    Catch ex As Exception
+                    Using fromd As New pupup_reportofDay()
+                        Try
+                            fromd.ShowDialog()
+                        Catch ex As Exception
 
-                    End Try
+                        End Try
+                    End Using
 
             End Select
         Catch ex As Exception
