@@ -109,6 +109,7 @@ Partial Public Class MDIParentmain
                 ChkTimeDownload()
                 ' The download timer is started only after ChkTimeDownload. If that call throws,
                 ' the handler is never attached and the timer never starts.
+                RemoveHandler Timer1.Tick, AddressOf TimerDownload
                 AddHandler Timer1.Tick, AddressOf TimerDownload
                 Timer1.Start()
             Catch ex As Exception
@@ -408,6 +409,7 @@ Partial Public Class MDIParentmain
         Catch ex As Exception
             ErrorLog(ex)
         End Try
+        If outpath = String.Empty Then Exit Sub
         Try
             Try
                 ' File.Copy without overwrite throws if the target already exists, so any earlier

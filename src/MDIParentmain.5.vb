@@ -10,7 +10,7 @@ Imports Newtonsoft.Json.Linq
 Partial Public Class MDIParentmain
     Inherits System.Windows.Forms.Form
 
-    Private Sub TimerDownload()
+    Private Sub TimerDownload(ByVal sender As Object, ByVal e As EventArgs)
         Try
             If Not Chkupdate Then
                 Chkupdate = True
