@@ -415,6 +415,7 @@ Partial Public Class MDIParentmain
             End If
             Return CheckUserNum
         Catch ex As Exception
+            Throw
         End Try
     End Function
 
