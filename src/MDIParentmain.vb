@@ -67,11 +67,18 @@ Partial Public Class MDIParentmain
 ''' </summary>
 Dim Chkupdate As Boolean = False
 
-    <DllImport("user32.dll", SetLastError:=True, CharSet:=CharSet.Auto)> _
-Private Shared Function EnableWindow( _
+    <DllImport("user32.dll", EntryPoint:="EnableWindow", SetLastError:=True, CharSet:=CharSet.Auto)> _
+Private Shared Function NativeEnableWindow( _
+       ByVal hwnd As IntPtr, _
+       ByVal fEnable As Boolean _
+) As Integer
+    End Function
+
+    Private Shared Function EnableWindow( _
        ByVal hwnd As System.Windows.Forms.Control, _
        ByVal fEnable As Boolean _
 ) As Long
+        Return NativeEnableWindow(hwnd.Handle, fEnable)
     End Function
 
     Dim StartTrick As Object = True
