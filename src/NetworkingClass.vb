@@ -22,7 +22,12 @@ Public Class NetworkingClass
             gServerIP = serverIP
             gServerPort = serverPort
             WinsockClient = New TcpClient()
-            WinsockClient.Connect(serverIP, serverPort)
+            Dim connectResult As IAsyncResult = WinsockClient.BeginConnect(serverIP, serverPort, Nothing, Nothing)
+            If Not connectResult.AsyncWaitHandle.WaitOne(timeOut) Then
+                WinsockClient.Close()
+                Return -1 ' Connection timed out
+            End If
+            WinsockClient.EndConnect(connectResult)
             Return If(WinsockClient.Connected, 0, -1) ' Return 0 on success, -1 on failure
         Catch ex As Exception
             Console.WriteLine("Error: {0}", ex.Message)
@@ -81,7 +86,7 @@ Public Class NetworkingClass
         Dim lenData As Integer = -1
         If WinsockClient.GetStream().DataAvailable Then
             Dim Serverstream As NetworkStream = WinsockClient.GetStream()
-            Dim receiveBuffer As Byte() = New Byte(32) {}
+            Dim receiveBuffer As Byte() = New Byte(31) {}
             Serverstream.Read(receiveBuffer, 0, receiveBuffer.Length)
             lenData = ProcessReceivedData(receiveBuffer)
         End If
@@ -94,7 +99,7 @@ Public Class NetworkingClass
         If lenData > 0 And WinsockClient.GetStream().DataAvailable Then
             Dim Serverstream As NetworkStream = WinsockClient.GetStream()
             Dim readLength As Integer = Math.Min(lenData, WinsockClient.Available)
-            Dim receiveBuffer As Byte() = New Byte(readLength) {}
+            Dim receiveBuffer As Byte() = New Byte(readLength - 1) {}
             Serverstream.Read(receiveBuffer, 0, readLength)
             respData = Encoding.UTF8.GetString(receiveBuffer)
             ' Replies always start with "{"; it is added when the body lacks it.
