@@ -274,8 +274,8 @@ Public Class Popupreport
             stda2 &= " FROM CHECKINOUT INNER JOIN (USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID) ON CHECKINOUT.USERID = USERINFO.USERID"
             ' Jet date literals between # marks are read month first whatever the locale, so day 5
             ' of month 3 must be written 03/05. The start keeps only its date part, and the end is
-            ' pushed to 23:59 of the last day so that day's clock-ins fall inside the range.
-            stda2 &= " Where (CHECKINOUT.CHECKTIME  between #" & DateTimePicker1.Value.ToString("MM/dd/yyyy") & "# And #" & DateTimePicker2.Value.Date.ToString("MM/dd/yyyy") & " 23:59#)"
+            ' pushed to 23:59:59 of the last day so that day's clock-ins fall inside the range.
+            stda2 &= " Where (CHECKINOUT.CHECKTIME  between #" & DateTimePicker1.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# And #" & DateTimePicker2.Value.Date.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & " 23:59:59#)"
             stda2 &= " ORDER by CHECKINOUT.CHECKTIME ASC "
 
             Dim Dta As New OleDb.OleDbDataAdapter(stda2, clsConn.DBConn)
@@ -333,9 +333,10 @@ Public Class Popupreport
 
                                 dtSet.Tables("_rowdata").Rows.Add(xxxx)
                             End If
+                            Application.DoEvents()
                             If RsetThread = True Then
                                 SetPanelvisible(False, Panel2)
-                                newThread.Abort()
+                                Exit Sub
                             End If
                         Next
                     End If
