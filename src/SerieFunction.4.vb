@@ -124,10 +124,10 @@ Partial Public Class SerieFunction
                 user.Enrolls.Add(enroll)
                 extraProperty = New Object
                 extraProperty = True
-                ' The SetProperty result is not checked, so True means only that the request went
-                ' out without an exception.
-                deviceConn.SetProperty(Riss.Devices.UserProperty.USER_PROPERTY_NEW_ENROLL, extraProperty, user, Nothing)
-                Return True
+                ' True means the device accepted the request.
+                If deviceConn.SetProperty(Riss.Devices.UserProperty.USER_PROPERTY_NEW_ENROLL, extraProperty, user, Nothing) Then
+                    Return True
+                End If
             Catch ex As Exception
 
             End Try
@@ -215,6 +215,7 @@ Partial Public Class SerieFunction
         Public Function Disconnection() As Boolean
             Try
                 SBXPCDLL.Disconnect(CInt(strConn(0)))
+                Return True
             Catch ex As Exception
 
             End Try
@@ -438,7 +439,7 @@ Partial Public Class SerieFunction
         ''' Scans every user row for the one ID. FpCount, Card and Pass are reset first and are
         ''' passed by reference.
         ''' </summary>
-        Sub GetUserByID(ByVal EnrollNumberValue As Integer, ByVal Username As String, ByRef FpCount As Integer, ByRef Card As Boolean, ByRef Pass As Boolean, ByVal EnableBool As Boolean)
+        Sub GetUserByID(ByVal EnrollNumberValue As Integer, ByRef Username As String, ByRef FpCount As Integer, ByRef Card As Boolean, ByRef Pass As Boolean, ByRef EnableBool As Boolean)
             Dim port As Integer = Convert.ToInt32(strConn(0))
             Dim dwEnrollNumber, dwBackupNumber, dwMachineNumber, dwPrivilege, dwEnable As Integer
             dwEnrollNumber = 0
