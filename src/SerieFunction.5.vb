@@ -150,10 +150,17 @@ Partial Public Class SerieFunction
                     Dim mybuff() As Byte
                     ReDim mybuff(bufSize - 1)
                     Dim myHandle As GCHandle = GCHandle.Alloc(mybuff, GCHandleType.Pinned)
-                    ' ToInt32 throws OverflowException in a 64-bit process when the address does
-                    ' not fit in 32 bits, so these pointer calls need a 32-bit process.
-                    Dim myDataPtr As IntPtr = myHandle.AddrOfPinnedObject()
-                    res = SBXPCDLL.XML_ParseBinaryLong(xmlstring, "PhotoData", myDataPtr.ToInt32, bufSize)
+                    Try
+                        ' ToInt32 throws OverflowException in a 64-bit process when the address does
+                        ' not fit in 32 bits, so these pointer calls need a 32-bit process.
+                        Dim myDataPtr As IntPtr = myHandle.AddrOfPinnedObject()
+                        res = SBXPCDLL.XML_ParseBinaryLong(xmlstring, "PhotoData", myDataPtr.ToInt32, bufSize)
+                    Finally
+                        myHandle.Free()
+                    End Try
+                    If Not res Then
+                        Return Nothing
+                    End If
                     Return mybuff
                 Else
                     Return Nothing
@@ -170,15 +177,19 @@ Partial Public Class SerieFunction
             Dim PicSize As Integer = Pic.Length
             Dim mybuff() As Byte = Pic
             Dim myHandle As GCHandle = GCHandle.Alloc(mybuff, GCHandleType.Pinned)
-            Dim myDataPtr As IntPtr = myHandle.AddrOfPinnedObject()
+            Try
+                Dim myDataPtr As IntPtr = myHandle.AddrOfPinnedObject()
 
-            'generate xml string
-            xmlstring = MakeXMLCommandHeader("SetUserPhotoData")
-            SBXPCDLL.XML_AddLong(xmlstring, "UserID", UID)
+                'generate xml string
+                xmlstring = MakeXMLCommandHeader("SetUserPhotoData")
+                SBXPCDLL.XML_AddLong(xmlstring, "UserID", UID)
 
-            ' PhotoData is read from the pinned Pic array by address, so the array must stay
-            ' pinned until this add has run.
-            SBXPCDLL.XML_AddBinaryLong(xmlstring, "PhotoData", myDataPtr.ToInt32, PicSize)
+                ' PhotoData is read from the pinned Pic array by address, so the array must stay
+                ' pinned until this add has run.
+                SBXPCDLL.XML_AddBinaryLong(xmlstring, "PhotoData", myDataPtr.ToInt32, PicSize)
+            Finally
+                myHandle.Free()
+            End Try
             SBXPCDLL.XML_AddInt(xmlstring, "PhotoSize", PicSize)
 
             'call operation
@@ -291,10 +302,14 @@ Partial Public Class SerieFunction
             Try
                 ' Pinning keeps the array in place while native code works through its address.
                 Dim TimeZoneHandle As GCHandle = GCHandle.Alloc(timeZoneInfo, GCHandleType.Pinned)
-                Dim TimeZonePtr As IntPtr = TimeZoneHandle.AddrOfPinnedObject()
-                ' Get and Set both use info code 3, so SetTimeZone263 writes back the block this
-                ' reads. timeZoneInfo must be allocated before either call.
-                res = SBXPCDLL.GetDeviceLongInfo(port, 3, TimeZonePtr.ToInt32)
+                Try
+                    Dim TimeZonePtr As IntPtr = TimeZoneHandle.AddrOfPinnedObject()
+                    ' Get and Set both use info code 3, so SetTimeZone263 writes back the block this
+                    ' reads. timeZoneInfo must be allocated before either call.
+                    res = SBXPCDLL.GetDeviceLongInfo(port, 3, TimeZonePtr.ToInt32)
+                Finally
+                    TimeZoneHandle.Free()
+                End Try
 
             Catch ex As Exception
 
@@ -310,8 +325,12 @@ Partial Public Class SerieFunction
             Dim port As Integer = Convert.ToInt32(strConn(0))
             Try
                 Dim TimeZoneHandle As GCHandle = GCHandle.Alloc(timeZoneInfo, GCHandleType.Pinned)
-                Dim TimeZonePtr As IntPtr = TimeZoneHandle.AddrOfPinnedObject()
-                res = SBXPCDLL.SetDeviceLongInfo(port, 3, TimeZonePtr.ToInt32)
+                Try
+                    Dim TimeZonePtr As IntPtr = TimeZoneHandle.AddrOfPinnedObject()
+                    res = SBXPCDLL.SetDeviceLongInfo(port, 3, TimeZonePtr.ToInt32)
+                Finally
+                    TimeZoneHandle.Free()
+                End Try
                 If (res) Then
                     Return True
                 End If
@@ -372,8 +391,12 @@ Partial Public Class SerieFunction
                 Timezone = (Timezone * 64) + Convert.ToInt32(Zone - 1)
                 Try
                     Dim myHandle1 As GCHandle = GCHandle.Alloc(myBuff, GCHandleType.Pinned)
-                    Dim myStringPtr1 As IntPtr = myHandle1.AddrOfPinnedObject()
-                    ret = SBXPCDLL.SetEnrollData1(port, EnrollNumber, BackupNumber, Privilege, myStringPtr1.ToInt32, Timezone)
+                    Try
+                        Dim myStringPtr1 As IntPtr = myHandle1.AddrOfPinnedObject()
+                        ret = SBXPCDLL.SetEnrollData1(port, EnrollNumber, BackupNumber, Privilege, myStringPtr1.ToInt32, Timezone)
+                    Finally
+                        myHandle1.Free()
+                    End Try
                     If ret = True Then
                         Return True
                     End If
@@ -401,9 +424,13 @@ Partial Public Class SerieFunction
                 Dim dwTimeZone2 As Integer
 
                 Dim myHandle As GCHandle = GCHandle.Alloc(myBuff, GCHandleType.Pinned)
-                Dim myStringPtr As IntPtr = myHandle.AddrOfPinnedObject()
+                Try
+                    Dim myStringPtr As IntPtr = myHandle.AddrOfPinnedObject()
 
-                ret = SBXPCDLL.GetEnrollData1(port, EnrollNumber, BackupNumber, Privilege, myStringPtr.ToInt32, Timezone)
+                    ret = SBXPCDLL.GetEnrollData1(port, EnrollNumber, BackupNumber, Privilege, myStringPtr.ToInt32, Timezone)
+                Finally
+                    myHandle.Free()
+                End Try
                 If ret = True Then
                     ' The low six bits hold the first zone, so 17043521 Mod 64 = 1 and the
                     ' function returns 2. The other four fields are split out but not returned.
@@ -421,8 +448,10 @@ Partial Public Class SerieFunction
             Catch ex As Exception
 
             End Try
-            ' If GetEnrollData1 fails or throws, dwTimeZone1 stays 0 and this returns 1, the same
-            ' as a real zone 1.
+            ' If GetEnrollData1 fails or throws, this returns 0, which is not a valid zone.
+            If Not ret Then
+                Return 0
+            End If
             Return dwTimeZone1 + 1
         End Function
 
@@ -450,6 +479,8 @@ Partial Public Class SerieFunction
 
                         End If
                     Catch ex As Exception
+                    Finally
+                        TimeZoneHandle.Free()
                     End Try
                 End If
             Catch ex As Exception
@@ -473,6 +504,7 @@ Partial Public Class SerieFunction
                 SBXPCDLL.XML_AddInt(xmlstring, "MachineID", port)
                 ' If adding the 2000 bytes of TimeZoneBinary fails, the request is never sent.
                 res = SBXPCDLL.XML_AddBinaryLong(xmlstring, "TimezoneBinary", TimeZonePtr.ToInt32, 2000)
+                TimeZoneHandle.Free()
                 If (res) Then
                     res = SBXPCDLL.GeneralOperationXML(port, xmlstring)
                     If (res) Then
@@ -556,8 +588,13 @@ Partial Public Class SerieFunction
             Dim KindOfData As Integer = 0
             Dim port As Integer = Convert.ToInt32(strConn(0))
             Dim myHandle As GCHandle = GCHandle.Alloc(mbyBellInfo, GCHandleType.Pinned)
-            Dim myPointer As IntPtr = myHandle.AddrOfPinnedObject()
-            Dim ret As Boolean = SBXPCDLL.GetBellTime(port, KindOfData, myPointer.ToInt32)
+            Dim ret As Boolean
+            Try
+                Dim myPointer As IntPtr = myHandle.AddrOfPinnedObject()
+                ret = SBXPCDLL.GetBellTime(port, KindOfData, myPointer.ToInt32)
+            Finally
+                myHandle.Free()
+            End Try
             If ret = True Then
                 ' This returns the mbyBellInfo field itself, as filled through the pinned pointer.
                 ' mbyBellInfo must be allocated before the call.
@@ -575,6 +612,7 @@ Partial Public Class SerieFunction
             Dim myHandle As GCHandle = GCHandle.Alloc(mbyBellInfo, GCHandleType.Pinned)
             Dim myPointer As IntPtr = myHandle.AddrOfPinnedObject()
             Dim ret As Boolean = SBXPCDLL.SetBellTime(port, KindOfData, myPointer.ToInt32)
+            myHandle.Free()
             If ret = True Then
                 Return True
             Else
@@ -593,9 +631,13 @@ Partial Public Class SerieFunction
 
             Dim KindOfData As Integer = 0
 
-            If SBXPCDLL.GetBellTime(port, KindOfData, ThisPointer.ToInt32) Then
+            Dim ret As Boolean = SBXPCDLL.GetBellTime(port, KindOfData, ThisPointer.ToInt32)
+            myHandle.Free()
+            If ret Then
                 MsgBox("อิอิ")
+                Return myBuff
             End If
+            Return Nothing
         End Function
 
     End Class
@@ -645,15 +687,15 @@ Partial Public Class SerieFunction
                             ' The same 1261 goes to all three connect calls.
                             iRet = mdlPublic.FOWAttend1.FK_ConnectNet(port, dwVerifyMode, portCom, 10, 0, comKey, 1261)
                             If iRet > 0 Then
-                                ' fnCommHandleIndex is set to 1, not to iRet, and Disconnection
-                                ' and BusyDevice pass that 1 back.
-                                fnCommHandleIndex = 1
+                                ' fnCommHandleIndex is set to iRet, and Disconnection
+                                ' and BusyDevice pass that handle back.
+                                fnCommHandleIndex = iRet
                                 Return True
                             End If
                         Else
                             iRet = mdlPublic.FOWAttend2.FK_ConnectNet(port, dwVerifyMode, portCom, 10, 0, comKey, 1261)
                             If iRet > 0 Then
-                                fnCommHandleIndex = 1
+                                fnCommHandleIndex = iRet
                                 Return True
                             End If
                         End If
@@ -664,26 +706,30 @@ Partial Public Class SerieFunction
                         portCom = Convert.ToInt32(strConn(7))
 
                         If str = "1" Then
-                            If FOWAttend1.FK_ConnectComm(port, portCom, bRate, "", 0, 1261, 10) > 0 Then
-                                fnCommHandleIndex = 1
+                            iRet = FOWAttend1.FK_ConnectComm(port, portCom, bRate, "", 0, 1261, 10)
+                            If iRet > 0 Then
+                                fnCommHandleIndex = iRet
                                 Return True
                             End If
                         Else
-                            If FOWAttend2.FK_ConnectComm(port, portCom, bRate, "", 0, 1261, 10) > 0 Then
-                                fnCommHandleIndex = 1
+                            iRet = FOWAttend2.FK_ConnectComm(port, portCom, bRate, "", 0, 1261, 10)
+                            If iRet > 0 Then
+                                fnCommHandleIndex = iRet
                                 Return True
                             End If
                         End If
 
                     Case "USB LINK"
                         If str = "1" Then
-                            If FOWAttend1.FK_ConnectUSB(port, 1261) > 0 Then
-                                fnCommHandleIndex = 1
+                            iRet = FOWAttend1.FK_ConnectUSB(port, 1261)
+                            If iRet > 0 Then
+                                fnCommHandleIndex = iRet
                                 Return True
                             End If
                         Else
-                            If FOWAttend2.FK_ConnectUSB(port, 1261) > 0 Then
-                                fnCommHandleIndex = 1
+                            iRet = FOWAttend2.FK_ConnectUSB(port, 1261)
+                            If iRet > 0 Then
+                                fnCommHandleIndex = iRet
                                 Return True
                             End If
                         End If
@@ -713,7 +759,6 @@ Partial Public Class SerieFunction
 
         Public Function BusyDevice()
             Try
-                ' This always goes through FOWAttend1, even when Connection used FOWAttend2.
                 FOWAttend1.FK_EnableDevice(fnCommHandleIndex, 0)
             Catch ex As Exception
 

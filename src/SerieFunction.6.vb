@@ -1089,27 +1089,31 @@ Partial Public Class SerieFunction
         Public Function Connection() As Boolean
             Try
                 Dim commkey As Integer = Convert.ToInt32(strConn(0))
+                Dim iRet As Integer
                 Select Case strConn(3)
                     Case "TCP/IP", "DNS"
                         Dim ip As String = CStr(strConn(4))
                         Dim timeout As Integer = Convert.ToInt32(strConn(5))
                         Dim port As Integer = Convert.ToInt32(strConn(6))
-                        If LFWAttend.FK_ConnectNet(ip, timeout, 5000, port, 1261) > 0 Then
-                            ' The handle is always set to 1 on success and is left unchanged on
-                            ' failure.
-                            fnCommHandleIndex = 1
+                        iRet = LFWAttend.FK_ConnectNet(ip, timeout, 5000, port, 1261)
+                        If iRet > 0 Then
+                            ' The handle the call returns is kept on success and is left unchanged
+                            ' on failure.
+                            fnCommHandleIndex = iRet
                             Return True
                         End If
                     Case "RS232/RS485"
                         Dim baudrate As Integer = Convert.ToInt32(strConn(8))
                         Dim com As Integer = Convert.ToInt32(strConn(7))
-                        If LFWAttend.FK_ConnectUSB(commkey, 1261) > 0 Then
-                            fnCommHandleIndex = 1
+                        iRet = LFWAttend.FK_ConnectUSB(commkey, 1261)
+                        If iRet > 0 Then
+                            fnCommHandleIndex = iRet
                             Return True
                         End If
                     Case "USB LINK"
-                        If LFWAttend.FK_ConnectUSB(commkey, 1261) > 0 Then
-                            fnCommHandleIndex = 1
+                        iRet = LFWAttend.FK_ConnectUSB(commkey, 1261)
+                        If iRet > 0 Then
+                            fnCommHandleIndex = iRet
                             Return True
                         End If
                 End Select
