@@ -326,7 +326,7 @@ out:
 
             End Try
 
-            Return "Error !!"
+            Return Nothing
         End Function
 
         Public Function RemoteFP(ByVal vEnrollNumber As Integer) As Boolean

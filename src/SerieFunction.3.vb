@@ -344,7 +344,7 @@ Partial Public Class SerieFunction
                 End If
 
             End Try
-            Return CDate("")
+            Return Nothing
         End Function
 
         Public Function ClearSLog() As Boolean

@@ -317,8 +317,7 @@ Partial Public Class SerieFunction
 
                     Ret = 0
 
-                    ' Only -7 ends the loop. A result that is neither 1 nor -7 skips that record
-                    ' and asks again.
+                    ' Any result other than 1, including -7 for end of data, ends the loop.
                     Do
                         ' The outputs are reset on each pass, so a failed read cannot leave the
                         ' previous record's values in place.
@@ -337,7 +336,7 @@ Partial Public Class SerieFunction
                             GlogList.Add(mLog)
                         End If
 
-                    Loop While (Ret <> -7)
+                    Loop While (Ret = 1)
 
                     Return GlogList
                 End If
@@ -417,7 +416,7 @@ Partial Public Class SerieFunction
                         End If
 
                     End If
-                Loop While (vnRet <> -7)
+                Loop While (vnRet = 1)
                 ' Nothing is returned when the user list cannot be read or an exception occurs. A
                 ' device with no users yields an empty list.
                 Return lstUsers
@@ -565,7 +564,7 @@ Partial Public Class SerieFunction
                         End If
 
                     End If
-                Loop While (vnRet <> -7)
+                Loop While (vnRet = 1)
 
                 If bExist Then
                     Dim val As String = ""
@@ -596,7 +595,7 @@ Partial Public Class SerieFunction
                 End If
             Catch ex As Exception
             End Try
-            Return ""
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -683,7 +682,7 @@ Partial Public Class SerieFunction
                 End If
             Catch ex As Exception
             End Try
-            Return "Error !!"
+            Return Nothing
         End Function
 
         ''' <summary>

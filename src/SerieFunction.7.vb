@@ -40,8 +40,8 @@ Partial Public Class SerieFunction
                         Dim dt As DateTime = Nothing
 
 
-                        ' The loop ends only when the call returns -7. Any other code skips the
-                        ' record and calls again.
+                        ' The loop ends when the call returns anything but 1, such as -7 at the
+                        ' end of the records.
                         KeepGetData = LFWAttend.FK_GetGeneralLogData(fnCommHandleIndex, sUID, iVerifyMode, iInOutMode, dt)
                         If KeepGetData = 1 Then
                             Dim G As New GLOG
@@ -50,7 +50,7 @@ Partial Public Class SerieFunction
                             G.VERIFY = iInOutMode
                             result.Add(G)
                         End If
-                    Loop While (KeepGetData <> -7)
+                    Loop While (KeepGetData = 1)
                 End If
             Catch ex As Exception
 
@@ -116,7 +116,7 @@ Partial Public Class SerieFunction
                             End If
 
                         End If
-                    Loop While (ErrorCode <> -7)
+                    Loop While (ErrorCode = 1)
 
                     Return result
 
@@ -232,7 +232,7 @@ Disconnect:
                                 End Select
                             End If
                         End If
-                    Loop While (ErrorCode <> -7)
+                    Loop While (ErrorCode = 1)
 
                     If Found = True Then
                         Dim Tmp As String = ""
@@ -292,7 +292,7 @@ Disconnect:
                 End If
             Catch ex As Exception
             End Try
-            Return ""
+            Return Nothing
         End Function
 
         Public Function SetMachineTime() As DateTime
@@ -304,7 +304,7 @@ Disconnect:
                 End If
             Catch ex As Exception
             End Try
-            Return "Error !!"
+            Return Nothing
         End Function
 
         ' 1: Device ID
@@ -534,7 +534,7 @@ Disconnect:
                         result.Add(G)
                     End If
 
-                Loop While (KeepGetData <> -7)
+                Loop While (KeepGetData = 1)
 
             End If
 
@@ -715,7 +715,7 @@ Disconnect:
 
 
                         End If
-                    Loop While (ErrorCode <> -7)
+                    Loop While (ErrorCode = 1)
 
                     Return result
 
