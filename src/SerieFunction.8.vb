@@ -218,7 +218,7 @@ Partial Public Class SerieFunction
                 End If
             Catch ex As Exception
             End Try
-            Return ""
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -232,7 +232,7 @@ Partial Public Class SerieFunction
                 End If
             Catch ex As Exception
             End Try
-            Return "Error !!"
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -292,8 +292,8 @@ Partial Public Class SerieFunction
         End Function
 
         ''' <summary>
-        ''' Loads a USB log file, then drains records until FK_GetGeneralLogData returns -7.
-        ''' Results other than 1 and -7 are skipped and reading continues. If the load itself
+        ''' Loads a USB log file, then drains records until FK_GetGeneralLogData returns anything
+        ''' but 1, such as -7 at the end. If the load itself
         ''' does not return 1, the function returns Nothing.
         ''' </summary>
         Public Function GetUSBDecry(vstrFileName As String) As List(Of GLOG)
@@ -301,7 +301,7 @@ Partial Public Class SerieFunction
             Dim lstGLog As List(Of GLOG) = New List(Of GLOG)()
             nResult = FK623.FK_USBLoadGeneralLogDataFromFile(HandleIndex, vstrFileName)
             If nResult = 1 Then
-                While nResult <> -7
+                While nResult = 1
                     Dim vUserID As Integer = 0, vVerifyMode As Integer = 0, vIOMode As Integer = 0, vdtTime As Date = Nothing
                     nResult = FK623.FK_GetGeneralLogData(HandleIndex, vUserID, vVerifyMode, vIOMode, vdtTime)
                     If nResult = 1 Then
