@@ -265,9 +265,9 @@ Partial Public Class SerieFunction
         Public Function Disconnection() As Boolean
             Try
                 NetClass.CloseConnect()
-
+                Return True
             Catch ex As Exception
-
+                Return False
             End Try
         End Function
 
@@ -329,7 +329,11 @@ Partial Public Class SerieFunction
                 serializedata = JsonConvert.SerializeObject(getuseridlist)
                 respcode = NetClass.SendCommand(serializedata)
                 res = NetClass.ReceiveData()
-                resObj = JsonConvert.DeserializeObject(Of GetUserIdListResponseModel)(res)
+                Try
+                    resObj = JsonConvert.DeserializeObject(Of GetUserIdListResponseModel)(res)
+                Catch ex As Exception
+                    resObj = Nothing
+                End Try
                 ' An empty reply or one that does not deserialize counts as a failure, followed by
                 ' a reconnect and a retry. The third failure returns Nothing for the whole
                 ' download, so any users already collected are dropped.
@@ -349,9 +353,11 @@ Partial Public Class SerieFunction
                         Dim userId As String
 
                         Dim usrs As String = resObj.result_data.users(i).userId
-                        ' Every comma-separated ID in the entry goes out in one request, but only
-                        ' users(0) of the reply is read below.
+                        ' Each comma-separated ID in the entry is requested on its own, so
+                        ' users(0) of each reply is that user.
                         resArr = usrs.Split(",")
+                        For Each oneId As String In resArr
+                        userinfopackageId = 0
                         Do
                             ' ErrCpt restarts at zero for each user's GetUserInfo request.
                             ' Failures while reading the ID list keep accumulating until then.
@@ -361,9 +367,8 @@ Partial Public Class SerieFunction
                             getuserinfo = New GetUserInfoModel
                             getuserinfo.cmd = "GetUserInfo"
                             getuserinfodata = New GetUserInfoDataModel
-                            userinfopackageId = 0
                             getuserinfodata.packageId = userinfopackageId
-                            getuserinfodata.usersId = resArr.ToArray()
+                            getuserinfodata.usersId = New String() {oneId}
                             getuserinfo.data = getuserinfodata
 
                             serializedata = JsonConvert.SerializeObject(getuserinfo)
@@ -378,11 +383,9 @@ Partial Public Class SerieFunction
                                             GoTo err
                                         End If
                                         NetClass.ReConnect()
-                                        ' This Continue While jumps to the outer paging loop, not
-                                        ' the inner Do, so after a reconnect the whole current
-                                        ' user-ID page is requested again rather than just this
-                                        ' user.
-                                        Continue While
+                                        ' This Continue Do resends the same GetUserInfo request
+                                        ' after a reconnect.
+                                        Continue Do
                                     End If
                                     Exit Do
                                 Catch ex As Exception
@@ -425,10 +428,10 @@ Partial Public Class SerieFunction
                             End If
 
                             ' Slot idx is marked with finger number idx + 1. For example, three
-                            ' templates give FINGER(0..2) = 1, 2, 3. The guard checks the total
-                            ' count, so ten or more templates mark no slot.
+                            ' templates give FINGER(0..2) = 1, 2, 3. The guard checks the slot
+                            ' index, so only the first ten slots are marked.
                             For idx As Integer = 0 To fpsCount - 1
-                                If fpsCount >= 0 And fpsCount < 10 Then
+                                If idx >= 0 And idx < 10 Then
                                     u.FINGER(idx) = idx + 1
                                 End If
                             Next
@@ -493,6 +496,7 @@ Partial Public Class SerieFunction
                             End If
 
                         Loop
+                        Next
                     Next
                     ' Pages are requested with packageId 0, 1, 2 and so on, until the device
                     ' answers with packageId 0.
@@ -614,10 +618,10 @@ err:
                                     result1 = card
                                 Case 12
                                     Dim face = userobj.result_data.users(usrCount).face
-                                    result1 = face
-                                    ' result1 is assigned before the "0" check, so a face value of
-                                    ' "0" reaches the caller unchanged.
+                                    ' The device's "0" means no face enrolled and is returned as
+                                    ' an empty value.
                                     If face = "0" Then face = ""
+                                    result1 = face
                                     Dim facex As Integer
                                     If face = "" Then
                                         facex = 0
