@@ -90,7 +90,7 @@ Partial Public Class SerieFunction
         Select Case ModelName
             Case "CMi600", "Ci670"
                 Return 60000
-            Case "661"
+            Case "CMi661"
                 Return 120000
             Case Else
                 Return 50000
@@ -182,8 +182,8 @@ Partial Public Class SerieFunction
                 Return "'Ci809','CM802','CMi802','CMi812','CMi813','CMi816','CMi818','CMi819','CMi880','Ci670','CMi661','C602','Ci670','C28T','Ci210-C','Ci26T','CMiF60','Ci220','Ci210-C(Green)','H22','test2'"
             Case "C806", "CMi800", "CMi820", "CMi825-C", "CMi820-C"
                 Return "'C806','CMi800','CMi820','CMi825-C','CMi820-C'"
-            Case "CMiF63", "CMiF63S", "CMiF65S", "CMi681S", "CMi682S", "CMi683S", "Ci100S", "C100", "Ci690S", "Ci691S", "Ci680S", "CiF69S", "Ci680S", "Ci691TS", "CiF69TS", "CMi671S", "CMiF58S", "CMiF66S", "CMi688", "CMi689", "CMi686"
-                Return "'CMiF63', 'CMiF63S', 'CMiF65S', 'CMi681S', 'CMi682S', 'CMi683S', 'Ci100S','C100', 'Ci690S','Ci691S', 'Ci680S', 'CiF69S','Ci680S','Ci691S','Ci691TS','CiF69TS','CMi671S','CMiF58S','CMiF66S','CMiF68S','CMi688','CMi689'"
+            Case "CMiF63", "CMiF63S", "CMiF65S", "CMi681S", "CMi682S", "CMi683S", "Ci100S", "C100", "Ci690S", "Ci691S", "Ci680S", "CiF69S", "Ci680S", "Ci691TS", "CiF69TS", "CMi671S", "CMiF58S", "CMiF66S", "CMiF68S", "CMi688", "CMi689", "CMi686"
+                Return "'CMiF63', 'CMiF63S', 'CMiF65S', 'CMi681S', 'CMi682S', 'CMi683S', 'Ci100S','C100', 'Ci690S','Ci691S', 'Ci680S', 'CiF69S','Ci680S','Ci691S','Ci691TS','CiF69TS','CMi671S','CMiF58S','CMiF66S','CMiF68S','CMi688','CMi689','CMi686'"
             Case "CiF77S", "CiF76S", "CMiF75S"
                 Return "'CiF77S', 'CiF76S', 'CMiF75S'"
             Case Else
