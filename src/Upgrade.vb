@@ -31,7 +31,12 @@ Public Class Upgrade
         Dim vrevision As Integer
 
         If myDigits.Length = 3 Then
-            Return True
+            ReDim Preserve myDigits(3)
+            myDigits(3) = "0"
+        End If
+        If upDigits.Length = 3 Then
+            ReDim Preserve upDigits(3)
+            upDigits(3) = "0"
         End If
 
         vmajor = CInt(upDigits(0)) - CInt(myDigits(0))
@@ -105,6 +110,7 @@ Public Class Upgrade
                 date1 = sr.ReadToEnd
             End Using
             Try
+                If Not File.Exists(Application.StartupPath & "\PmUpgrader.exe") Then Return True
                 Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\PmUpgrader.exe")
                 Dim info As String = versionInfo.FileVersion
                 Dim strUpdateBuild As String
@@ -138,7 +144,7 @@ Public Class Upgrade
             Using zip1 As ZipFile = ZipFile.Read(strSaveTo & "\" & filezip)
                 Dim e As ZipEntry
                 For Each e In zip1
-                    e.Extract(Environment.CurrentDirectory, ExtractExistingFileAction.OverwriteSilently)
+                    e.Extract(Application.StartupPath, ExtractExistingFileAction.OverwriteSilently)
                 Next
             End Using
         Catch ex As Exception
