@@ -471,8 +471,8 @@ Module Varmoduls
             ' The value's hex form is split into its first two hex digits, read as decimal, and
             ' the next four, read as decimal and padded to five digits. For example, 1234567 is
             ' 12D687 in hex, which gives "18" and "54919", so the result is "1854919". A hex form
-            ' shorter than six digits throws here and the function returns Nothing.
-            chrCardPT = HexTodec(DecToHex(value, 16).Substring(0, 2), 16) & Format(CInt(HexTodec(DecToHex(value, 16).Substring(2, 4), 16)), "#00000")
+            ' shorter than six digits is padded with leading zeros first.
+            chrCardPT = HexTodec(DecToHex(value, 16).PadLeft(6, "0"c).Substring(0, 2), 16) & Format(CInt(HexTodec(DecToHex(value, 16).PadLeft(6, "0"c).Substring(2, 4), 16)), "#00000")
         Catch ex As Exception
 
         End Try
@@ -495,7 +495,7 @@ Module Varmoduls
             ' The first three digits and the last five are each turned into hex, joined, and read
             ' back as one hex number. For example, "01854919" gives "12" and "D687", so 12D687
             ' becomes "0001234567". This undoes CardNo10To8Digit.
-            chrCardPT = Format(CInt(HexTodec(DecToHex(chrCard.Substring(0, 3), 16) & DecToHex(chrCard.Substring(3, 5), 16), 16)), "#0000000000")
+            chrCardPT = Format(CInt(HexTodec(DecToHex(chrCard.Substring(0, 3), 16) & DecToHex(chrCard.Substring(3, 5), 16).PadLeft(4, "0"c), 16)), "#0000000000")
         Catch ex As Exception
 
         End Try
