@@ -39,6 +39,7 @@ Public Class Zkmodule
     Public Function SearchforCom(ByRef sCom As String) As Boolean
 
         Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("HARDWARE\\DEVICEMAP\\SERIALCOMM")
+        If key Is Nothing Then Return False
         Dim str1() As String = key.GetValueNames
         Dim i As Integer
         Dim str2 As String, str3 As String
@@ -57,6 +58,7 @@ Public Class Zkmodule
                     key1 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Enum\\USB\\VID_1B55&PID_B400\\" & str4.ToString & "\\Device Parameters")
                     If Not key1 Is Nothing Then
                         str3 = key1.GetValue("PortName").ToString
+                        key1.Close()
                         ' The match is on the port name string. Example: "COM3" in both places.
                         If str2 = str3 Then
                             sCom = str3
@@ -225,7 +227,7 @@ Public Class Zkmodule
         Try
             Dim user_id As String
             Try
-                user_id = CheckUserID(Badgen)
+                user_id = If(CheckUserID(Badgen), "", "9999999")
             Catch ex As Exception
                 user_id = "9999999"
             End Try
@@ -244,7 +246,7 @@ Public Class Zkmodule
                         _sql += " Name=@param2"
                     End If
 
-                    _sql = _sql & " Where USERID=" & CInt(user_id) & " "
+                    _sql = _sql & " Where Badgenumber=@param3 "
 
             End Select
             Comm = New OleDbCommand(_sql, Conn_n)
@@ -253,12 +255,14 @@ Public Class Zkmodule
             ' for an update only when a name is given. An extra parameter would shift the
             ' positional binding.
             If user_id = "9999999" OrElse sName <> "" Then Comm.Parameters.AddWithValue("@param2", sName)
+            If user_id <> "9999999" Then Comm.Parameters.AddWithValue("@param3", Badgen)
             Comm.ExecuteNonQuery()
             Conn_n.Dispose()
             Conn_n = Nothing
         Catch ex As Exception
+            Return False
         End Try
-        ' Always True, because exceptions inside are swallowed.
+        ' True once the write has run. A database error gives False.
         Return True
     End Function
     Public Function INserUserINFOFB(ByVal Badgen As String, ByVal Mtype As String, ByVal ewMachine As String, ByVal FingerID As String, ByVal ePivilage As String, ByVal Tmpdata As String, ByVal idsub As String, ByVal ChckWrite As Boolean) As Boolean
@@ -299,14 +303,14 @@ Public Class Zkmodule
 
         Try
             ' The return value comes from the template write. Errors in the user insert or update
-            ' above are ignored, and an exception from InsertTemplate gives True.
+            ' above are ignored, and an exception from InsertTemplate gives False.
             If Not InsertTemplate(Badgen.Trim, Mtype, FingerID, Tmpdata, idsub, ChckWrite) Then
                 Return False
             Else
                 Return True
             End If
         Catch ex As Exception
-            Return True
+            Return False
         End Try
     End Function
 
@@ -421,7 +425,7 @@ Public Class Zkmodule
         Dim _sqlu As String = ""
         If (Badgen = "0") Then Return False
         Try
-            Uid = CheckUserID(Badgen)
+            Uid = If(CheckUserID(Badgen), "", "9999999")
         Catch ex As Exception
             Uid = "9999999"
         End Try
@@ -437,13 +441,13 @@ Public Class Zkmodule
                 _sqlu = "Update USERINFO SET"
                 _sqlu += " Badgenumber=@param1,"
                 _sqlu += " privilege=@param2"
-                _sqlu = _sqlu & " Where USERID=" & Uid & " "
+                _sqlu = _sqlu & " Where Badgenumber=@param3 "
         End Select
         Try
             Comm = New OleDbCommand(_sqlu, Conn_n)
             Comm.Parameters.AddWithValue("@param1", Badgen)
             Comm.Parameters.AddWithValue("@param2", ePivilage)
-            If Uid = "9999999" Then Comm.Parameters.AddWithValue("@param3", Badgen)
+            Comm.Parameters.AddWithValue("@param3", Badgen)
             Comm.ExecuteNonQuery()
             Conn_n.Dispose()
             Conn_n = Nothing
@@ -505,8 +509,8 @@ Public Class Zkmodule
 
     End Function
     ''' <summary>
-    ''' Unlike InsertDataCHEKINOUT, this also stores the check type. It returns True once the
-    ''' statement has been handed to SetValueWithDate, whatever that returns.
+    ''' Unlike InsertDataCHEKINOUT, this also stores the check type. It returns the result of
+    ''' SetValueWithDate.
     ''' </summary>
     Public Function InsertDataCHEKINOUTBURY(ByVal BadgenNumber As String, ByVal Checktime As DateTime, ByVal Chektype As String, ByVal VERIFY As Integer, ByVal sSensor As String, ByVal sn As String) As Boolean
         Dim Comm As New OleDbCommand
@@ -529,8 +533,7 @@ Public Class Zkmodule
             strSql = strSql + "'" & SqlText(sn) & "')"
             Dim Dictionary As New Dictionary(Of String, Object)
             Dictionary.Add("@TIME", Checktime)
-            FunctionMain.SetValueWithDate(strSql, Dictionary)
-            Return True
+            Return FunctionMain.SetValueWithDate(strSql, Dictionary)
         Catch ex As Exception
         End Try
     End Function
@@ -668,7 +671,7 @@ Public Class Zkmodule
     End Sub
     Public Sub MENUTreeview(ByVal Tw)
         Tw.Nodes.Clear()
-        With CType(Tw.Nodes.Add(mdtext.m136, 0, 0), TreeNode)
+        With CType(Tw.Nodes.Add(mdtext.m136, mdtext.m136, 0, 0), TreeNode)
 
             ' Image index 1 is shown normally and 2 when the node is selected. In this menu the
             ' m17 entry has key A4, not A3 as in ReportMenuOfDay.
@@ -680,7 +683,7 @@ Public Class Zkmodule
         End With
 
 
-        With CType(Tw.Nodes.Add(mdtext.m123, 0, 0), TreeNode)
+        With CType(Tw.Nodes.Add(mdtext.m123, mdtext.m123, 0, 0), TreeNode)
             .Nodes.Add("B1", mdtext.m124, 1, 2)
             .Nodes.Add("B2", mdtext.m125, 1, 2)
 
