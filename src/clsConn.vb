@@ -48,7 +48,7 @@ Module clsConn
         Try
             Dim str As String = ""
             Dim StrData(10) As String
-            Dim Fs As StreamReader = File.OpenText(Application.StartupPath & "\sqldbconn.ini")
+            Using Fs As StreamReader = File.OpenText(Application.StartupPath & "\sqldbconn.ini")
             Dim i As Integer = 0
 
             ' Do...Loop While reads at least one line. StrData holds 11 lines, and a longer file
@@ -68,6 +68,7 @@ Module clsConn
             PWDB = GenData(StrData(4))
             ConnType = GenData(StrData(5))
             Fs.Close()
+            End Using
             ' A type that fails to decrypt yields Nothing, which Trim turns into "". No case then
             ' matches, and DBConn is opened as passed in.
             Select Case Trim(DeCryPassword(DBType))
@@ -263,7 +264,9 @@ Module clsConn
             cm.Parameters.Add("@param4", SqlDbType.NVarChar).Value = uid
             cm.CommandType = CommandType.Text
             cm.ExecuteNonQuery()
+            Return True
         Catch ex As Exception
+            Return False
         End Try
     End Function
     ''' <summary>
@@ -821,6 +824,8 @@ Module clsConn
                         flagFinger = False
                     End If
                 Next
+            Else
+                flagFinger = False
             End If
         Else
             flagFinger = False
