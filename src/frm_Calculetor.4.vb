@@ -295,7 +295,7 @@ Partial Public Class frm_calculetor
 
                         If checkAbs = True Then
                             gcalbox = FunctionMain.GetValue(("SELECT LEAVENAME FROM LEAVECLASS WHERE REPORTSYMBOL = '" & CStr(dtSreUp.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("REPORTSYMBL") & "").Replace("'", "''") & "' "))
-                            If dtSreUp.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("YUANYING") <> "" Then
+                            If (dtSreUp.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("YUANYING") & "") <> "" Then
                                 gcalbox = gcalbox + (" (" & dtSreUp.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("YUANYING") & ")")
                             End If
 
@@ -389,9 +389,9 @@ deCheck:
                         ' With no punches that day, Compute returns DBNull and CDate throws. The
                         ' times stay empty and the row is still added.
                         Try
-                            VInTime = CDate(dtChk.Compute("MIN(CHECKTIME)", "Badgenumber = '" & RwU("Badgenumber") & "' AND CHECKTIME >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm")
+                            VInTime = CDate(dtChk.Compute("MIN(CHECKTIME)", "Badgenumber = '" & RwU("Badgenumber") & "' AND CHECKTIME >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
 
-                            VOutTime = CDate(dtChk.Compute("MAX(CHECKTIME)", "Badgenumber = '" & RwU("Badgenumber") & "' AND CHECKTIME >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm")
+                            VOutTime = CDate(dtChk.Compute("MAX(CHECKTIME)", "Badgenumber = '" & RwU("Badgenumber") & "' AND CHECKTIME >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
                             gennerMin = DateDiff(DateInterval.Minute, DateTime.ParseExact(VInTime, "MM/dd/yyyy HH:mm", enUS), DateTime.ParseExact(VOutTime, "MM/dd/yyyy HH:mm", enUS))
                             gennerMin = MinuteTOHour(gennerMin)
 
@@ -444,6 +444,8 @@ UnReg:
             SetButtonEnable(True, btsearh)
         Catch ex As Exception
             ErrorLog(ex)
+            SetPanelvisible(False, Panel3)
+            SetButtonEnable(True, btsearh)
         End Try
         MDIParentmain.DisConnectDB()
     End Sub
