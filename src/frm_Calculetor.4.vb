@@ -108,7 +108,7 @@ Partial Public Class frm_calculetor
                 str3 = RwU("DEPTNAME") + ""
 
                 ' The range is inclusive. For example, the 1st to the 3rd gives k = 0, 1, 2.
-                For k As Integer = 0 To DateDiff(DateInterval.Day, DateTimePicker1.Value, DateTimePicker2.Value)
+                For k As Integer = 0 To DateDiff(DateInterval.Day, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
                     SetLabelbox(strName & " " & DateTimePicker1.Value.AddDays(k), Label6)
 
                     Dim gcalStatus As String = ""

@@ -475,7 +475,11 @@ Public Class frm_ExportText
             sFrom = "SELECT    USERINFO.Badgenumber, USERINFO.Name, USERINFO.SSN, USERINFO.CardNo, USERINFO.DEFAULTDEPTID, DEPARTMENTS.DEPTNAME, t1.CHECKTIME, t1.SENSORID, COMPANY.COMNAMETH, COMPANY.COMNAMEEN,"
             ' SWITCH and DateValue are Access SQL functions. A day with a single punch has min =
             ' max, so that punch is tagged 'I'.
-            sFrom &= " SWITCH (t1.CHECKTIME = t2.min_mdate , 'I' , t1.CHECKTIME = t2.max_mdate , 'O') as IO "
+            If My.Settings.ConnType = 1 Then
+                sFrom &= " CASE WHEN t1.CHECKTIME = t2.min_mdate THEN 'I' WHEN t1.CHECKTIME = t2.max_mdate THEN 'O' END as IO "
+            Else
+                sFrom &= " SWITCH (t1.CHECKTIME = t2.min_mdate , 'I' , t1.CHECKTIME = t2.max_mdate , 'O') as IO "
+            End If
             sFrom &= " FROM  (((CHECKINOUT  t1 "
             sFrom &= " Left Join "
             sFrom &= " (SELECT "
@@ -486,7 +490,11 @@ Public Class frm_ExportText
             sFrom &= " CHECKINOUT "
             ' Daily min and max are taken over all of CHECKINOUT, not just the chosen range. If
             ' the first punch of a day falls before @TIME1, that day has no 'I' row.
-            sFrom &= " GROUP BY Badgenumber,DateValue(CHECKTIME))  t2"
+            If My.Settings.ConnType = 1 Then
+                sFrom &= " GROUP BY Badgenumber,DATEADD(day, DATEDIFF(day, 0, CHECKTIME), 0))  t2"
+            Else
+                sFrom &= " GROUP BY Badgenumber,DateValue(CHECKTIME))  t2"
+            End If
             sFrom &= " ON t1.Badgenumber = t2.Badgenumber )"
             sFrom &= " INNER JOIN (USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID) "
             sFrom &= " ON t1.Badgenumber = USERINFO.Badgenumber )"
@@ -605,7 +613,7 @@ Public Class frm_ExportText
                 ' This builds one row per checked person per day, with i running from 0 up to the
                 ' day difference inclusive. Example: pickers two days apart at the same clock time
                 ' give i = 0..2, so three rows per person.
-                For i As Integer = 0 To DateDiff(DateInterval.Day, DateTimePicker1.Value, DateTimePicker2.Value)
+                For i As Integer = 0 To DateDiff(DateInterval.Day, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
                     Dim iT As Object
                     Dim oT As Object
                     Dim Count As Long = 0

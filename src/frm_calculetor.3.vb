@@ -162,7 +162,7 @@ Partial Public Class frm_calculetor
                     Dim DEPTNAME As String = k("DEPTNAME").ToString
                     ' The loop includes both ends. For example, the 1st to the 3rd gives numday 2
                     ' and three rows per employee.
-                    numday = DateDiff(DateInterval.Day, DateTimePicker1.Value, DateTimePicker2.Value)
+                    numday = DateDiff(DateInterval.Day, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
                     For i As Integer = 0 To numday
                         Dim checkintime As String = ""
                         Dim checkouttime As String = ""
