@@ -197,6 +197,7 @@ Partial Public Class frm_Main
             ' default value, False.
             Return False
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Function
 
@@ -322,6 +323,7 @@ Partial Public Class frm_Main
             ' through to False.
             Return False
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             ' IdleFunction runs on every exit, including the early returns above.
             IdleFunction()
