@@ -387,7 +387,7 @@ Partial Public Class frm_Main
                 SizePWD_Template = OCXSBXPC.GetDeviceStatus(6)
             Else
                 ' Both paths end with Dll disconnected and OCXSBXPC connected, which the OCXSBXPC
-                ' reads below depend on. When SB100 is True, Dll is not reconnected afterwards.
+                ' reads below depend on. When SB100 is True, Dll is reconnected after those reads.
                 If SerieFunction.SB100 = False Then
                     OCXSBXPC.Disconnection()
                     Dll.Connection()
@@ -402,6 +402,10 @@ Partial Public Class frm_Main
             PasswordCount = OCXSBXPC.GetDeviceStatus(4)
             SmartLogCount = OCXSBXPC.GetDeviceStatus(5)
             CardCount = OCXSBXPC.GetDeviceStatus(7)
+            If SerieFunction.SB100 AndAlso Not StringConnection(2).Contains("210-C") Then
+                OCXSBXPC.Disconnection()
+                Dll.Connection()
+            End If
         ElseIf Serie.Contains("Other") Then
             ManagerCount = ZK.GetDeviceStatus(1)
             UserCount = ZK.GetDeviceStatus(2)
