@@ -69,7 +69,7 @@ Partial Public Class frm_Main
             End While
             Return dtSorted
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
         Return Nothing
     End Function
@@ -596,6 +596,7 @@ Partial Public Class frm_Main
 
 
     Private Sub RunAutoDownload(ByVal arr() As Object)
+        Dim signalled As Boolean = False
         Try
             Dim resultObj(10) As Object
             GetConnectionStringFromDB(CInt(arr(0)), resultObj)
@@ -608,11 +609,14 @@ Partial Public Class frm_Main
             ' The handle is set before the log line is posted, so the polling loop resumes while
             ' the result is still being written to the list.
             _WaitHandle_FirstThreadDone.Set()
+            signalled = True
 
             SetTextListBoxs(StdLog, recordListBox)
 
         Catch ex As Exception
 
+        Finally
+            If Not signalled Then _WaitHandle_FirstThreadDone.Set()
         End Try
 
     End Sub
