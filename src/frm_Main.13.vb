@@ -150,7 +150,7 @@ Partial Public Class frm_Main
                 End If
             End If
         Catch ex As Exception
-
+            SetTextListBoxs(mdtext.m211 & " " & ex.Message, recordListBox)
         End Try
         MDIParentmain.DisConnectDB()
     End Sub
@@ -564,11 +564,13 @@ Partial Public Class frm_Main
                         If CheckedListBox1.Items.Count = 0 Then
                             MsgBox("กรุณาสอบถามข้อมูลผู้ใช้ก่อน", MsgBoxStyle.Critical, HeaderMsg)
                             SetTextListBoxs(mdtext.m209, recordListBox)
+                            IdleFunction()
                             Return
                         End If
                         Dim strArr() As String
 
                         Dim idNum As String
+                        Dim allOk As Boolean = True
                         Dim a_Text As String
                         Dim strParts() As String
                         ' Every entry is processed whether or not it is checked.
@@ -579,14 +581,20 @@ Partial Public Class frm_Main
                             strParts = a_Text.Split(CChar(" "))
                             strArr = strParts(0).Split(CChar(":"))
                             idNum = strArr(1)
-                            ' The result of each delete is not collected, so the success message
-                            ' below is written even if some deletes fail.
+                            ' The result of each delete is collected, so the failure message
+                            ' below is written if any delete fails.
                             ck = S_VL.DeleteUser(CInt(idNum))
 
                             If ck Then
+                            Else
+                                allOk = False
                             End If
                         Next
-                        SetTextListBoxs(mdtext.m210, recordListBox)
+                        If allOk Then
+                            SetTextListBoxs(mdtext.m210, recordListBox)
+                        Else
+                            SetTextListBoxs(mdtext.m209, recordListBox)
+                        End If
                     ElseIf F63 Or Serie.Contains("Series S") Or Serie.Contains("Easy express") Then
                         Dim h = F63Dll.ClearUser
                         If h Then
@@ -774,7 +782,7 @@ Partial Public Class frm_Main
                 If Not vlInfo Is Nothing Then
                     ComboBox4.SelectedIndex = vlInfo.Item(1)
                 End If
-            ElseIf F63 Then
+            ElseIf F63 Or Serie.Contains("Series S") Or Serie.Contains("Easy express") Then
                 ComboBox4.SelectedIndex = F63Dll.GetDeviceInfo(24)
             Else
                 ComboBox4.SelectedIndex = FaceDll.GetDeviceInfo(7)
