@@ -165,6 +165,7 @@ Partial Public Class frm_Main
             newUser.DIN = CULng(dinTextBox.Value)
             SetProfileToListbox(newUser)
         End If
+        IdleFunction()
 
         SetTextListBoxs("<=============== Finish ===============>", recordListBox)
     End Sub
@@ -487,7 +488,7 @@ Partial Public Class frm_Main
                     SearchMember = True
             End Select
         Catch ex As Exception
-
+            FunctionMain.ErrorLog(ex)
         End Try
 
     End Sub
