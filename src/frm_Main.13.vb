@@ -165,7 +165,7 @@ Partial Public Class frm_Main
         If Not T Is Nothing Then
             T.Abort()
         End If
-        If Serie.Contains("8") Or Serie.Contains("2") Then
+        If Serie.Contains("8") Or Serie.Contains("2") Or Serie.Contains("1") Then
             If SB100 Then
                 Dll.IdleDevice()
                 Dll.Disconnection()
@@ -173,7 +173,7 @@ Partial Public Class frm_Main
                 OCXSBXPC.IdleDevice()
                 OCXSBXPC.Disconnection()
             End If
-        ElseIf Serie.Contains("6") Then
+        ElseIf Not (Serie.Contains("FaceScan") Or Serie.Contains("Series S") Or Serie.Contains("Easy express") Or Serie.Contains("Other")) Then
             OCXFWATTEND.IdleDevice()
             OCXFWATTEND.Disconnection("1")
         ElseIf Serie.Contains("FaceScan") Then

@@ -58,7 +58,7 @@ Partial Public Class frm_Main
 
     End Function
     Private Sub Disconnecting()
-        If (Serie.Contains("8") Or Serie.Contains("2")) Then
+        If (Serie.Contains("8") Or Serie.Contains("2") Or Serie.Contains("1")) Then
             If SerieFunction.SB100 Then
                 ' The device is idled before the link is closed, on every branch.
                 Dll.IdleDevice()
@@ -67,13 +67,15 @@ Partial Public Class frm_Main
                 OCXSBXPC.IdleDevice()
                 OCXSBXPC.Disconnection()
             End If
-        ElseIf (Serie.Contains("6")) Then
+        ElseIf Not (Serie.Contains("FaceScan") Or Serie.Contains("Series S") Or Serie.Contains("Easy express") Or Serie.Contains("Other")) Then
             OCXFWATTEND.IdleDevice()
             OCXFWATTEND.Disconnection("1")
         ElseIf (Serie.Contains("FaceScan") Or Serie.Contains("Series S") Or Serie.Contains("Easy express")) Then
 
-            ' Series S and Easy express always close through F63Dll, whatever the F63 flag holds.
-            If (SerieFunction.F63 Or Serie.Contains("Series S") Or Serie.Contains("Easy express")) Then
+            ' Series S (other than S-VL) and Easy express always close through F63Dll, whatever the F63 flag holds.
+            If Serie.Contains("Series S-VL") And Not Serie.Contains("FaceScan") Then
+                S_VL.Disconnection()
+            ElseIf (SerieFunction.F63 Or Serie.Contains("Series S") Or Serie.Contains("Easy express")) Then
                 F63Dll.IdleDevice()
                 F63Dll.Disconnection()
             Else
@@ -81,6 +83,9 @@ Partial Public Class frm_Main
                 FaceDll.Disconnection()
             End If
 
+        ElseIf Serie.Contains("Other") Then
+            ZK.IdleDevice()
+            ZK.Disconnection()
         End If
     End Sub
     Private Sub ChkSyncTime()
