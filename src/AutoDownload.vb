@@ -177,6 +177,8 @@ Public Class AutoDownload
         Dim CountFalse As Integer = 0
         Dim CountTrue As Integer = 0
         Dim GlogList As List(Of SerieFunction.GLOG) = Nothing
+        ' Idles and closes the device after its logs are written; clears them first when all were written.
+        Dim releaseDevice As Action(Of Boolean) = Nothing
         If obj_parameter(3) = "DNS" Then
             obj_parameter(4) = frm_Main.URLToIP(obj_parameter(4))
         End If
@@ -196,18 +198,20 @@ Public Class AutoDownload
                     Dim RissDevice As New SerieFunction.RissDevice
                     connected = RissDevice.Connection()
                     If connected Then
-                        ' The device is held busy while its log is read. The log is cleared only
-                        ' after reading, only when DelWhenDone is on and at least one record came
-                        ' back.
+                        ' The device is held busy while its log is read and written. The log is
+                        ' cleared only when DelWhenDone is on, at least one record came back and
+                        ' every record was written.
                         RissDevice.BusyDevice()
                         GlogList = RissDevice.GetLog("New")
-                        If My.Settings.DelWhenDone Then
-                            If GlogList.Count > 0 Then
-                                RissDevice.ClearGLog()
-                            End If
-                        End If
-                        RissDevice.IdleDevice()
-                        RissDevice.Disconnection()
+                        releaseDevice = Sub(clear As Boolean)
+                                            If My.Settings.DelWhenDone AndAlso clear Then
+                                                If GlogList.Count > 0 Then
+                                                    RissDevice.ClearGLog()
+                                                End If
+                                            End If
+                                            RissDevice.IdleDevice()
+                                            RissDevice.Disconnection()
+                                        End Sub
                     End If
                 Else
                     Dim SBXPC As New SerieFunction.SBXPC
@@ -216,13 +220,15 @@ Public Class AutoDownload
                     If connected Then
                         SBXPC.BusyDevice()
                         GlogList = SBXPC.GetLog("New")
-                        If My.Settings.DelWhenDone Then
-                            If GlogList.Count > 0 Then
-                                SBXPC.ClearGLog()
-                            End If
-                        End If
-                        SBXPC.IdleDevice()
-                        SBXPC.Disconnection()
+                        releaseDevice = Sub(clear As Boolean)
+                                            If My.Settings.DelWhenDone AndAlso clear Then
+                                                If GlogList.Count > 0 Then
+                                                    SBXPC.ClearGLog()
+                                                End If
+                                            End If
+                                            SBXPC.IdleDevice()
+                                            SBXPC.Disconnection()
+                                        End Sub
                     End If
                 End If
             Case "Gseries 6"
@@ -231,13 +237,15 @@ Public Class AutoDownload
                 If connected Then
                     FWATTEND.BusyDevice()
                     GlogList = FWATTEND.GetLog("New")
-                    If My.Settings.DelWhenDone Then
-                        If GlogList.Count > 0 Then
-                            FWATTEND.ClearGLog()
-                        End If
-                    End If
-                    FWATTEND.IdleDevice()
-                    FWATTEND.Disconnection("1")
+                    releaseDevice = Sub(clear As Boolean)
+                                        If My.Settings.DelWhenDone AndAlso clear Then
+                                            If GlogList.Count > 0 Then
+                                                FWATTEND.ClearGLog()
+                                            End If
+                                        End If
+                                        FWATTEND.IdleDevice()
+                                        FWATTEND.Disconnection("1")
+                                    End Sub
                 End If
             Case "FaceScan", "Series S"
                 SerieFunction.F63 = obj_parameter(2).ToString.Contains("F63")
@@ -247,13 +255,15 @@ Public Class AutoDownload
                     If connected Then
                         FK623F63.BusyDevice()
                         GlogList = FK623F63.GetLog("New")
-                        If My.Settings.DelWhenDone Then
-                            If GlogList.Count > 0 Then
-                                FK623F63.ClearGLog()
-                            End If
-                        End If
-                        FK623F63.IdleDevice()
-                        FK623F63.Disconnection()
+                        releaseDevice = Sub(clear As Boolean)
+                                            If My.Settings.DelWhenDone AndAlso clear Then
+                                                If GlogList.Count > 0 Then
+                                                    FK623F63.ClearGLog()
+                                                End If
+                                            End If
+                                            FK623F63.IdleDevice()
+                                            FK623F63.Disconnection()
+                                        End Sub
                     End If
                 Else
                     Dim LW As New SerieFunction.LWATTEND
@@ -261,13 +271,15 @@ Public Class AutoDownload
                     If connected Then
                         LW.BusyDevice()
                         GlogList = LW.GetLog("New")
-                        If My.Settings.DelWhenDone Then
-                            If GlogList.Count > 0 Then
-                                LW.ClearGLog()
-                            End If
-                        End If
-                        LW.IdleDevice()
-                        LW.Disconnection()
+                        releaseDevice = Sub(clear As Boolean)
+                                            If My.Settings.DelWhenDone AndAlso clear Then
+                                                If GlogList.Count > 0 Then
+                                                    LW.ClearGLog()
+                                                End If
+                                            End If
+                                            LW.IdleDevice()
+                                            LW.Disconnection()
+                                        End Sub
                     End If
                 End If
             Case "Series S-VL"
@@ -286,13 +298,15 @@ Public Class AutoDownload
                 If connected Then
                     ZK.BusyDevice()
                     GlogList = ZK.GetLog("New")
-                    If My.Settings.DelWhenDone Then
-                        If GlogList.Count > 0 Then
-                            ZK.ClearGLog()
-                        End If
-                    End If
-                    ZK.IdleDevice()
-                    ZK.Disconnection()
+                    releaseDevice = Sub(clear As Boolean)
+                                        If My.Settings.DelWhenDone AndAlso clear Then
+                                            If GlogList.Count > 0 Then
+                                                ZK.ClearGLog()
+                                            End If
+                                        End If
+                                        ZK.IdleDevice()
+                                        ZK.Disconnection()
+                                    End Sub
                 End If
         End Select
         ' GlogList stays Nothing when the connection failed or the series is not listed.
@@ -315,6 +329,7 @@ Public Class AutoDownload
                 End If
             Next
         End If
+        If releaseDevice IsNot Nothing Then releaseDevice(CountFalse = 0)
         ' The summary reports only successful records; failures show up only in ListExport.
         If connected Then
             txtresult = "Device No. " & MachineNumber & " Log Count : " & CountTrue & " Completed !!"

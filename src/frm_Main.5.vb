@@ -39,6 +39,8 @@ Partial Public Class frm_Main
             Dim CountSuccess As Integer = 0
             Dim CountSkip As Integer = 0
             Dim CountLog As Long = 0
+            Dim clearLog As Action = Nothing
+            Dim insertError As String = Nothing
 
             ' When statusConn is true the open connection is reused, and it is left open at the
             ' end of this device's pass.
@@ -55,14 +57,14 @@ Partial Public Class frm_Main
                         ListCheckInOut = Dll.GetLog(parameter)
                         If ListCheckInOut.Count > 0 Then
                             ' Device memory is cleared only when something was read and
-                            ' DelWhenDone is set. This happens before any row is written to the
-                            ' database.
-                            If My.Settings.DelWhenDone = True Then Dll.ClearGLog()
+                            ' DelWhenDone is set. This happens after every row is written to the
+                            ' database without error.
+                            If My.Settings.DelWhenDone = True Then clearLog = Sub() Dll.ClearGLog()
                         End If
                     Else
                         ListCheckInOut = OCXSBXPC.GetLog(parameter)
                         If ListCheckInOut.Count > 0 Then
-                            If My.Settings.DelWhenDone = True Then OCXSBXPC.ClearGLog()
+                            If My.Settings.DelWhenDone = True Then clearLog = Sub() OCXSBXPC.ClearGLog()
                         End If
 
                     End If
@@ -70,12 +72,12 @@ Partial Public Class frm_Main
                     If SerieFunction.F63 = True Then
                         ListCheckInOut = F63Dll.GetLog(parameter)
                         If ListCheckInOut.Count > 0 Then
-                            If My.Settings.DelWhenDone = True Then F63Dll.ClearGLog()
+                            If My.Settings.DelWhenDone = True Then clearLog = Sub() F63Dll.ClearGLog()
                         End If
                     Else
                         ListCheckInOut = FaceDll.GetLog(parameter)
                         If ListCheckInOut.Count > 0 Then
-                            If My.Settings.DelWhenDone = True Then FaceDll.ClearGLog()
+                            If My.Settings.DelWhenDone = True Then clearLog = Sub() FaceDll.ClearGLog()
                         End If
                     End If
                 ElseIf Serie.Contains("Series S") Or Serie.Contains("Easy express") Then
@@ -89,19 +91,19 @@ Partial Public Class frm_Main
                     Else
                         ListCheckInOut = F63Dll.GetLog(parameter)
                         If ListCheckInOut.Count > 0 Then
-                            If My.Settings.DelWhenDone = True Then F63Dll.ClearGLog()
+                            If My.Settings.DelWhenDone = True Then clearLog = Sub() F63Dll.ClearGLog()
                         End If
                     End If
                 ElseIf Serie.Contains("Other") Then
                     ListCheckInOut = ZK.GetLog(parameter)
                     If ListCheckInOut.Count > 0 Then
-                        If My.Settings.DelWhenDone = True Then ZK.ClearGLog()
+                        If My.Settings.DelWhenDone = True Then clearLog = Sub() ZK.ClearGLog()
                     End If
                 Else
                     ListCheckInOut = OCXFWATTEND.GetLog(parameter)
 
                     If ListCheckInOut.Count > 0 Then
-                        If My.Settings.DelWhenDone = True Then OCXFWATTEND.ClearGLog()
+                        If My.Settings.DelWhenDone = True Then clearLog = Sub() OCXFWATTEND.ClearGLog()
                     End If
                 End If
                 Dim listConcludeLog As New List(Of ListViewItem)
@@ -160,9 +162,10 @@ Partial Public Class frm_Main
                             CountSkip += 1
                         End If
                     Next
+                    If CountError = 0 AndAlso clearLog IsNot Nothing Then clearLog()
 
                 Catch ex As Exception
-
+                    insertError = ex.Message
                 End Try
                 If Not statusConn Then
                     IdleFunction()
@@ -177,7 +180,8 @@ Partial Public Class frm_Main
                 ' Log is the count after FilterLog, so with "All" it can be lower than the number
                 ' of rows read.
                 listConclude.Add("Device No." & DeviceNo & "  Log = " & CountLog & ", Success = " _
-                                      & CountSuccess & ", Error = " & CountError & ", Skip = " & CountSkip)
+                                      & CountSuccess & ", Error = " & CountError & ", Skip = " & CountSkip _
+                                      & If(insertError Is Nothing, "", ", Stopped: " & insertError))
             Else
                 Wait.Close()
                 SetTextListBoxs("--- Can't connect Device No. " & DeviceNo & " ---", recordListBox)
@@ -207,6 +211,7 @@ Partial Public Class frm_Main
             Dim SumALL As Integer = 0
             Dim SumError As Integer = 0
             For Each itemChecked As String In CheckedListBox1.CheckedItems
+                Try
                 Dim SUM_ As String() = itemChecked.Split("-"c)
                 ' The badge number is the whole item with every "-" removed.
                 Dim Badgenum As String = itemChecked.Replace("-", "").Trim
@@ -240,6 +245,10 @@ Partial Public Class frm_Main
                 Dim log As String = "     " & CStr(SumALL + 1) & vbTab & "        " & itemChecked & vbTab & "    " & ATTnote
                 SetTextListBoxs(log, recordListBox)
                 SumALL += 1
+                Catch ex As Exception
+                    SetTextListBoxs("     " & CStr(SumALL + 1) & vbTab & "        " & itemChecked & vbTab & "    " & mdtext.m209 & " " & ex.Message, recordListBox)
+                    SumALL += 1
+                End Try
             Next
         Catch ex As Exception
 
