@@ -33,6 +33,7 @@ Partial Public Class frm_Main
         clsConn._fDisconnect = False
         Dim Privilege As String()
 
+        Try
         ' Item text is split on spaces into fields, each read as "name:value". Field 0 holds the
         ' DIN and field 3 the machine number. Every branch except RadioButton8 reads field 3, so
         ' shorter item text raises IndexOutOfRangeException.
@@ -42,6 +43,8 @@ Partial Public Class frm_Main
             ' not sent with the next one.
             FpData = Nothing
             photo = Nothing
+            Objuser = New Riss.Devices.User
+            Enroll = New Riss.Devices.Enroll
             Dim ssql As New System.Text.StringBuilder
             ListSplit = strItem.Split(" ")
             Dim ListTemplate As New List(Of Object)
@@ -207,9 +210,11 @@ Partial Public Class frm_Main
                     ssql.Append("FROM (UserMachineInformation INNER JOIN UserMachine ON UserMachineInformation.ID = UserMachine.UMI_ID) INNER JOIN Machine ON UserMachine.M_ID = Machine.ID ")
                     ssql.Append("WHERE UserMachineInformation.UserMachineNumber=" & Objuser.DIN & " AND Machine.MachineNumber=" & ser2)
                     FpData = GetObj(ssql.ToString)
+                    If FpData Is Nothing Then
+                        SetTextListBoxs("     " & Objuser.DIN & Chr(9) & "       " & textMsg & Chr(9) & "     " & msgUpload, recordListBox)
+                        Continue For
+                    End If
                     Enroll.EnrollType = Riss.Devices.EnrollType.Card
-                    ' ToString needs a non-Nothing query result. Nothing here raises
-                    ' NullReferenceException and leaves the controls disabled.
                     Enroll.CardID = FpData.ToString
 
                 ElseIf RadioButton7.Checked Then
@@ -227,6 +232,10 @@ Partial Public Class frm_Main
                     ssql.Append("FROM (UserMachineInformation INNER JOIN UserMachine ON UserMachineInformation.ID = UserMachine.UMI_ID) INNER JOIN Machine ON UserMachine.M_ID = Machine.ID ")
                     ssql.Append("WHERE UserMachineInformation.UserMachineNumber=" & Objuser.DIN & " AND Machine.MachineNumber=" & ser2 & "And UserMachineInformation.Password IS NOT NULL")
                     FpData = GetObj(ssql.ToString)
+                    If FpData Is Nothing Then
+                        SetTextListBoxs("     " & Objuser.DIN & Chr(9) & "       " & textMsg & Chr(9) & "     " & msgUpload, recordListBox)
+                        Continue For
+                    End If
                     Enroll.EnrollType = Riss.Devices.EnrollType.Password
                     Enroll.Password = FpData.ToString
 
@@ -276,6 +285,10 @@ Partial Public Class frm_Main
                     textMsg = mdtext.m304
                     ssql.Append("SELECT CardNo FROM USERINFO WHERE Badgenumber ='" & Objuser.DIN & "' ")
                     FpData = GetObj(ssql.ToString)
+                    If FpData Is Nothing Then
+                        SetTextListBoxs("     " & Objuser.DIN & Chr(9) & "       " & textMsg & Chr(9) & "     " & msgUpload, recordListBox)
+                        Continue For
+                    End If
                     Enroll.EnrollType = Riss.Devices.EnrollType.Card
                     Enroll.CardID = FpData.ToString
 
@@ -407,7 +420,7 @@ Partial Public Class frm_Main
                     Else
                         dataRes = FpData
                     End If
-                    If FaceDll.SetFacePassCard(Objuser.DIN, Enroll.EnrollType, Objuser.Privilege, FpData) And FaceDll.ModifyPrivilege(Objuser.DIN, Objuser.Privilege) Then
+                    If FaceDll.SetFacePassCard(Objuser.DIN, Enroll.EnrollType, Objuser.Privilege, dataRes) And FaceDll.ModifyPrivilege(Objuser.DIN, Objuser.Privilege) Then
                         msgUpload = mdtext.m210
                     End If
                 End If
@@ -458,6 +471,9 @@ Partial Public Class frm_Main
             F63Dll.SaveChange()
         End If
 
+        Catch ex As Exception
+            SetTextListBoxs(mdtext.m209 & " " & ex.Message, recordListBox)
+        Finally
         IdleFunction()
         ' The flag is restored before DisConnectDB, matching the False set before the loop.
         clsConn._fDisconnect = True
@@ -465,6 +481,7 @@ Partial Public Class frm_Main
         SetTextListBoxs("<=============== Finish ===============>", recordListBox)
         SetEnableObjs(True, GroupBox3)
         SetEnableObjs(True, GroupBox4)
+        End Try
     End Sub
 
 End Class
