@@ -56,12 +56,13 @@ Partial Public Class frm_Main
         Dim DtCheck As DataTable
         Dim DtReturn As New DataTable
         Dim ArrUserInfo As New List(Of Integer)
+        If SearchMember Then ArrUserInfo = GetSearchMember()
         Dim SearchStr As New Text.StringBuilder
         SearchStr.Append("SELECT UserMachineInformation.UserMachineNumber,USERINFO.Name,UserMachineInformation.Privilege,Machine.MachineNumber ")
         SearchStr.Append("FROM ((UserMachineInformation INNER JOIN UserMachine ON UserMachineInformation.ID = UserMachine.UMI_ID) INNER JOIN Machine ON UserMachine.M_ID = Machine.ID) INNER JOIN USERINFO ON UserMachineInformation.UserMachineNumber = INT(USERINFO.Badgenumber) ")
         SearchStr.Append("WHERE Machine.Series ='Series S-VL' ")
         If SearchMember Then
-            SearchStr.Append("WHERE USERINFO.Badgenumber in ('")
+            SearchStr.Append("AND USERINFO.Badgenumber in ('")
             For index As Integer = 0 To ArrUserInfo.Count - 1
                 If index = ArrUserInfo.Count - 1 Then
                     SearchStr.Append(ArrUserInfo(index).ToString & "') ")
