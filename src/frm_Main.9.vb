@@ -186,9 +186,9 @@ Partial Public Class frm_Main
                 If StringConnection(2).Contains("670") Then
                     query.Append("WHERE Machine.ProductType='" & ProductType.Replace("'", "''") & "' AND UserMachineInformation.Password IS NOT NULL ")
                 ElseIf StringConnection(2).Contains("F63") Or Serie.Contains("Series S") Or Serie.Contains("Easy express") Then
-                    query.Append("WHERE (Machine.ProductType='CMiF63' OR Machine.Series = 'Series S' OR Machine.Series <> 'Easy express') AND UserMachineInformation.Password IS NOT NULL ")
+                    query.Append("WHERE (Machine.ProductType='CMiF63' OR Machine.Series = 'Series S' OR Machine.Series = 'Easy express') AND UserMachineInformation.Password IS NOT NULL ")
                 Else
-                    query.Append("WHERE (Machine.ProductType NOT IN ('Ci670','CMiF63') AND Machine.Series <> 'Series S' OR Machine.Series <> 'Easy express') AND UserMachineInformation.Password IS NOT NULL ")
+                    query.Append("WHERE (Machine.ProductType NOT IN ('Ci670','CMiF63') AND Machine.Series <> 'Series S' AND Machine.Series <> 'Easy express') AND UserMachineInformation.Password IS NOT NULL ")
                 End If
                 If SearchMember = True Then
                     query.Append("AND UserMachineInformation.UserMachineNumber in (")
