@@ -28,12 +28,12 @@ Public Class frm_Newsystem
             ' leaves every table untouched.
             If MsgBox(m198, vbOKCancel, "") = MsgBoxResult.Ok Then
                 Deletsoft()
-                ' This message always appears after Deletsoft returns, because Deletsoft swallows
-                ' every error, even when no delete succeeded.
+                ' This message appears only when every delete in Deletsoft succeeded.
                 MsgBox(txtOperationTH, vbOKOnly, HeaderMsg)
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, vbOKOnly, HeaderMsg)
 
         End Try
     End Sub
@@ -43,6 +43,7 @@ Public Class frm_Newsystem
     ''' wipe. DEPARTMENTS is left alone here.
     ''' </summary>
     Private Sub Deletsoft()
+        Dim failed As Exception = Nothing
         Try
 
             Try
@@ -50,10 +51,11 @@ Public Class frm_Newsystem
                 Dim strSql As String = ""
                 strSql = "Delete From USERINFO"
                 ' Runs on the shared DBConn. On a closed connection the command throws, and the
-                ' error is silently caught.
+                ' error is kept and raised after the other deletes have run.
                 comm = New OleDbCommand(strSql, DBConn)
                 comm.ExecuteNonQuery()
             Catch ex As Exception
+                failed = ex
 
             End Try
 
@@ -65,6 +67,7 @@ Public Class frm_Newsystem
                 comm = New OleDbCommand(strSql, DBConn)
                 comm.ExecuteNonQuery()
             Catch ex As Exception
+                failed = ex
 
             End Try
 
@@ -76,6 +79,7 @@ Public Class frm_Newsystem
                 comm = New OleDbCommand(strSql, DBConn)
                 comm.ExecuteNonQuery()
             Catch ex As Exception
+                failed = ex
 
             End Try
 
@@ -107,6 +111,7 @@ Public Class frm_Newsystem
                 comm = New OleDbCommand(strSql, DBConn)
                 comm.ExecuteNonQuery()
             Catch ex As Exception
+                failed = ex
 
             End Try
             Try
@@ -116,6 +121,7 @@ Public Class frm_Newsystem
                 comm = New OleDbCommand(strSql, DBConn)
                 comm.ExecuteNonQuery()
             Catch ex As Exception
+                failed = ex
 
             End Try
 
@@ -126,12 +132,13 @@ Public Class frm_Newsystem
                 comm = New OleDbCommand(strSql, DBConn)
                 comm.ExecuteNonQuery()
             Catch ex As Exception
-
+                failed = ex
             End Try
 
         Catch ex As Exception
 
         End Try
+        If failed IsNot Nothing Then Throw failed
 
     End Sub
 
@@ -148,11 +155,12 @@ Public Class frm_Newsystem
                     comm = New OleDbCommand(strSql, DBConn)
                     comm.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, vbOKOnly, HeaderMsg)
+                    Exit Sub
                 End Try
 
-                ' This runs even if the delete above failed, so the table can end with more than
-                ' one such row. When both steps succeed, exactly one department remains.
+                ' This runs only if the delete above succeeded. When both steps succeed, exactly
+                ' one department remains.
                 Try
                     Dim comm As New OleDbCommand
                     Dim strSql As String = ""
@@ -163,11 +171,12 @@ Public Class frm_Newsystem
                     comm = New OleDbCommand(strSql, DBConn)
                     comm.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, vbOKOnly, HeaderMsg)
+                    Exit Sub
                 End Try
 
 
-                ' This message shows whether or not the two steps succeeded.
+                ' This message shows only when both steps succeeded.
                 MsgBox(txtOperationTH, vbOKOnly, HeaderMsg)
 
 
@@ -190,6 +199,8 @@ Public Class frm_Newsystem
                     comm = New OleDbCommand(strSql, DBConn)
                     comm.ExecuteNonQuery()
                 Catch ex As Exception
+                    MsgBox(ex.Message, vbOKOnly, HeaderMsg)
+                    Exit Sub
 
                 End Try
 
@@ -241,6 +252,8 @@ Public Class frm_Newsystem
                     comm = New OleDbCommand(strSql, DBConn)
                     comm.ExecuteNonQuery()
                 Catch ex As Exception
+                    MsgBox(ex.Message, vbOKOnly, HeaderMsg)
+                    Exit Sub
 
                 End Try
 
@@ -289,7 +302,8 @@ Public Class frm_Newsystem
                     comm = New OleDbCommand(strSql, DBConn)
                     comm.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, vbOKOnly, HeaderMsg)
+                    Exit Sub
                 End Try
 
                 MsgBox(txtOperationTH, vbOKOnly, HeaderMsg)
