@@ -129,11 +129,16 @@ Public Class frm_ReportCal
             CrystalReportViewer1.ShowRefreshButton = False
             CrystalReportViewer1.ShowCloseButton = False
             CrystalReportViewer1.ShowGroupTreeButton = False
+            Dim oldDoc As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
             CrystalReportViewer1.ReportSource = rptDoc
+            If oldDoc IsNot Nothing AndAlso oldDoc IsNot rptDoc Then
+                oldDoc.Close()
+                oldDoc.Dispose()
+            End If
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -153,6 +158,8 @@ Public Class frm_ReportCal
         While rs.Read
             deps.Add(rs.Item("DEPTNAME"))
         End While
+        rs.Close()
+        clsConn.DBConn.Close()
 
         Return deps
 
@@ -163,8 +170,8 @@ Public Class frm_ReportCal
         Dim ds As New DataSet1
         Dim newrow As DataRow
         If Depname = "All" Then
-            Try
-                For i As Integer = 0 To Gridview.Rows.Count - 1
+            For i As Integer = 0 To Gridview.Rows.Count - 1
+                Try
                     newrow = ds.Tables("DataTable2").NewRow
                     If CheckBox1.Checked = True Then
                         newrow(0) = GetEmpID(Gridview.Rows(i).Cells(0).Value.ToString)
@@ -199,17 +206,17 @@ Public Class frm_ReportCal
                     newrow(15) = Gridview.Rows(i).Cells(19).Value
                     newrow(16) = Gridview.Rows(i).Cells(20).Value
                     newrow(17) = Gridview.Rows(i).Cells(21).Value
-                    ' sDateDu must be set before a rebuild, because Nothing here throws and ends
-                    ' the loop.
+                    ' sDateDu must be set before a rebuild, because Nothing here throws and leaves
+                    ' the row out.
                     newrow(18) = DateDuring.ToString
                     newrow(19) = Gridview.Rows(i).Cells(5).Value
                     ds.Tables("DataTable2").Rows.Add(newrow)
-                Next
-            Catch ex As Exception
-            End Try
+                Catch ex As Exception
+                End Try
+            Next
         Else
-            Try
-                For i As Integer = 0 To Gridview.Rows.Count - 1
+            For i As Integer = 0 To Gridview.Rows.Count - 1
+                Try
                     ' The department is matched by comparing grid cell 3 with the combo text,
                     ' which comes from DEPTNAME.
                     If Gridview.Rows(i).Cells(3).Value.ToString = Depname Then
@@ -246,9 +253,9 @@ Public Class frm_ReportCal
                         newrow(19) = Gridview.Rows(i).Cells(5).Value
                         ds.Tables("DataTable2").Rows.Add(newrow)
                     End If
-                Next
-            Catch ex As Exception
-            End Try
+                Catch ex As Exception
+                End Try
+            Next
         End If
 
 
@@ -280,9 +287,11 @@ Public Class frm_ReportCal
         ' name.
         comm.Parameters.AddWithValue("?", If(MID, String.Empty))
         Dim rs As OleDbDataReader = comm.ExecuteReader
-        ' When no USERINFO row has this Badgenumber, Read returns False and the next line throws.
-        ' The catch in SetViewFromDep then ends the loop, so the remaining rows are left out.
-        rs.Read()
+        ' When no USERINFO row has this Badgenumber, Read returns False and an empty ID is
+        ' returned.
+        If Not rs.Read() Then
+            Return String.Empty
+        End If
 
         Return rs.Item("SSN").ToString
 

@@ -26,6 +26,14 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             _fileName = filename
         End Sub
 
+        ''' <summary>
+        ''' Lets go of the loaded report and its data.
+        ''' </summary>
+        Public Sub Close()
+            _fileName = ""
+            _dataSource = Nothing
+        End Sub
+
         Public Sub SetDataSource(ByVal dataTable As DataTable)
             _dataSource = dataTable
         End Sub
