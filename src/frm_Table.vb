@@ -184,6 +184,7 @@ Public Class frm_Table
         Catch ex As Exception
 
         End Try
+        MDIParentmain.DisConnectDB()
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         If MsgBox(txtDeletNow, MsgBoxStyle.OkCancel, HeaderMsg) = MsgBoxResult.Ok Then
@@ -201,6 +202,8 @@ Public Class frm_Table
                     Dim Daisql As String = ""
                     Daisql = "Delete From NUM_RUN Where NUM_RUNID=" & CInt(My.Settings.NUMRUNID)
                     SetValue(Daisql)
+                    My.Settings.NUMRUNID = ""
+                    My.Settings.Save()
                 Catch ex As Exception
 
                 End Try
@@ -237,7 +240,9 @@ Public Class frm_Table
             MsgBox("Please select any before.", , HeaderMsg)
         Else
             ' Clears the timetable only; the shift itself stays in the list.
-            DeleteDetailShif()
+            If Not DeleteDetailShif() Then
+                MsgBox("The timetable could not be cleared.", MsgBoxStyle.OkOnly, HeaderMsg)
+            End If
             MDIParentmain.DisConnectDB()
         End If
     End Sub
@@ -269,6 +274,7 @@ Public Class frm_Table
         Catch ex As Exception
 
         End Try
+        MDIParentmain.DisConnectDB()
     End Sub
 #End Region 'Function NUM_RUN Function
     Private Sub listAuthors_Click(sender As System.Object, e As System.EventArgs) Handles listAuthors.Click
