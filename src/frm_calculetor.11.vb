@@ -56,12 +56,12 @@ Partial Public Class frm_calculetor
                         Dim offset As Integer = 2
                         ' Shift 0 means the summary block, whose cells are counted back from
                         ' ColumnCount. When CheckBox4 is checked or indeterminate, the block moves
-                        ' one column further left.
+                        ' one column further left and only then has a cell for the third value.
                         If CheckBox4.CheckState <> CheckState.Unchecked Then offset += 1
                         With obj1
                             .Rows(.RowCount - 1).Cells(.ColumnCount - offset).Value = _t1
                             .Rows(.RowCount - 1).Cells(.ColumnCount - (offset - 1)).Value = _t2
-                            .Rows(.RowCount - 1).Cells(.ColumnCount - (offset - 2)).Value = _t3
+                            If offset = 3 Then .Rows(.RowCount - 1).Cells(.ColumnCount - 1).Value = _t3
                         End With
                     Catch ex As Exception
                         FunctionMain.ErrorLog(ex)
