@@ -48,6 +48,8 @@ Partial Public Class frm_calculetor
                 dst.Tables("DataTable2").Rows.Add(dar)
             Next
         Catch ex As Exception
+            ErrorLog(ex)
+            MsgboxError()
         End Try
         Try
             Dim frm As New frm_ReportCal
@@ -68,6 +70,8 @@ Partial Public Class frm_calculetor
             End Try
             frm.ShowDialog()
         Catch ex As Exception
+            ErrorLog(ex)
+            MsgboxError()
         End Try
 
     End Sub
@@ -171,6 +175,8 @@ Partial Public Class frm_calculetor
                 End Select
             End If
         Catch ex As Exception
+            ErrorLog(ex)
+            MsgboxError()
         End Try
         ' This runs after the Try block, so the progress bar is hidden even when the export fails.
         MDIParentmain.ToolStripProgressBar1.Visible = False
@@ -211,6 +217,8 @@ Partial Public Class frm_calculetor
                 dst.Tables("DataTable2").Rows.Add(dar)
             Next
         Catch ex As Exception
+            ErrorLog(ex)
+            MsgboxError()
         End Try
         Try
             Dim frm As New frm_ReportCal
@@ -228,6 +236,8 @@ Partial Public Class frm_calculetor
             End Try
             frm.ShowDialog()
         Catch ex As Exception
+            ErrorLog(ex)
+            MsgboxError()
         End Try
     End Sub
 
