@@ -389,9 +389,9 @@ deCheck:
                         ' With no punches that day, Compute returns DBNull and CDate throws. The
                         ' times stay empty and the row is still added.
                         Try
-                            VInTime = CDate(dtChk.Compute("MIN(CHECKTIME)", "Badgenumber = '" & RwU("Badgenumber") & "' AND CHECKTIME >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
+                            VInTime = CDate(dtChk.Compute("MIN(CHECKTIME)", "Badgenumber = '" & RwU("Badgenumber") & "' AND CHECKTIME >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 23:59:59", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
 
-                            VOutTime = CDate(dtChk.Compute("MAX(CHECKTIME)", "Badgenumber = '" & RwU("Badgenumber") & "' AND CHECKTIME >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
+                            VOutTime = CDate(dtChk.Compute("MAX(CHECKTIME)", "Badgenumber = '" & RwU("Badgenumber") & "' AND CHECKTIME >= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy 23:59:59", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
                             gennerMin = DateDiff(DateInterval.Minute, DateTime.ParseExact(VInTime, "MM/dd/yyyy HH:mm", enUS), DateTime.ParseExact(VOutTime, "MM/dd/yyyy HH:mm", enUS))
                             gennerMin = MinuteTOHour(gennerMin)
 

@@ -59,7 +59,7 @@ Partial Public Class frm_calculetor
             If dt Is Nothing Then
                 Return
             End If
-            ' With no rows the grid is not rebound and keeps its previous contents.
+            ' With no rows the grid is bound to the empty table.
             If dt.Rows.Count <> 0 Then
                 If RadioButton3.Checked Then DataGridView2.Columns(0).DataPropertyName = "Badgenumber"
                 If RadioButton4.Checked Then DataGridView2.Columns(0).DataPropertyName = "SSN"
@@ -68,6 +68,9 @@ Partial Public Class frm_calculetor
                 DataGridView2.Columns(2).DataPropertyName = "DEPTNAME"
                 DataGridView2.Columns(3).DataPropertyName = "CHECKTIME"
                 ' Only the four mapped columns are shown, whatever else the query returns.
+                DataGridView2.AutoGenerateColumns = False
+                SetDgvSource(DataGridView2, dt)
+            Else
                 DataGridView2.AutoGenerateColumns = False
                 SetDgvSource(DataGridView2, dt)
             End If
@@ -193,10 +196,9 @@ Partial Public Class frm_calculetor
                                 End If
                             Next
                         Else
-                            ' Without the schedule the whole day is used. Punches after 23:59:00
-                            ' fall outside it.
+                            ' Without the schedule the whole day is used, up to 23:59:59.
                             If String.IsNullOrEmpty(checkintime) Then checkintime = "00:00"
-                            If String.IsNullOrEmpty(checkouttime) Then checkouttime = "23:59"
+                            If String.IsNullOrEmpty(checkouttime) Then checkouttime = "23:59:59"
                         End If
                         Dim maxdate As Date = DateTimePicker1.Value.AddDays(i)
                         ' Dates are written month first, as the #date# literals in

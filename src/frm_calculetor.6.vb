@@ -437,21 +437,21 @@ Partial Public Class frm_calculetor
                         If dtrunn.Select("Badgenumber = '" & dr("Badgenumber") & "' And SDAYS = '" & DateTimePicker1.Value.AddDays(m).DayOfWeek & "'And (STARTDATE <= #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "# And ENDDATE >= #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "#)").Length = 0 And CheckBox4.Checked Then
 
                             Try
-                                Dim CHECKINmax As String = CDate(dtWorkArray.Compute("MIN(CHECKTIME)", "Badgenumber = '" & dr("Badgenumber") & "' AND CHECKTIME >= #" & CheckCHECKINTime.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & CheckCHECKINTime.ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
-                                Dim CHECKOUTmax As String = CDate(dtWorkArray.Compute("MAX(CHECKTIME)", "Badgenumber = '" & dr("Badgenumber") & "' AND CHECKTIME >= #" & CheckCHECKINTime.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & CheckCHECKINTime.ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
+                                Dim CHECKINmax As String = CDate(dtWorkArray.Compute("MIN(CHECKTIME)", "Badgenumber = '" & dr("Badgenumber") & "' AND CHECKTIME >= #" & CheckCHECKINTime.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & CheckCHECKINTime.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
+                                Dim CHECKOUTmax As String = CDate(dtWorkArray.Compute("MAX(CHECKTIME)", "Badgenumber = '" & dr("Badgenumber") & "' AND CHECKTIME >= #" & CheckCHECKINTime.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & CheckCHECKINTime.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
                                 AcctOTindayCHK += DateDiff(DateInterval.Minute, DateTime.ParseExact(CHECKINmax, "MM/dd/yyyy HH:mm", enUS), DateTime.ParseExact(CHECKOUTmax, "MM/dd/yyyy HH:mm", enUS))
                                 AcctinHour += 1
                             Catch ex2 As Exception
                             End Try
                         Else
                             ' This branch covers days that have a shift for their weekday but are
-                            ' listed in HOLIDAYS, and they are measured the same way. Punches
-                            ' after 23:59:00 fall outside the range.
+                            ' listed in HOLIDAYS, and they are measured the same way, up to
+                            ' 23:59:59.
                             If dtrunn.Select("Badgenumber = '" & dr("Badgenumber") & "' And SDAYS = '" & DateTimePicker1.Value.AddDays(m).DayOfWeek & "'And (STARTDATE <= #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "# And ENDDATE >= #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "#)").Length > 0 And (CheckBox4.Checked And Checkholiday) Then
 
                                 Try
-                                    Dim CHECKINmax As String = CDate(dtWorkArray.Compute("MIN(CHECKTIME)", "Badgenumber = '" & dr("Badgenumber") & "' AND CHECKTIME >= #" & CheckCHECKINTime.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & CheckCHECKINTime.ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
-                                    Dim CHECKOUTmax As String = CDate(dtWorkArray.Compute("MAX(CHECKTIME)", "Badgenumber = '" & dr("Badgenumber") & "' AND CHECKTIME >= #" & CheckCHECKINTime.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & CheckCHECKINTime.ToString("MM/dd/yyyy 23:59:00", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
+                                    Dim CHECKINmax As String = CDate(dtWorkArray.Compute("MIN(CHECKTIME)", "Badgenumber = '" & dr("Badgenumber") & "' AND CHECKTIME >= #" & CheckCHECKINTime.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & CheckCHECKINTime.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
+                                    Dim CHECKOUTmax As String = CDate(dtWorkArray.Compute("MAX(CHECKTIME)", "Badgenumber = '" & dr("Badgenumber") & "' AND CHECKTIME >= #" & CheckCHECKINTime.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & CheckCHECKINTime.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")).ToString("MM/dd/yyyy HH:mm", enUS)
                                     AcctOTindayCHK += DateDiff(DateInterval.Minute, DateTime.ParseExact(CHECKINmax, "MM/dd/yyyy HH:mm", enUS), DateTime.ParseExact(CHECKOUTmax, "MM/dd/yyyy HH:mm", enUS))
                                     AcctinHour += 1
                                 Catch ex2 As Exception

@@ -410,9 +410,9 @@ Partial Public Class frm_calculetor
                                     ' the last punch of the calendar day, cut to whole minutes
                                     ' by the format round trip. Example: 08:05:40 and 17:35:10
                                     ' give 570 minutes.
-                                    Dim tn As Date = TableDrivel.Compute("MIN(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:00", enUS) & "#")
+                                    Dim tn As Date = TableDrivel.Compute("MIN(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
                                     Dim firstdate As String = tn.ToString("MM/dd/yyyy HH:mm", enUS)
-                                    Dim tx As Date = TableDrivel.Compute("MAX(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:00", enUS) & "#")
+                                    Dim tx As Date = TableDrivel.Compute("MAX(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
                                     Dim LastDate As String = tx.ToString("MM/dd/yyyy HH:mm", enUS)
                                     CheckTime_WORKINMONTH += DateDiff(DateInterval.Minute, DateTime.ParseExact(firstdate, "MM/dd/yyyy HH:mm", enUS), DateTime.ParseExact(LastDate, "MM/dd/yyyy HH:mm", enUS), vbSunday, FirstWeekOfYear.Jan1)
                                     CheckTime_Work += 1
@@ -421,9 +421,9 @@ Partial Public Class frm_calculetor
 
                             ElseIf TableUFRUN.Select("Badgenumber = '" & empRowTB("Badgenumber") & "' And SDAYS = '" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).DayOfWeek & "'And (STARTDATE <= #" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("MM/dd/yyyy", enUS) & "# And ENDDATE >= #" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("MM/dd/yyyy", enUS) & "#)").Length > 0 And (CheckBox4.Checked = True And CoNghi = True) Then
                                 Try
-                                    Dim tn As Date = TableDrivel.Compute("MIN(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:00", enUS) & "#")
+                                    Dim tn As Date = TableDrivel.Compute("MIN(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
                                     Dim firstdate As String = tn.ToString("MM/dd/yyyy HH:mm", enUS)
-                                    Dim tx As Date = TableDrivel.Compute("MAX(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:00", enUS) & "#")
+                                    Dim tx As Date = TableDrivel.Compute("MAX(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
                                     Dim LastDate As String = tx.ToString("MM/dd/yyyy HH:mm", enUS)
                                     CheckTime_WORKINMONTH += DateDiff(DateInterval.Minute, DateTime.ParseExact(firstdate, "MM/dd/yyyy HH:mm", enUS), DateTime.ParseExact(LastDate, "MM/dd/yyyy HH:mm", enUS), vbSunday, FirstWeekOfYear.Jan1)
                                     CheckTime_Work += 1
