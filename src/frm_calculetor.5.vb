@@ -59,8 +59,8 @@ Partial Public Class frm_calculetor
         Dim SumTime2 As String = ""
         Dim ColumCount As Integer = DataGridView8.ColumnCount
         ' This gives the highest shift index, clamped at 0, so the arrays hold sumShift + 1 slots.
-        ' For example, 36 columns gives (36 - 22) / 7 = 2, which is slots 0 to 2.
-        Dim sumShift As Double = (ColumCount - 22) / 7
+        ' For example, 36 columns gives (36 - 18) / 9 = 2, which is slots 0 to 2.
+        Dim sumShift As Double = (ColumCount - 18) / 9
         If sumShift < 0 Then sumShift = 0
 
         Dim timeCountSumL() As String
@@ -83,6 +83,7 @@ Partial Public Class frm_calculetor
             Next
             ' When the grid is keyed by the m223 column, rows are matched on SSN, so the badge is
             ' swapped for its SSN from USERINFO.
+            Dim badgeNo As String = bagen
             If DataGridView8.Columns(0).HeaderText = mdtext.m223 Then
                 Dim strbadgen As String = GetValue("SELECT SSN FROM USERINFO WHERE Badgenumber='" & Replace(bagen, "'", "''") & "'")
                 If Not String.IsNullOrEmpty(bagen) Then bagen = strbadgen
@@ -183,7 +184,7 @@ Partial Public Class frm_calculetor
                             ' A day counts as non-working when UFRUN has no entry for this badge
                             ' with SDAYS equal to the row's day-of-week number (Sunday = 0), or
                             ' when the row is marked m243.
-                            If Dtt.Select("Badgenumber = '" & Replace(bagen, "'", "''") & "' AND SDAYS = '" & CDate(DataGridView8.Rows(i).Cells(3).Value).DayOfWeek & "'").Length = 0 Then
+                            If Dtt.Select("Badgenumber = '" & Replace(badgeNo, "'", "''") & "' AND SDAYS = '" & CDate(DataGridView8.Rows(i).Cells(3).Value).DayOfWeek & "'").Length = 0 Then
                                 If Not DataGridView8.Rows(i).Cells(5).Value.ToString() = "" Then
                                     SumTime2 = GetTimeSum(SumTime2, DataGridView8.Rows(i).Cells(5).Value.ToString())
                                 End If
