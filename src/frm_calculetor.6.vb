@@ -349,6 +349,7 @@ Partial Public Class frm_calculetor
                                 End If
                                 ' Times are compared as zero-padded 24-hour strings, so text order
                                 ' matches clock order, for example "09:30" < "22:00".
+                                spRunTimeOut = False
                                 If OTInAfterBeGin.ToString("HH:mm") >= oat Then
                                     spRunTimeOut = True
                                 End If
