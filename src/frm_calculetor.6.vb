@@ -94,11 +94,11 @@ Partial Public Class frm_calculetor
             dtWorkArray = GetDataWithDate(sqlLog, parameterList)
             If dtWorkArray Is Nothing Then Exit Sub
             ''''load sp  DaYs
-            sqlLog = "SELECT * FROM USER_SPEDAY  WHERE Badgenumber IN (" & sqlWH & ") and (STARTSPECDAY between @TIME1 And @TIME2)"
+            sqlLog = "SELECT * FROM USER_SPEDAY  WHERE Badgenumber IN (" & sqlWH & ") and (ENDSPECDAY >= @TIME1 And STARTSPECDAY <= @TIME2)"
             parameterList.Clear()
-            ' Special days are filtered on the raw picker values, while punches use the merged
+            ' Special days that overlap the pickers' days are loaded, while punches use the merged
             ' date and time bounds.
-            parameterList.Add("@TIME1", DateTimePicker1.Value)
+            parameterList.Add("@TIME1", DateTimePicker1.Value.Date)
             parameterList.Add("@TIME2", DateTimePicker2.Value)
             dtspため = GetDataWithDate(sqlLog, parameterList)
             If dtspため IsNot Nothing Then
@@ -129,7 +129,7 @@ Partial Public Class frm_calculetor
             SetButtonEnable(False, btsearh)
             ' The range is inclusive of both ends. Example: from the 1st to the 3rd, DateDiff runs
             ' to the 4th and gives 3.
-            Dim numday As Integer = DateDiff(DateInterval.Day, DateTimePicker1.Value, DateTimePicker2.Value.AddDays(1))
+            Dim numday As Integer = DateDiff(DateInterval.Day, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date.AddDays(1))
             For Each dr As DataRow In tb.Rows
                 Dim Oncecheck As Boolean = False
                 ' Totals are reset for each employee so values do not carry over between grid
@@ -229,6 +229,9 @@ Partial Public Class frm_calculetor
                         ' window end, or to the check-out start. Example: CHECKINTIME1 22:00 and
                         ' CHECKINTIME2 02:00 make OTStart 1, so the check-in window ends at 02:00
                         ' the next day.
+                        OTStart = 0
+                        OTLate = 0
+                        OTEarly = 0
                         If CheckCHECKINpermitsTimeT <> "" Then
                             If CDate(CheckCHECKINpermitsTimeT) > CDate(CheckCHECKOUTpermitsTimeT) Then
                                 OTStart += 1 ' ngay hom nay

@@ -83,10 +83,10 @@ Partial Public Class frm_calculetor
             If sampM = "" Then Exit Sub
             TableDrivel = GetDataWithDate(sampL, _listCheckINOUT)
             If TableDrivel Is Nothing Then Exit Sub
-            sampL = "SELECT * FROM USER_SPEDAY  WHERE Badgenumber IN (" + sampM + ") and (STARTSPECDAY between @TIME1 And @TIME2)"
+            sampL = "SELECT * FROM USER_SPEDAY  WHERE Badgenumber IN (" + sampM + ") and (ENDSPECDAY >= @TIME1 And STARTSPECDAY <= @TIME2)"
 
             _listCheckINOUT.Clear()
-            _listCheckINOUT.Add("@TIME1", DateTimePicker1.Value)
+            _listCheckINOUT.Add("@TIME1", DateTimePicker1.Value.Date)
             _listCheckINOUT.Add("@TIME2", DateTimePicker2.Value)
 
             TableSpecDay = GetDataWithDate(sampL, _listCheckINOUT)
@@ -118,8 +118,8 @@ Partial Public Class frm_calculetor
 
             For Each empRowTB As DataRow In TableEmployees.Rows
                 Dim OTOVER_BEGIN As Boolean = False
-                ' This resets per employee, not per month, so the worked-time column is a
-                ' running total across that employee's months.
+                ' This resets per employee; the month loop below resets it again for each
+                ' month.
                 CheckTime_WORKINMONTH = 0
                 dratten = TableDrivel.Select("Badgenumber = '" + empRowTB("Badgenumber") + "'").Length - 2
 
@@ -142,6 +142,7 @@ Partial Public Class frm_calculetor
 
                 For gh As Integer = 0 To NumOfDay_On_Month - 1
                     CSUFEarlyTimes = 0
+                    CheckTime_WORKINMONTH = 0
                     BTBOvertime = 0
                     BTAOvertime = 0
                     CSUFEarlyminutes = 0
@@ -159,7 +160,7 @@ Partial Public Class frm_calculetor
                     ' last day.
                     Dim SumColumnInMonth = DateTime.DaysInMonth(DateTimePicker1.Value.AddMonths(gh).Year, DateTimePicker1.Value.AddMonths(gh).Month)
                     Dim Days_of_Month = New DateTime(DateTimePicker1.Value.AddMonths(gh).Year, DateTimePicker1.Value.AddMonths(gh).Month, SumColumnInMonth)
-                    Dim DayDiff As Integer = DateDiff(DateInterval.Day, DateTimePicker1.Value.AddMonths(gh), Days_of_Month.AddDays(+1), vbSunday, FirstWeekOfYear.Jan1)
+                    Dim DayDiff As Integer = DateDiff(DateInterval.Day, DateTimePicker1.Value.AddMonths(gh).Date, Days_of_Month.AddDays(+1), vbSunday, FirstWeekOfYear.Jan1)
                     CheckTime_Work = 0
                     For LS As Integer = 0 To DayDiff - 1
                         Dim Checktime_IN As String = 0
@@ -224,6 +225,9 @@ Partial Public Class frm_calculetor
                             ' put the check-in window end on the next day. The counters are
                             ' declared as String but hold day offsets: adding 1 to "0" gives
                             ' 1.
+                            Checktime_IN = 0
+                            Checktime_OUT = 0
+                            Checktime_AOuTof = 0
                             If FindRowU_CHECKINTIME1 <> "" Then
                                 If CDate(FindRowU_CHECKINTIME1) > CDate(FindRowU_CHECKINTIME2) Then Checktime_IN += 1
                                 If CDate(FindRowU_CHECKINTIME2) > CDate(FindRowU_CHECKOUTTIME1) Then Checktime_OUT += 1
