@@ -80,13 +80,13 @@ Partial Public Class frm_calculetor
                                 Try
                                     SpecDay = CDate(dtLog.Rows(j).Item("STARTSPECDAY"))
                                 Catch ex As Exception
-                                    SpecDay = CDate("")
+                                    SpecDay = Nothing
                                 End Try
 
                                 Try
                                     GenDate = CDate(dtLog.Rows(j).Item("ENDSPECDAY"))
                                 Catch ex As Exception
-                                    GenDate = CDate("")
+                                    GenDate = Nothing
                                 End Try
 
                                 Try
@@ -153,7 +153,7 @@ Partial Public Class frm_calculetor
         If dt2 Is Nothing Then dt2 = ""
 
         ' If time 1 is empty
-        If dt1 = "" And dt2 <> "" Then
+        If dt1 = "" Then
             Return dt2
         End If
 
@@ -204,15 +204,17 @@ Partial Public Class frm_calculetor
         Cursor.Current = Cursors.WaitCursor
         ' One step for each header cell, one for each data row, and one before saving.
         MDIParentmain.ToolStripProgressBar1.Maximum = dt.Rows.Count + dgvcol.Count + 1
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim culture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Try
             'Create new Instance of Excel
-            Dim xlApp As New Microsoft.Office.Interop.Excel.Application
+            xlApp = New Microsoft.Office.Interop.Excel.Application
 
             Dim oMissing As Object = System.Reflection.Missing.Value
             Dim thread As Threading.Thread = Threading.Thread.CurrentThread
             ' The user's culture is kept so dates are still written in their format after the
             ' thread switches to en-US for the Excel calls.
-            Dim culture As CultureInfo = thread.CurrentCulture
+            culture = thread.CurrentCulture
 
             thread.CurrentCulture = New CultureInfo("en-US")
 
@@ -274,6 +276,15 @@ Partial Public Class frm_calculetor
 
         Catch ex As Exception
             ErrorLog(ex)
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            If xlApp IsNot Nothing Then
+                Try
+                    xlApp.DisplayAlerts = False
+                    xlApp.Quit()
+                    releaseObject(xlApp)
+                Catch
+                End Try
+            End If
             MsgboxError()
         End Try
         Cursor.Current = Cursors.Default
