@@ -27,8 +27,8 @@ Partial Public Class frm_calculetor
     Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
 
     ''' <summary>
-    ''' Only the most recently started report thread is kept here. Starting another report replaces
-    ''' this reference without waiting for or stopping the previous thread.
+    ''' Only the most recently started report thread is kept here. Starting another report first
+    ''' asks the previous thread to stop and waits for it to end, then replaces this reference.
     ''' </summary>
     Dim newThread As Threading.Thread
     ''' <summary>
@@ -254,12 +254,17 @@ Partial Public Class frm_calculetor
             ' 2 is DataGridView8, 3 is DataGridView9, 4 is DataGridView4, 5 is DataGridView10 and
             ' 6 is DataGridView11. The three export handlers use the same mapping, so reordering
             ' the tab pages means changing all four Select Case blocks.
+            Do While newThread IsNot Nothing AndAlso newThread.IsAlive
+                RsetThread = True
+                newThread.Join(50)
+                Application.DoEvents()
+            Loop
             Select Case TabControl2.SelectedIndex
                 Case 0
                     Try
                         ' Cleared before Start so the new worker does not see a stop request left
-                        ' over from an earlier run and quit at once. Because the flag is shared,
-                        ' this also clears any pending stop for a worker that is still running.
+                        ' over from an earlier run and quit at once. The previous worker has
+                        ' already ended by this point.
                         RsetThread = False
                         newThread = New Threading.Thread(AddressOf SerchOnValueRealtime)
                         ' A background thread does not keep the process alive once the form and
