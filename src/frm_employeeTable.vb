@@ -159,7 +159,7 @@ Public Class frm_employeeTable
                   & "  NUM_RUN_DEIL ON USER_OF_RUN.NUM_OF_RUN_ID = NUM_RUN_DEIL.NUM_RUNID"
             ' IDUser is inserted without quotes, so it must be numeric. The dates use Access #…#
             ' literals.
-            ssql += " WHERE USER_OF_RUN.USERID=(" & IDUser & ") and USER_OF_RUN.STARTDATE <=#" & Format(dt, "yyyy/MM/dd") & "# and USER_OF_RUN.ENDDATE >=#" & Format(dt, "yyyy/MM/dd") & "#"
+            ssql += " WHERE USER_OF_RUN.USERID=(" & IDUser & ") and USER_OF_RUN.STARTDATE <=#" & dt.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture) & "# and USER_OF_RUN.ENDDATE >=#" & dt.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture) & "#"
 
             Dim adp As New OleDbDataAdapter(ssql, clsConn.DBConn)
             Dim ds As New DataSet
@@ -428,11 +428,11 @@ Public Class frm_employeeTable
                     Me.txtname.Text = "---"
                 Else
                     ' Cell 0 is Badgenumber, so IDUser holds a Badgenumber.
-                    Me.IDUser = .CurrentRow.Cells(0).Value.ToString
+                    Me.IDUser = .SelectedRows(0).Cells(0).Value.ToString
                     VUserOfRun(Me.IDUser)
                     MDIParentmain.DisConnectDB()
                     Dim _s As String = m159 & " :     {0}              " & m223 & " :     {1}              " & m160 & " :     {2}"
-                    Me.txtname.Text = String.Format(_s, Me.IDUser, .CurrentRow.Cells(1).Value.ToString, .CurrentRow.Cells(2).Value.ToString)
+                    Me.txtname.Text = String.Format(_s, Me.IDUser, .SelectedRows(0).Cells(1).Value.ToString, .SelectedRows(0).Cells(2).Value.ToString)
 
                 End If
             End With
