@@ -188,7 +188,7 @@ Public Class gardezo_BellTime
 
             ' The Dll series uses 4-byte records: byte 0 is on/off, byte 1 is the hour and byte 2
             ' is the minute. Ten records read 40 bytes. A shorter array ends the list early
-            ' without a message.
+            ' with a message.
             For i As Integer = 0 To 9
                 Array.Copy(dataBytes, i * 4, bytBell, 0, bytBell.Length)
                 txt(1) = (i + 1).ToString
@@ -224,6 +224,7 @@ Public Class gardezo_BellTime
             Next
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -232,6 +233,7 @@ Public Class gardezo_BellTime
             dataBytes = frm_Main.OCXSBXPC.GetBellTime263
         Else
             dataBytes = frm_Main.OCXSBXPC.GetBellTime
+            If dataBytes IsNot Nothing Then ByteToBellInfo(dataBytes)
         End If
 
     End Sub
