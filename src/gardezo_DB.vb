@@ -115,7 +115,8 @@ Public Class gardezo_DB
 
         nameAPP = My.Application.Info.DirectoryPath
         ' Writing under HKLM Run needs rights to modify HKEY_LOCAL_MACHINE.
-        Dim newKey As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+        Try
+        Using newKey As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
         Dim strEXE As String = System.Windows.Forms.Application.ExecutablePath
         If CheckBox1.CheckState = CheckState.Checked Then
             newKey.SetValue(Application.ProductName, strEXE)
@@ -128,6 +129,10 @@ Public Class gardezo_DB
             End If
             My.Settings.LaunchStartup = False
         End If
+        End Using
+        Catch ex As Exception
+            ErrorLog(ex)
+        End Try
 
         If CheckBox2.CheckState = CheckState.Checked Then
             My.Settings.StartSystemTray = True
@@ -210,8 +215,8 @@ Public Class gardezo_DB
                          MsgBoxStyle.OkOnly, "Contoso Device")
                 End If
                 If My.Settings.ConnType = 1 Then
-                    ' Quotes in the path are doubled. The database name goes in as it stands.
-                    SS.strQuery = String.Format("BACKUP DATABASE {0} TO DISK='{1}'", SS.DBName, nameDBBackup.Replace("'", "''"))
+                    ' Quotes in the path are doubled. The database name is bracketed.
+                    SS.strQuery = String.Format("BACKUP DATABASE {0} TO DISK='{1}'", QuoteName(SS.DBName), nameDBBackup.Replace("'", "''"))
                     SS.SetValue(Nothing)
                     MsgBox("Backup Database completed.", _
                           MsgBoxStyle.OkOnly, "Contoso Device")
@@ -330,7 +335,10 @@ Public Class gardezo_DB
             Dim pathAccessDb As String
             pathAccessDb = OpenFileDialog1.FileName.ToString
             DBtest.strConn = My.Settings.DBConnStr.Replace("path_name", pathAccessDb)
-            DBtest.TestConn()
+            If Not DBtest.TestConn() Then
+                MsgBox("Cannot Connect Database", Microsoft.VisualBasic.MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             Dim schemaTable As DataTable = DBtest._DBConn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)
             TConn.ServerName = txtServname.Text
             TConn.DBName = txtDBname.Text
@@ -404,6 +412,8 @@ Public Class gardezo_DB
                     End Using
                 End If
             Next
+            DBtest.DisConn()
+            TConn.DestroyConn()
             MsgBox("Complete !!", MsgBoxStyle.Information)
         End If
     End Sub
@@ -428,7 +438,7 @@ Public Class gardezo_DB
         Select Case Type.GetTypeCode(value.GetType())
             Case TypeCode.Byte, TypeCode.SByte, TypeCode.Int16, TypeCode.UInt16, TypeCode.Int32, TypeCode.UInt32,
                  TypeCode.Int64, TypeCode.UInt64, TypeCode.Single, TypeCode.Double, TypeCode.Decimal
-                Return value.ToString()
+                Return Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture)
         End Select
         Return SqlText(value)
     End Function
@@ -461,24 +471,24 @@ Public Class gardezo_DB
                 Syntex &= String.Format("VALUES({0},{1},{2})", SqlNumber(r.Item(0)), SqlText(r.Item(1)), SqlText(r.Item(16)))
             Case "LEAVECLASS"
                 Syntex &= "(LEAVEID, LEAVENAME, REPORTSYMBOL,COLOR) "
-                Syntex &= String.Format("VALUES({0},{1},{2},{3})", SqlNumber(r.Item(0)), SqlText(r.Item(1)), SqlText(r.Item(2)), SqlNumber(r.Item(3)))
+                Syntex &= String.Format("VALUES({0},{1},{2},{3})", SqlNumber(r.Item(0)), SqlText(r.Item(1)), SqlText(r.Item(2)), OrNull(SqlNumber(r.Item(3))))
             Case "NUM_RUN"
                 Syntex &= "(NUM_RUNID, OLDID, NAME, STARTDATE, ENDDATE) "
-                Syntex &= String.Format("VALUES({0},{1},{2},@START,@STOP)", SqlNumber(r.Item(0)), SqlNumber(r.Item(1)), SqlText(r.Item(2)))
-                query.Add("@START", CDate(r.Item(3)))
-                query.Add("@STOP", CDate(r.Item(4)))
+                Syntex &= String.Format("VALUES({0},{1},{2},@START,@STOP)", OrNull(SqlNumber(r.Item(0))), OrNull(SqlNumber(r.Item(1))), SqlText(r.Item(2)))
+                query.Add("@START", If(IsDBNull(r.Item(3)), CObj(DBNull.Value), CObj(CDate(r.Item(3)))))
+                query.Add("@STOP", If(IsDBNull(r.Item(4)), CObj(DBNull.Value), CObj(CDate(r.Item(4)))))
             Case "SCHCLASS"
                 Syntex &= "(SCHCLASSID, SCHNAME, STARTTIME, ENDTIME, LATEMINUTES, EARLYMINUTES, CHECKIN, CHECKOUT,"
                 Syntex &= "CHECKINTIME1, CHECKINTIME2, CHECKOUTTIME1, CHECKOUTTIME2, COLOR, AUTOBIND, WorkDay, SensorID, WorkMins)"
-                Syntex &= String.Format("VALUES({0},{1},@TIME1,@TIME2,{2},{3},{4},{5},", SqlNumber(r.Item(0)), SqlText(r.Item(1)), SqlNumber(r.Item(4)), SqlNumber(r.Item(5)), SqlNumber(r.Item(6)), SqlNumber(r.Item(7)))
+                Syntex &= String.Format("VALUES({0},{1},@TIME1,@TIME2,{2},{3},{4},{5},", OrNull(SqlNumber(r.Item(0))), SqlText(r.Item(1)), OrNull(SqlNumber(r.Item(4))), OrNull(SqlNumber(r.Item(5))), OrNull(SqlNumber(r.Item(6))), OrNull(SqlNumber(r.Item(7))))
                 Syntex &= String.Format("@TIME3,@TIME4,@TIME5,@TIME6,")
-                Syntex &= String.Format("{0},{1},{2},{3},{4})", SqlNumber(r.Item(12)), SqlNumber(r.Item(13)), SqlNumber(r.Item(14)), SqlText(r.Item(15)), SqlNumber(r.Item(16)))
-                query.Add("@TIME1", CDate(r.Item(2)))
-                query.Add("@TIME2", CDate(r.Item(3)))
-                query.Add("@TIME3", CDate(r.Item(8)))
-                query.Add("@TIME4", CDate(r.Item(9)))
-                query.Add("@TIME5", CDate(r.Item(10)))
-                query.Add("@TIME6", CDate(r.Item(11)))
+                Syntex &= String.Format("{0},{1},{2},{3},{4})", OrNull(SqlNumber(r.Item(12))), OrNull(SqlNumber(r.Item(13))), OrNull(SqlNumber(r.Item(14))), SqlText(r.Item(15)), OrNull(SqlNumber(r.Item(16))))
+                query.Add("@TIME1", If(IsDBNull(r.Item(2)), CObj(DBNull.Value), CObj(CDate(r.Item(2)))))
+                query.Add("@TIME2", If(IsDBNull(r.Item(3)), CObj(DBNull.Value), CObj(CDate(r.Item(3)))))
+                query.Add("@TIME3", If(IsDBNull(r.Item(8)), CObj(DBNull.Value), CObj(CDate(r.Item(8)))))
+                query.Add("@TIME4", If(IsDBNull(r.Item(9)), CObj(DBNull.Value), CObj(CDate(r.Item(9)))))
+                query.Add("@TIME5", If(IsDBNull(r.Item(10)), CObj(DBNull.Value), CObj(CDate(r.Item(10)))))
+                query.Add("@TIME6", If(IsDBNull(r.Item(11)), CObj(DBNull.Value), CObj(CDate(r.Item(11)))))
             Case "Machine"
                 Syntex &= "(ID,MachineAlias,ConnectType,IP,SerialPort,Port,Baudrate,MachineNumber,CommPassword,ProductType,Series)"
                 tbSecondDATA = String.Format("VALUES({0},{1},{2},{3},{4},{5},{6},{7},{8},{9},{10})",
