@@ -204,7 +204,7 @@ Module mdlPubicFunction
     ''' This is the ANSI entry point. lpLCData must already be a string with room for cchData
     ''' characters, because the call writes into it.
     ''' </summary>
-    Public Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As Long, ByVal LCType As Long, ByVal lpLCData As String, ByVal cchData As Long) As Long
+    Public Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As Integer, ByVal LCType As Integer, ByVal lpLCData As String, ByVal cchData As Integer) As Integer
 
     ''' <summary>
     ''' Note that txtIP is ByRef and is cut down as each octet is read, so the caller's string ends
