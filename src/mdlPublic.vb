@@ -313,6 +313,7 @@ Module mdlPublic
         Marshal.FreeHGlobal(lptr)
         Exit Sub
 lblError:
+        If lptr <> IntPtr.Zero Then Marshal.FreeHGlobal(lptr)
     End Sub
 
 
@@ -380,7 +381,7 @@ lblError:
         Public Declare Function FK_SaveEnrollData Lib "dll\FOWAttend" (ByVal nHandleIndex As Integer) As Integer
         Public Declare Function FK_DeleteEnrollData Lib "dll\FOWAttend" (ByVal nHandleIndex As Integer, ByVal nEnrollNumber As Integer, ByVal nBackupNumber As Integer) As Integer
         Public Declare Function FK_USBReadAllEnrollDataFromFile Lib "dll\FOWAttend" (ByVal nHandleIndex As Integer, ByRef pstrFilePath As String) As Integer
-        Public Declare Function FK_USBReadAllEnrollDataCount Lib "dll\FOWAttend" (ByVal nHandleIndex As Integer, ByVal pnValue As Integer) As Integer
+        Public Declare Function FK_USBReadAllEnrollDataCount Lib "dll\FOWAttend" (ByVal nHandleIndex As Integer, ByRef pnValue As Integer) As Integer
         Public Declare Function FK_USBGetOneEnrollDataWithString Lib "dll\FOWAttend" (ByVal nHandleIndex As Integer, ByRef pnEnrollNumber As Integer, ByRef pnBackupNumber As Integer, ByRef pnMachinePrivilege As Integer, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef apstrEnrollData As String, ByRef pnEnableFlag As Integer, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef pnEnrollName As String) As Integer
         Public Declare Function FK_USBSetOneEnrollDataWithString Lib "dll\FOWAttend" (ByVal nHandleIndex As Integer, ByVal nEnrollNumber As Integer, ByVal nBackupNumber As Integer, ByVal nMachinePrivilege As Integer, ByRef apstrEnrollData As String, ByVal nEnableFlag As Integer, ByRef pnEnrollName As String) As Integer
         Public Declare Function FK_USBWriteAllEnrollDataToFile Lib "dll\FOWAttend" (ByVal nHandleIndex As Integer, ByRef pstrFilePath As String) As Integer
@@ -471,7 +472,7 @@ lblError:
         Public Declare Function FK_SaveEnrollData Lib "dll\LFWAttend" (ByVal nHandleIndex As Integer) As Integer
         Public Declare Function FK_DeleteEnrollData Lib "dll\LFWAttend" (ByVal nHandleIndex As Integer, ByVal nEnrollNumber As Integer, ByVal nBackupNumber As Integer) As Integer
         Public Declare Function FK_USBReadAllEnrollDataFromFile Lib "dll\LFWAttend" (ByVal nHandleIndex As Integer, ByRef pstrFilePath As String) As Integer
-        Public Declare Function FK_USBReadAllEnrollDataCount Lib "dll\LFWAttend" (ByVal nHandleIndex As Integer, ByVal pnValue As Integer) As Integer
+        Public Declare Function FK_USBReadAllEnrollDataCount Lib "dll\LFWAttend" (ByVal nHandleIndex As Integer, ByRef pnValue As Integer) As Integer
         Public Declare Function FK_USBGetOneEnrollDataWithString Lib "dll\LFWAttend" (ByVal nHandleIndex As Integer, ByRef pnEnrollNumber As Integer, ByRef pnBackupNumber As Integer, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef apstrEnrollData As String, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef astrEnrollName As String) As Integer
         Public Declare Function FK_USBSetOneEnrollDataWithString Lib "dll\LFWAttend" (ByVal nHandleIndex As Integer, ByVal nEnrollNumber As Integer, ByVal nBackupNumber As Integer, ByRef apstrEnrollData As String, ByRef astrEnrollName As String) As Integer
         Public Declare Function FK_USBWriteAllEnrollDataToFile Lib "dll\LFWAttend" (ByVal nHandleIndex As Integer, ByRef pstrFilePath As String) As Integer
@@ -609,7 +610,7 @@ lblError:
         Public Declare Function FK_SetUDiskFileFKModel Lib "dll\FK623\FK623Attend" (ByVal nHandleIndex As Integer, ByRef strFKModel As String) As Integer
         Public Declare Function FK_SetUSBModel Lib "dll\FK623\FK623Attend" (ByVal nHandleIndex As Integer, ByVal anModel As Integer) As Integer
         Public Declare Function FK_USBReadAllEnrollDataFromFile Lib "dll\FK623\FK623Attend" (ByVal nHandleIndex As Integer, ByRef strFilePath As String) As Integer
-        Public Declare Function FK_USBReadAllEnrollDataCount Lib "dll\FK623\FK623Attend" (ByVal nHandleIndex As Integer, ByVal pnValue As Integer) As Integer
+        Public Declare Function FK_USBReadAllEnrollDataCount Lib "dll\FK623\FK623Attend" (ByVal nHandleIndex As Integer, ByRef pnValue As Integer) As Integer
         Public Declare Function FK_USBGetOneEnrollData Lib "dll\FK623\FK623Attend" (ByVal nHandleIndex As Integer, ByRef nEnrollNumber As Integer, ByRef nBackupNumber As Integer, ByRef nMachinePrivilege As Integer, <MarshalAs(UnmanagedType.LPArray)> ByVal bytEnrollData() As Byte, ByRef nPassWord As Integer, ByRef nEnableFlag As Integer, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef strEnrollName As String) As Integer
         Public Declare Function FK_USBSetOneEnrollData Lib "dll\FK623\FK623Attend" (ByVal nHandleIndex As Integer, ByVal nEnrollNumber As Integer, ByVal nBackupNumber As Integer, ByVal nMachinePrivilege As Integer, <MarshalAs(UnmanagedType.LPArray)> ByVal bytEnrollData() As Byte, ByVal nPassWord As Integer, ByVal nEnableFlag As Integer, <MarshalAs(UnmanagedType.VBByRefStr)> ByRef strEnrollName As String) As Integer
         Public Declare Function FK_USBWriteAllEnrollDataToFile Lib "dll\FK623\FK623Attend" (ByVal nHandleIndex As Integer, ByRef strFilePath As String) As Integer
@@ -671,16 +672,16 @@ lblError:
         Public Shared nCommHandleIndex As Integer
 
         ''' <summary>
-        ''' Decodes the whole array as UTF-8, so zero padding after the text comes back as NUL
-        ''' characters. An error, such as a Nothing array, shows a message box and returns "".
+        ''' Decodes the whole array as UTF-8 and drops the trailing NUL characters left by zero
+        ''' padding. An error, such as a Nothing array, shows a message box and returns "".
         ''' </summary>
         Public Shared Function ByteArrayUtf8ToString(ByVal aByteArray() As Byte) As String
             Dim lstrStringData As String = ""
 
             Try
                 lstrStringData = System.Text.Encoding.GetEncoding("utf-8").GetString(aByteArray, 0, aByteArray.Length)
-                ' TrimEnd removes only trailing backslash characters, not other padding.
-                lstrStringData = lstrStringData.TrimEnd("\"c)
+                ' TrimEnd removes only trailing NUL characters, not other characters.
+                lstrStringData = lstrStringData.TrimEnd(ChrW(0))
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -721,7 +722,7 @@ lblError:
     ''' </summary>
     Public Class RIMAPI
         ' ----Connection----
-        Public Declare Function OpenCommPort Lib "dll\SBPC100\RIMSDAPI" (ByVal dwMachineNumber As Integer, ByVal dwBaudrate As Integer, ByVal dwCommPort As Integer, ByRef dwIPAddress As String, ByVal dwPort As Integer, ByVal dwPassWord As Integer, ByVal AFlag As Integer) As Boolean
+        Public Declare Function OpenCommPort Lib "dll\RIMSDAPI.dll" (ByVal dwMachineNumber As Integer, ByVal dwBaudrate As Integer, ByVal dwCommPort As Integer, ByRef dwIPAddress As String, ByVal dwPort As Integer, ByVal dwPassWord As Integer, ByVal AFlag As Integer) As Boolean
         Public Declare Function CloseCommPort Lib "dll\RIMSDAPI.dll" () As Object
         Public Declare Function EnableDevice Lib "dll\RIMSDAPI.dll" (ByVal dwMachineNumber As Integer, ByVal bFlag As Integer) As Boolean
         Public Declare Function GetDeviceTime Lib "dll\RIMSDAPI.dll" (ByVal dwMachineNumber As Integer, ByRef dwYear As Integer, ByRef dwMonth As Integer, ByRef dwDay As Integer, ByRef dwHour As Integer, ByRef dwMinute As Integer, ByRef dwDayOfWeek As Integer) As Boolean
@@ -780,7 +781,7 @@ lblError:
         Public Declare Function SetUserCtrl Lib "dll\RIMSDAPI.dll" (ByVal dn As Integer, ByVal din As Integer, ByVal zone As Integer, ByVal stYear As Integer, ByVal stMonth As Integer, ByVal stDay As Integer, ByVal endYear As Integer, ByVal endMonth As Integer, ByVal endDay As Integer, ByVal ctrl As Integer) As Boolean
         Public Declare Function SetUserBirthday Lib "dll\RIMSDAPI.dll" (ByVal dn As Integer, ByVal din As Integer, ByVal year As Integer, ByVal month As Integer, ByVal day As Integer, ByVal flag As Integer) As Boolean
         Public Declare Function LogWatchGet Lib "dll\RIMSDAPI.dll" (ByVal dn As Integer, ByVal din As Integer, ByVal year As Integer, ByVal month As Integer, ByVal day As Integer, ByVal hour As Integer, ByVal minute As Integer, ByVal second As Integer, ByVal verifyMode As Integer, ByVal doorEvent As Integer, ByVal doorStatus As Integer) As Boolean
-        Public Declare Function GetDoorStatus Lib "dll\RIMSDAPI.dll" (ByVal dn As Integer, ByVal dwValue As Integer) As Boolean
+        Public Declare Function GetDoorStatus Lib "dll\RIMSDAPI.dll" (ByVal dn As Integer, ByRef dwValue As Integer) As Boolean
         Public Declare Function SetDoorStatus Lib "dll\RIMSDAPI.dll" (ByVal dn As Integer, ByVal dwValue As Integer) As Boolean
         Public Declare Function GetProductCode Lib "dll\RIMSDAPI.dll" (ByVal dn As Integer, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef code As String) As Boolean
         Public Declare Function GetCompanyName Lib "dll\RIMSDAPI.dll" (ByVal dn As Integer, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef dwValue As String) As Boolean
@@ -1043,7 +1044,7 @@ lblError:
             On Error Resume Next
             ' And evaluates both sides, so TimeValue runs even when the length test fails. When
             ' TimeValue throws, On Error Resume Next skips the assignment and lblnO1 stays False.
-            lblnO1 = ((Len(timeString) = 5) And (Format(TimeValue(timeString), "hh:nn") = timeString))
+            lblnO1 = ((Len(timeString) = 5) And (Format(TimeValue(timeString), "HH:mm") = timeString))
             On Error GoTo 0
             Return lblnO1
         End Function
