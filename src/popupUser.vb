@@ -90,14 +90,15 @@ Public Class popupUser
                 sql = sql & " Where Badgenumber=?"
                 cmd = New OleDbCommand(sql, clsConn.DBConn)
                 ' Cells(0) holds Badgenumber, the key the update matches on. A header double-click
-                ' gives RowIndex -1; the inner Catch swallows that exception, so nothing is saved
-                ' or logged.
+                ' gives RowIndex -1; the inner Catch passes that exception on to the outer one, so
+                ' nothing is saved and the error is logged.
                 cmd.Parameters.AddWithValue("?", Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
                 cmd.ExecuteNonQuery()
                 MsgBox(txtSaveok, , HeaderMsg)
                 ' Reached only if the update succeeded; on failure the dialog stays open.
                 Me.Close()
             Catch ex As Exception
+                Throw
             End Try
         Catch ex As Exception
             ErrorLog(ex)
