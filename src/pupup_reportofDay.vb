@@ -267,37 +267,44 @@ Public Class pupup_reportofDay
                     Try
                         EmployeeAll()
                     Catch ex As Exception
+                        ErrorLog(ex)
                     End Try
                 Case "A2" 'Employee
                     Try
                         Employee()
                     Catch ex As Exception
+                        ErrorLog(ex)
                     End Try
                 Case "A3" 'Holydays
                     Try
                         Holydays()
                     Catch ex As Exception
+                        ErrorLog(ex)
                     End Try
                 Case "A4" 'LEAVE
                     Try
                         EmpLeave()
                     Catch ex As Exception
+                        ErrorLog(ex)
                     End Try
                 Case "A5" 'Report Check data
                     Try
                         AttendanceReport()
                     Catch ex As Exception
+                        ErrorLog(ex)
                     End Try
                     'Data collection
                 Case "B1"
                     Try
                         SerchOnValueRealtime()
                     Catch ex As Exception
+                        ErrorLog(ex)
                     End Try
                 Case "B2"
                     Try
                         SerchOnValueRealtime()
                     Catch ex As Exception
+                        ErrorLog(ex)
                     End Try
                 Case Else
                     MsgBox("Please Select report")
@@ -321,6 +328,7 @@ Public Class pupup_reportofDay
         Catch ex As Exception
 
         End Try
+        Try
         Dim ds As DataSet = GetDataDS(sql, "", Nothing)
 
         Dim da As DataRow
@@ -398,7 +406,9 @@ Public Class pupup_reportofDay
             myFrom.sRptName = "A_LEAVE.rpt"
             myFrom.ShowDialog()
         End If
+        Finally
         MDIParentmain.DisConnectDB()
+        End Try
     End Sub
     ''' <summary>
     ''' All holidays ordered by start, with no employee or company filter. The report opens even
@@ -493,7 +503,7 @@ Public Class pupup_reportofDay
                                 Try
                                     da.Item(1) = ds.Tables(0).Rows(count).Item("SSN").ToString
                                 Catch ex As Exception
-                                    da.Item(0) = ""
+                                    da.Item(1) = ""
                                 End Try
                                 Try
                                     da.Item(2) = ds.Tables(0).Rows(count).Item("Name").ToString
@@ -775,11 +785,11 @@ Public Class pupup_reportofDay
 
             sql = " SELECT USERINFO.Badgenumber, USERINFO.Name, USERINFO.SSN, CHECKINOUT.SENSORID,USERINFO.CardNo, USERINFO.DEFAULTDEPTID,DEPARTMENTS.DEPTNAME, CHECKINOUT.CHECKTIME"
             sql &= " FROM CHECKINOUT INNER JOIN (USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID) ON CHECKINOUT.USERID = USERINFO.USERID"
-            ' Dates go inside # # literals, formatted as ShortDate in the current culture. The end
-            ' bound is 23:59 of the last day, so the whole range from the start date to the
-            ' evening of the end date is covered.
-            sql &= " Where (CHECKINOUT.CHECKTIME  between #" & FormatDateTime(DateTimePicker1.Value, DateFormat.ShortDate) & "# And #" & FormatDateTime(DateTimePicker2.Value, DateFormat.ShortDate) _
-                     & " 23:59#)"
+            ' Dates go inside # # literals, formatted as MM/dd/yyyy in the invariant culture. The end
+            ' bound is 23:59:59 of the last day, so the whole range from the start date to the
+            ' end of the end date is covered.
+            sql &= " Where (CHECKINOUT.CHECKTIME  between #" & DateTimePicker1.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# And #" & DateTimePicker2.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) _
+                     & " 23:59:59#)"
             sql &= " ORDER by CHECKINOUT.CHECKTIME ASC "
 
 
@@ -848,6 +858,7 @@ Public Class pupup_reportofDay
         Catch ex As Exception
             ErrorLog(ex)
         End Try
+        MDIParentmain.DisConnectDB()
     End Sub
 
 #End Region
@@ -881,21 +892,29 @@ Public Class pupup_reportofDay
         ' An end date before the start date only shows a message, and no report is built.
         If DateTimePicker2.Value < DateTimePicker1.Value Then
             MsgBox("เวลาเริ่มต้นต้องมากกว่าช่วงเวลาสิ้นสุด")
+            ProgressBar1.Visible = False
         Else
-            If DateTimePicker2.Value.Month = DateTimePicker1.Value.Month Then
+            Dim monthSpan As Integer = (DateTimePicker2.Value.Year - DateTimePicker1.Value.Year) * 12 + DateTimePicker2.Value.Month - DateTimePicker1.Value.Month
+            If monthSpan = 0 Then
                 ' Within one month the gap must be at least 6 days: day 1 to day 7 passes, day 1
                 ' to day 6 is rejected.
                 If DateTimePicker2.Value.Day - DateTimePicker1.Value.Day < 6 Then
                     MsgBox("ช่วงเวลาอย่างน้อย 1 สัปดาห์")
+                    ProgressBar1.Visible = False
                     Exit Sub
                 End If
-            ElseIf DateTimePicker2.Value.Month > DateTimePicker1.Value.Month Then
-                ' Into a later month the end day must be smaller than the start day: the 15th to
+            ElseIf monthSpan = 1 Then
+                ' Into the next month the end day must be smaller than the start day: the 15th to
                 ' the 14th passes, the 15th to the 15th is rejected.
                 If DateTimePicker2.Value.Day >= DateTimePicker1.Value.Day Then
                     MsgBox("สามารถกำหมดช่วงได้ไม่เกิน 1 รอบเดือน")
+                    ProgressBar1.Visible = False
                     Exit Sub
                 End If
+            Else
+                MsgBox("สามารถกำหมดช่วงได้ไม่เกิน 1 รอบเดือน")
+                ProgressBar1.Visible = False
+                Exit Sub
             End If
 
             Dim ds As DataSet = GetDataDS(sql, "", Nothing)
