@@ -141,10 +141,10 @@ Public Class DatabaseTests
     Public Sub LeaveTypesAddEditAndDelete()
         Program.Run(Sub()
                         Program.Start()
-                        ' With no leave type at all the form opens on an error, so there is one already.
+                        ' One leave type is there already.
                         PremiumTime.FunctionMain.SetValue("INSERT INTO LEAVECLASS (LEAVENAME, REPORTSYMBOL) VALUES ('Sick Leave', 'SL')")
                         PremiumTime.FunctionMain.SetValue("INSERT INTO USER_SPEDAY (Badgenumber, REPORTSYMBL, YUANYING) VALUES ('1', 'V', 'holiday')")
-                        Dim shown As Integer
+                        Dim shown, left As Integer
                         UI.Answer(Steps(Of PremiumTime.Gardezo_Vacation)(
                             Sub(f)
                                 f.btadd.PerformClick()
@@ -160,15 +160,20 @@ Public Class DatabaseTests
                                 added = f.T1.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString() = "VC").Index
                                 ClickCell(f.T1, added)
                                 f.btdelete.PerformClick()
+                                ' Deleting the last one leaves the list empty.
+                                ClickCell(f.T1, 0)
+                                f.btdelete.PerformClick()
+                                left = f.T1.Rows.Count
                                 f.DialogResult = DialogResult.Cancel
-                            End Sub), DialogResult.OK, DialogResult.OK, DialogResult.OK)
+                            End Sub), DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK)
                         Program.OpenNode("C6")
-                        Assert.Equal({"Saved successfully.", "Completed successfully.", "Do you want to delete now?"}, UI.Messages)
+                        Assert.Equal({"Saved successfully.", "Completed successfully.", "Do you want to delete now?", "Do you want to delete now?"}, UI.Messages)
                         Assert.Equal(2, shown)
+                        Assert.Equal(0, left)
                         ' The leave records follow the new symbol.
                         Assert.Equal("VC", Scalar("SELECT REPORTSYMBL FROM USER_SPEDAY WHERE Badgenumber = '1'"))
                         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM LEAVECLASS WHERE LEAVENAME = 'Vacation'"))
-                        Assert.Equal("1", Scalar("SELECT COUNT(*) FROM LEAVECLASS"))
+                        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM LEAVECLASS"))
                     End Sub)
     End Sub
 

@@ -159,6 +159,36 @@ Public Class ReportTests
                     End Sub)
     End Sub
 
+    ' A start later in the day than the end still counts the end day, a punch in a day's last
+    ' minute belongs to that day, and a search that finds nothing empties the grid.
+    <Fact>
+    Public Sub CalculationTakesWholeDaysAndEmptiesTheGridWhenNothingIsFound()
+        Program.Run(Sub()
+                        StartSeeded()
+                        PremiumTime.FunctionMain.SetValue("INSERT INTO CHECKINOUT (Badgenumber, CHECKTIME, CHECKTYPE, VERIFYCODE, SENSORID, sn) VALUES ('1', #12/04/2026 23:59:30#, 'O', 1, '1', 'S')")
+                        Program.Main.ToolStripButton4.PerformClick()
+                        Dim frm = Program.OpenForm(Of PremiumTime.frm_calculetor)()
+                        PickAllEmployees(frm.TreeView1, frm.btselectall)
+                        For t = 0 To 1
+                            frm.TabControl2.SelectedIndex = t
+                            frm.DateTimePicker1.Value = New Date(2026, 12, 1, 15, 0, 0)
+                            frm.DateTimePicker2.Value = New Date(2026, 12, 4, 9, 0, 0)
+                            frm.btsearh.PerformClick()
+                            WaitFor(Function() frm.btsearh.Enabled)
+                        Next
+                        Dim days = Enumerable.Range(0, frm.DataGridView5.Rows.Count).Select(Function(r) Cells(frm.DataGridView5, r))
+                        Assert.Equal(8, days.Count())
+                        Assert.Contains(days, Function(c) c.Contains("23:59"))
+                        frm.TabControl2.SelectedIndex = 0
+                        Assert.True(frm.DataGridView2.Rows.Count > 0)
+                        frm.DateTimePicker1.Value = New Date(2026, 11, 1)
+                        frm.DateTimePicker2.Value = New Date(2026, 11, 2)
+                        frm.btsearh.PerformClick()
+                        WaitFor(Function() frm.btsearh.Enabled)
+                        Assert.Equal(0, frm.DataGridView2.Rows.Count)
+                    End Sub)
+    End Sub
+
     <Fact>
     Public Sub CalculationStopEndsARunningSearch()
         Program.Run(Sub()
