@@ -58,27 +58,27 @@ Public Class Gardezo_Optionshift
         Catch ex As Exception
         End Try
 
-        Dim dsds As DataSet
+        Dim dsShifts As DataSet
         Dim sSql As String = ""
 
         sSql = " SELECT NUM_RUNID,NAME"
         sSql += " FROM NUM_RUN"
 
-        dsds = GetDataDS(sSql, "", Nothing)
+        dsShifts = GetDataDS(sSql, "", Nothing)
 
-        If dsds.Tables(0).Rows.Count <> 0 Then
+        If dsShifts.Tables(0).Rows.Count <> 0 Then
             Try
                 ' The first shift's id is stored so the setting holds a valid shift before the
                 ' user picks one.
-                My.Settings.NUMRUNIDEMPLO = dsds.Tables(0).Rows(0)!NUM_RUNID.ToString
+                My.Settings.NUMRUNIDEMPLO = dsShifts.Tables(0).Rows(0)!NUM_RUNID.ToString
                 My.Settings.Save()
             Catch ex As Exception
             End Try
 
             ' Column 0 is the id and column 1 the name, following the SELECT order.
-            ComboBox1.ValueMember = dsds.Tables(0).Columns(0).ColumnName
-            ComboBox1.DisplayMember = dsds.Tables(0).Columns(1).ColumnName
-            ComboBox1.DataSource = dsds.Tables(0)
+            ComboBox1.ValueMember = dsShifts.Tables(0).Columns(0).ColumnName
+            ComboBox1.DisplayMember = dsShifts.Tables(0).Columns(1).ColumnName
+            ComboBox1.DataSource = dsShifts.Tables(0)
 
         Else
             GoTo Line1
@@ -158,31 +158,31 @@ Line1:
         Dim SE2 As Date = DateTimePicker2.Value.Date
         ' If the existing shifts were never loaded, no clash is checked and every employee passes.
         If ShipTemp IsNot Nothing Then
-            Dim dfd As Boolean = True
+            Dim noClash As Boolean = True
             For Each EMTemp As String In sValID.Replace("'", "").Split(","c).Select(Function(sId) sId.Trim())
-                dfd = True
-                For Each word As DataRow In ShipTemp.Select("Badgenumber = '" & EMTemp & "'")
+                noClash = True
+                For Each shiftRow As DataRow In ShipTemp.Select("Badgenumber = '" & EMTemp & "'")
                     ' Any shared day counts as a clash: the four tests cover the new range
                     ' starting inside, ending inside, or fully containing an existing one. Bounds
                     ' are inclusive, so an existing range of days 1 to 10 and a new one of days 10
                     ' to 12 conflict.
-                    If ST1 >= CDate(word("STARTDATE")).Date And ST1 <= CDate(word("ENDDATE")).Date Then
-                        dfd = False
+                    If ST1 >= CDate(shiftRow("STARTDATE")).Date And ST1 <= CDate(shiftRow("ENDDATE")).Date Then
+                        noClash = False
                         Exit For
-                    ElseIf SE2 >= CDate(word("STARTDATE")).Date And SE2 <= CDate(word("ENDDATE")).Date Then
-                        dfd = False
+                    ElseIf SE2 >= CDate(shiftRow("STARTDATE")).Date And SE2 <= CDate(shiftRow("ENDDATE")).Date Then
+                        noClash = False
                         Exit For
-                    ElseIf CDate(word("STARTDATE")).Date >= ST1 And CDate(word("STARTDATE")).Date <= SE2 Then
-                        dfd = False
+                    ElseIf CDate(shiftRow("STARTDATE")).Date >= ST1 And CDate(shiftRow("STARTDATE")).Date <= SE2 Then
+                        noClash = False
                         Exit For
-                    ElseIf CDate(word("ENDDATE")).Date >= ST1 And CDate(word("ENDDATE")).Date <= SE2 Then
-                        dfd = False
+                    ElseIf CDate(shiftRow("ENDDATE")).Date >= ST1 And CDate(shiftRow("ENDDATE")).Date <= SE2 Then
+                        noClash = False
                         Exit For
                     End If
                 Next
                 ' Every employee is checked and reported, so one run shows all clashes instead of
                 ' only the first.
-                If dfd = False Then
+                If noClash = False Then
                     MsgBox("ID '" & EMTemp & "' is time dupicate", MsgBoxStyle.Critical)
                     bRes = False
                 End If

@@ -39,7 +39,7 @@ Public Class Popupreport
     ''' Lists the employees of the node named sDp, either a department or a whole company. An empty
     ''' result leaves the list empty.
     ''' </summary>
-    Private Function sNameFunction(ByVal sDp As String)
+    Private Function LoadNodeEmployees(ByVal sDp As String)
         Try
             CheckedListBox1.Items.Clear()
         Catch ex As Exception
@@ -87,7 +87,7 @@ Public Class Popupreport
 
     ''' <summary>
     ''' Builds one root node per company keyed by COMID, with one child per department keyed by
-    ''' DEPTID. sNameFunction later reads these keys back from the node's Name.
+    ''' DEPTID. LoadNodeEmployees later reads these keys back from the node's Name.
     ''' </summary>
     Public Sub DepartmenNode()
         Try
@@ -246,7 +246,7 @@ Public Class Popupreport
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Try
             ' SelectedNode.Name holds COMID for a root node and DEPTID for a child node.
-            sNameFunction(TreeView1.SelectedNode.Name)
+            LoadNodeEmployees(TreeView1.SelectedNode.Name)
         Catch ex As Exception
 
         End Try
@@ -301,37 +301,37 @@ Public Class Popupreport
                                 Dim COutTime As String = ""
                                 Dim COutoutstatus As String = ""
 
-                                Dim xxxx As DataRow
-                                xxxx = dtSet.Tables("_rowdata").NewRow
+                                Dim logRow As DataRow
+                                logRow = dtSet.Tables("_rowdata").NewRow
                                 ' Each field falls back to an empty string, so one unreadable
                                 ' column blanks that cell without losing the row.
                                 Try
-                                    xxxx("_r1") = Dts.Tables(0).Rows(j)("Badgenumber").ToString & ""
+                                    logRow("_r1") = Dts.Tables(0).Rows(j)("Badgenumber").ToString & ""
                                 Catch ex As Exception
-                                    xxxx("_r1") = ""
+                                    logRow("_r1") = ""
                                 End Try
                                 Try
-                                    xxxx("_r2") = Dts.Tables(0).Rows(j)("Name").ToString & ""
+                                    logRow("_r2") = Dts.Tables(0).Rows(j)("Name").ToString & ""
                                 Catch ex As Exception
-                                    xxxx("_r2") = ""
+                                    logRow("_r2") = ""
                                 End Try
                                 Try
-                                    xxxx("_r3") = Dts.Tables(0).Rows(j)("DEPTNAME").ToString & ""
+                                    logRow("_r3") = Dts.Tables(0).Rows(j)("DEPTNAME").ToString & ""
                                 Catch ex As Exception
-                                    xxxx("_r3") = ""
+                                    logRow("_r3") = ""
                                 End Try
                                 Try
                                     ' HH gives a 24-hour clock, so 2:05:09 PM prints as 14:05:09.
-                                    xxxx("_r4") = Format(Dts.Tables(0).Rows(j)("CHECKTIME"), "dd/MM/yyyy HH:mm:ss")
+                                    logRow("_r4") = Format(Dts.Tables(0).Rows(j)("CHECKTIME"), "dd/MM/yyyy HH:mm:ss")
                                 Catch ex As Exception
-                                    xxxx("_r4") = ""
+                                    logRow("_r4") = ""
                                 End Try
                                 Try
                                     SetLabelbox(sInTime & "" & COutTime, Label3)
                                 Catch ex As Exception
                                 End Try
 
-                                dtSet.Tables("_rowdata").Rows.Add(xxxx)
+                                dtSet.Tables("_rowdata").Rows.Add(logRow)
                             End If
                             Application.DoEvents()
                             If RsetThread = True Then

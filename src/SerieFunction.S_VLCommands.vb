@@ -400,7 +400,7 @@ Retrycmdsend:
                     Dim UserIdGetLog As Integer
                     If res_code = 0 Then
                         Dim CountLog As Integer = ResultGetLog.result_data.logsCount
-                        Dim SatuanWaktu As String = String.Empty
+                        Dim logTimeText As String = String.Empty
                         Dim strYear As String = String.Empty
                         Dim strLastSingleDate As String = String.Empty
                         Dim strHour As String = String.Empty
@@ -417,8 +417,8 @@ Retrycmdsend:
                             strMinutes = ResultGetLog.result_data.logs(index).time.Substring(10, 2)
                             strSecond = ResultGetLog.result_data.logs(index).time.Substring(12, 2)
 
-                            SatuanWaktu = strYear & "-" & strmonth & "-" & strLastSingleDate & " " & strHour & ":" & strMinutes & ":" & strSecond
-                            Dim vDateTimeLog As DateTime = DateTime.ParseExact(SatuanWaktu, "yyyy-MM-dd HH:mm:ss", New CultureInfo("en-US"))
+                            logTimeText = strYear & "-" & strmonth & "-" & strLastSingleDate & " " & strHour & ":" & strMinutes & ":" & strSecond
+                            Dim vDateTimeLog As DateTime = DateTime.ParseExact(logTimeText, "yyyy-MM-dd HH:mm:ss", New CultureInfo("en-US"))
 
                             Dim NewGlog As GLOG = New GLOG
                             NewGlog.ENROLLID = UserIdGetLog
@@ -493,7 +493,7 @@ Retrycmdsend:
                     Dim CountFirstPage As Integer = CInt(CountAllLog / PageCount)
 
                     If CountFirstPage <= 0 Then
-                        Dim SatuanWaktu As String = String.Empty
+                        Dim logTimeText As String = String.Empty
                         Dim strDateNonLoop As String = String.Empty
                         Dim stryear As String = String.Empty
                         Dim strHour As String = String.Empty
@@ -509,8 +509,8 @@ Retrycmdsend:
                             strMinutes = ResultGetLogPage.result_data.logs(index).time.Substring(10, 2)
                             strSecond = ResultGetLogPage.result_data.logs(index).time.Substring(12, 2)
 
-                            SatuanWaktu = stryear & "-" & strmonth & "-" & strDateNonLoop & " " & strHour & ":" & strMinutes & ":" & strSecond
-                            Dim vDateTimeLog As DateTime = DateTime.ParseExact(SatuanWaktu, "yyyy-MM-dd HH:mm:ss", New CultureInfo("en-US"))
+                            logTimeText = stryear & "-" & strmonth & "-" & strDateNonLoop & " " & strHour & ":" & strMinutes & ":" & strSecond
+                            Dim vDateTimeLog As DateTime = DateTime.ParseExact(logTimeText, "yyyy-MM-dd HH:mm:ss", New CultureInfo("en-US"))
 
                             Dim NewGlog As GLOG = New GLOG
                             NewGlog.ENROLLID = UserIdGetLog
@@ -557,7 +557,7 @@ Retrycmdsend2:
                                 Dim strHourLoopAfterOneAfterOne As String = String.Empty
                                 Dim strMinutesLoopAfterOne As String = String.Empty
                                 Dim strSecondLoopAfterOne As String = String.Empty
-                                Dim SatuanWaktuLoopAfterOne As String = String.Empty
+                                Dim logTimeTextLoopAfterOne As String = String.Empty
                                 Dim stryearLoopAfterOne As String = String.Empty
                                 Dim strmonthLoopAfterOne As String = String.Empty
                                 For index As Integer = 0 To ResultGetLogPageLoopAfterOne.result_data.logs.Length - 1
@@ -572,8 +572,8 @@ Retrycmdsend2:
                                     strMinutesLoopAfterOne = ResultGetLogPageLoopAfterOne.result_data.logs(index).time.Substring(10, 2)
                                     strSecondLoopAfterOne = ResultGetLogPageLoopAfterOne.result_data.logs(index).time.Substring(12, 2)
 
-                                    SatuanWaktuLoopAfterOne = stryearLoopAfterOne & "-" & strmonthLoopAfterOne & "-" & strDateLoopAfterOne & " " & strHourLoopAfterOneAfterOne & ":" & strMinutesLoopAfterOne & ":" & strSecondLoopAfterOne
-                                    Dim vDateTimeLog As DateTime = DateTime.ParseExact(SatuanWaktuLoopAfterOne, "yyyy-MM-dd HH:mm:ss", New CultureInfo("en-US"))
+                                    logTimeTextLoopAfterOne = stryearLoopAfterOne & "-" & strmonthLoopAfterOne & "-" & strDateLoopAfterOne & " " & strHourLoopAfterOneAfterOne & ":" & strMinutesLoopAfterOne & ":" & strSecondLoopAfterOne
+                                    Dim vDateTimeLog As DateTime = DateTime.ParseExact(logTimeTextLoopAfterOne, "yyyy-MM-dd HH:mm:ss", New CultureInfo("en-US"))
 
                                     Dim NewGlog As GLOG = New GLOG
                                     NewGlog.ENROLLID = UserIdGetLogLoopAfterOne

@@ -251,7 +251,7 @@ Public Class frm_ExportText
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Try
             ' The selected node's Name is the COMID or DEPTID set in DepartmenNode.
-            sNameFunction(TreeView1.SelectedNode.Name)
+            LoadNodeEmployees(TreeView1.SelectedNode.Name)
             MDIParentmain.DisConnectDB()
         Catch ex As Exception
             ErrorLog(ex)
@@ -270,7 +270,7 @@ Public Class frm_ExportText
         ToolStripButton10.Enabled = Not (TabControl1.SelectedIndex = 3)
     End Sub
 
-    Private Function sNameFunction(ByVal sDp As String)
+    Private Function LoadNodeEmployees(ByVal sDp As String)
         Try
             ' The list is cleared first, so a failed query leaves it empty rather than showing the
             ' previous node's staff.
@@ -344,7 +344,7 @@ Public Class frm_ExportText
             ds.Tables(0).Rows.Remove(dr(0))
             ds.Tables(0).Rows.InsertAt(drRow, 0)
             For Node As Integer = 0 To ds.Tables(0).Rows.Count - 1
-                ' The node key is the COMID, and it is handed to sNameFunction when the node is
+                ' The node key is the COMID, and it is handed to LoadNodeEmployees when the node is
                 ' selected. Image 0 is used for companies.
                 TreeView1.Nodes.Add(ds.Tables(0).Rows(Node)("COMID").ToString, ds.Tables(0).Rows(Node)("COMNAMETH").ToString, 0, 0)
                 Try

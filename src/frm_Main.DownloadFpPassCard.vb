@@ -434,7 +434,7 @@ Partial Public Class frm_Main
     ''' For example, "-1" becomes FFFFFFFFFFFFFFFF, then FFFFFFFF, then "4294967295". An empty
     ''' string throws at Substring(0, 1).
     ''' </summary>
-    Private Function SurroundingSub(ByVal cardno As String)
+    Private Function ToUnsignedCardNumber(ByVal cardno As String)
         Dim substr = cardno.Substring(0, 1)
         If substr = "-" Then
             Dim sReturn As String = Nothing

@@ -20,21 +20,21 @@ Partial Public Class frm_Main
         Dim dtlog As DataTable
         Dim provider As CultureInfo = New CultureInfo("en-US")
         isConnect = False
-        Dim ForEach2 As String()
+        Dim dvInfo As String()
         ' This is loaded once for all devices. Rows inserted during this run are not added to it.
         dtlog = FunctionMain.GetData("SELECT * FROM CHECKINOUT ")
-        For Each ForEach2 In ListSelectDV
+        For Each dvInfo In ListSelectDV
             ' The DNS host is replaced by its IP inside the shared array, so ListSelectDV holds
             ' the IP afterwards.
-            If ForEach2(3) = "DNS" Then
-                ForEach2(4) = URLToIP(ForEach2(4))
+            If dvInfo(3) = "DNS" Then
+                dvInfo(4) = URLToIP(dvInfo(4))
             End If
-            ForEach2(6) = GetDvPassword(ForEach2(0))
-            Serie = GetSeries(ForEach2(2))
-            SerieFunction.strConn = ForEach2
+            dvInfo(6) = GetDvPassword(dvInfo(0))
+            Serie = GetSeries(dvInfo(2))
+            SerieFunction.strConn = dvInfo
             ' SB100 is True only when the connection model is 4.
-            SerieFunction.SB100 = SerieFunction.GetConnectionModel(ForEach2(2)) = 4
-            Dim DeviceNo As String = ForEach2(0)
+            SerieFunction.SB100 = SerieFunction.GetConnectionModel(dvInfo(2)) = 4
+            Dim DeviceNo As String = dvInfo(0)
             Dim CountError As Integer = 0
             Dim CountSuccess As Integer = 0
             Dim CountSkip As Integer = 0
@@ -44,7 +44,7 @@ Partial Public Class frm_Main
 
             ' When statusConn is true the open connection is reused, and it is left open at the
             ' end of this device's pass.
-            If CBool(statusConn) Then isConnect = True Else isConnect = Connecting(ForEach2)
+            If CBool(statusConn) Then isConnect = True Else isConnect = Connecting(dvInfo)
 
             Wait._StrShow = "Query log from device " & DeviceNo & " ...."
             Wait.Start()

@@ -381,11 +381,11 @@ Partial Public Class frm_Main
         T.Start()
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        Dim logic As New gardezo_LogImage
-        logic.arrImage = arrImage
+        Dim logImageForm As New gardezo_LogImage
+        logImageForm.arrImage = arrImage
         ' The image viewer takes its count from the entries currently shown in CheckedListBox1.
-        logic.CountArr = CheckedListBox1.Items.Count
-        logic.Show()
+        logImageForm.CountArr = CheckedListBox1.Items.Count
+        logImageForm.Show()
     End Sub
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         BusyFunction()

@@ -269,11 +269,11 @@ Partial Public Class frm_Main
                 ' spin box is rounded rather than sent as it is.
                 Dim ConvertINTUserID As Integer = Convert.ToInt32(txtid.Value)
                 Dim ConvertSTRUserID As String = ConvertINTUserID.ToString
-                Dim Prime As New User
+                Dim deviceUser As New User
                 Dim StringNamex As String = ""
-                Prime.DIN = Convert.ToUInt64(ConvertSTRUserID)
+                deviceUser.DIN = Convert.ToUInt64(ConvertSTRUserID)
                 StringNamex = txtname.Text
-                Prime.UserName = StringNamex
+                deviceUser.UserName = StringNamex
                 ' An empty name stops here, before any device is contacted.
                 If StringNamex = "" Then
                     Return False
@@ -286,7 +286,7 @@ Partial Public Class frm_Main
                     End If
                 ElseIf Serie.Contains("8") = True Then
                     If Serie.Contains("8") = True And SerieFunction.SB100 = True Then
-                        If Dll.SetName(Prime) = True Then
+                        If Dll.SetName(deviceUser) = True Then
                             SetEnableObjs(True, GroupBox3)
                             SetEnableObjs(True, GroupBox4)
                             Return True

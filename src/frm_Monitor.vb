@@ -210,7 +210,7 @@ Public Class frm_Monitor
         ' Each punch resets the countdown to 5, so DisDB does not disconnect the database while a
         ' batch is being written.
         While QueRecText.Count > 0
-            secRevoke()
+            ResetDisconnectCountdown()
             _swip = True
             rec = QueRecText.Dequeue
             check = False
@@ -304,14 +304,14 @@ Public Class frm_Monitor
         If _sec = 0 Then
             If _fDisconnect = True Then
                 DisConnectDB()
-                secRevoke()
+                ResetDisconnectCountdown()
                 _swip = False
             End If
         Else
             _sec -= 1
         End If
     End Sub
-    Private Sub secRevoke()
+    Private Sub ResetDisconnectCountdown()
         _sec = 5
     End Sub
 

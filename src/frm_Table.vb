@@ -152,12 +152,12 @@ Public Class frm_Table
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Try
             MDIParentmain.ConnectDB()
-            Dim sWLnssnsurl As String = ""
-            sWLnssnsurl = "INSERT INTO NUM_RUN(NAME,CYLE,UNITS)Values("
-            sWLnssnsurl = sWLnssnsurl + "'New Shift' ,"
-            sWLnssnsurl = sWLnssnsurl + "'1',"
-            sWLnssnsurl = sWLnssnsurl + "'1' )"
-            SetValue(sWLnssnsurl)
+            Dim sqlInsertShift As String = ""
+            sqlInsertShift = "INSERT INTO NUM_RUN(NAME,CYLE,UNITS)Values("
+            sqlInsertShift = sqlInsertShift + "'New Shift' ,"
+            sqlInsertShift = sqlInsertShift + "'1',"
+            sqlInsertShift = sqlInsertShift + "'1' )"
+            SetValue(sqlInsertShift)
             tview()
             Try
                 tview()

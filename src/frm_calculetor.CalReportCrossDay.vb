@@ -12,7 +12,7 @@ Partial Public Class frm_calculetor
         Try
             Dim dgv As New DataGridView
             Dim dtSource As New DataTable
-            Dim str2 As String = ""
+            Dim sqlWH As String = ""
             Dim str3 As String = ""
             Dim strSQL As String = ""
             Dim strName As String = ""
@@ -31,11 +31,11 @@ Partial Public Class frm_calculetor
 
             For i As Integer = 0 To CheckedListBox1.Items.Count - 1
                 If CheckedListBox1.GetItemCheckState(i) = CheckState.Checked Then
-                    If str2 <> "" Then
-                        str2 = str2 + ","
+                    If sqlWH <> "" Then
+                        sqlWH = sqlWH + ","
                     End If
                     ' Single quotes are doubled so the IN list stays a valid SQL literal.
-                    str2 = str2 + "'" + cutstring(CheckedListBox1.Items(i)).ToString.Replace("'", "''") & "'"
+                    sqlWH = sqlWH + "'" + cutstring(CheckedListBox1.Items(i)).ToString.Replace("'", "''") & "'"
                 End If
             Next
             ' Each picker pair joins a date with a time to make the bounds of the punch query.
@@ -45,7 +45,7 @@ Partial Public Class frm_calculetor
             strSQL = " SELECT CHECKINOUT.sn,USERINFO.Badgenumber, USERINFO.Name as UN, USERINFO.SSN, CHECKINOUT.SENSORID,USERINFO.CardNo, USERINFO.DEFAULTDEPTID,DEPARTMENTS.DEPTNAME, NUM_RUN.NAME,CHECKINOUT.CHECKTIME "
             strSQL = strSQL & " FROM ((CHECKINOUT INNER JOIN (USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID) ON CHECKINOUT.Badgenumber = USERINFO.Badgenumber)"
             strSQL = strSQL & " INNER JOIN (USER_OF_RUN INNER JOIN (NUM_RUN_DEIL INNER JOIN NUM_RUN ON NUM_RUN_DEIL.NUM_RUNID = NUM_RUN.NUM_RUNID ) ON USER_OF_RUN.NUM_OF_RUN_ID = NUM_RUN_DEIL.NUM_RUNID) ON CHECKINOUT.Badgenumber = USER_OF_RUN.Badgenumber)"
-            strSQL = strSQL & " Where USERINFO.Badgenumber IN (" & str2 & ")  and (CHECKINOUT.CHECKTIME  between @TIME1 And @TIME2)"
+            strSQL = strSQL & " Where USERINFO.Badgenumber IN (" & sqlWH & ")  and (CHECKINOUT.CHECKTIME  between @TIME1 And @TIME2)"
             strSQL = strSQL & " GROUP BY USERINFO.Badgenumber, CHECKINOUT.CHECKTIME,USERINFO.Name,USERINFO.SSN, CHECKINOUT.SENSORID,USERINFO.CardNo, USERINFO.DEFAULTDEPTID,DEPARTMENTS.DEPTNAME, NUM_RUN.NAME,CHECKINOUT.sn"
             strSQL = strSQL & " ORDER by  {0},CHECKINOUT.CHECKTIME"
 
@@ -54,7 +54,7 @@ Partial Public Class frm_calculetor
             mondata.Add("@TIME2", OutTime)
 
             ' With no employee checked, no queries run. The grid is already cleared at this point.
-            If str2 = "" Then
+            If sqlWH = "" Then
                 Exit Sub
             End If
 
@@ -68,11 +68,11 @@ Partial Public Class frm_calculetor
                 dtChk = GetDataWithDate(String.Format(strSQL, strSSN), mondata)
             End Try
 
-            Dim dtSreUp As DataTable
-            strSQL = "SELECT * FROM USER_SPEDAY  WHERE Badgenumber IN (" & str2 & ") "
-            dtSreUp = GetData(strSQL)
-            If Not dtSreUp Is Nothing Then
-                For Each row As DataRow In dtSreUp.Rows
+            Dim dtSpecialDays As DataTable
+            strSQL = "SELECT * FROM USER_SPEDAY  WHERE Badgenumber IN (" & sqlWH & ") "
+            dtSpecialDays = GetData(strSQL)
+            If Not dtSpecialDays Is Nothing Then
+                For Each row As DataRow In dtSpecialDays.Rows
                     ' This removes the time part. A leave starting at 08:00 would otherwise fail
                     ' the STARTSPECDAY <= midnight test below on its own first day.
                     row("STARTSPECDAY") = Date.Parse((row("STARTSPECDAY") & "")).ToShortDateString
@@ -81,7 +81,7 @@ Partial Public Class frm_calculetor
             End If
 
             Dim dtUFrun As DataTable
-            strSQL = "SELECT * FROM  UFRUN  WHERE Badgenumber IN (" & str2 & ")  "
+            strSQL = "SELECT * FROM  UFRUN  WHERE Badgenumber IN (" & sqlWH & ")  "
             dtUFrun = GetData(strSQL)
 
             Dim dtHoliday As DataTable
@@ -89,7 +89,7 @@ Partial Public Class frm_calculetor
             dtHoliday = GetData(strSQL)
 
             strSQL = " SELECT USERINFO.Badgenumber,USERINFO.SSN, USERINFO.Name, USERINFO.USERID, USERINFO.SSN, DEPARTMENTS.DEPTNAME"
-            strSQL = strSQL & " FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID WHERE Badgenumber IN (" & str2 & ") "
+            strSQL = strSQL & " FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID WHERE Badgenumber IN (" & sqlWH & ") "
             strSQL = strSQL & " ORDER by {0}   "
 
             Dim Usertable As DataTable
@@ -266,8 +266,8 @@ Partial Public Class frm_calculetor
                             SpecDate = dtHoliday.Select("STARTTIME = #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                         End If
 
-                        If Not dtSreUp Is Nothing Then
-                            checkAbs = dtSreUp.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime).Length > 0
+                        If Not dtSpecialDays Is Nothing Then
+                            checkAbs = dtSpecialDays.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime).Length > 0
                         End If
                         If Not dtUFrun Is Nothing Then
                             checkout = dtUFrun.Select("Badgenumber = '" & RwU("Badgenumber") & "' AND (STARTDATE <= #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy", enUS) & "# AND ENDDATE >=  #" & DateTimePicker1.Value.AddDays(k).ToString("MM/dd/yyyy", enUS) & "# )").Length = 0
@@ -294,9 +294,9 @@ Partial Public Class frm_calculetor
                         End If
 
                         If checkAbs = True Then
-                            gcalbox = FunctionMain.GetValue(("SELECT LEAVENAME FROM LEAVECLASS WHERE REPORTSYMBOL = '" & CStr(dtSreUp.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("REPORTSYMBL") & "").Replace("'", "''") & "' "))
-                            If (dtSreUp.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("YUANYING") & "") <> "" Then
-                                gcalbox = gcalbox + (" (" & dtSreUp.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("YUANYING") & ")")
+                            gcalbox = FunctionMain.GetValue(("SELECT LEAVENAME FROM LEAVECLASS WHERE REPORTSYMBOL = '" & CStr(dtSpecialDays.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("REPORTSYMBL") & "").Replace("'", "''") & "' "))
+                            If (dtSpecialDays.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("YUANYING") & "") <> "" Then
+                                gcalbox = gcalbox + (" (" & dtSpecialDays.Select("Badgenumber = '" + RwU("Badgenumber") + "' " & strEndDateTime)(0)("YUANYING") & ")")
                             End If
 
                         ElseIf SpecDate = False Then

@@ -45,7 +45,7 @@ Partial Public Class frm_calculetor
             Dim oat As String
             Dim dtWorkArray As New DataTable
             Dim dtArray As New DataTable
-            Dim dtspため As New DataTable
+            Dim dtSpecialDays As New DataTable
             Dim dtrunn As New DataTable
             Dim sqlWH As String = ""
             Try
@@ -100,9 +100,9 @@ Partial Public Class frm_calculetor
             ' date and time bounds.
             parameterList.Add("@TIME1", DateTimePicker1.Value.Date)
             parameterList.Add("@TIME2", DateTimePicker2.Value)
-            dtspため = GetDataWithDate(sqlLog, parameterList)
-            If dtspため IsNot Nothing Then
-                For Each dr As DataRow In dtspため.Rows
+            dtSpecialDays = GetDataWithDate(sqlLog, parameterList)
+            If dtSpecialDays IsNot Nothing Then
+                For Each dr As DataRow In dtSpecialDays.Rows
                     ' The time part is dropped so the ConditionSPDate range test compares whole
                     ' days.
                     dr("STARTSPECDAY") = DateTime.Parse(dr("STARTSPECDAY") & "").ToShortDateString
@@ -181,8 +181,8 @@ Partial Public Class frm_calculetor
                     Dim ConditionCheckTime As String = ""
                     Dim ConditionSPDate As String = ""
                     Dim Checkholiday As Boolean = False
-                    Dim isDaynonght As Boolean = False
-                    Dim isdeilht As Boolean = False
+                    Dim isSpecialDay As Boolean = False
+                    Dim hasNoShiftOnDay As Boolean = False
                     Dim IsTimeCheck As Integer = 0
                     Dim CheckCHECKINTime As DateTime = DateTimePicker1.Value.AddDays(m).ToString
                     Dim ChecklastRowinTable As Boolean = False
@@ -391,16 +391,16 @@ Partial Public Class frm_calculetor
                     If dtArray IsNot Nothing Then
                         Checkholiday = dtArray.Select("STARTTIME = #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "#").Length > 0
                     End If
-                    If Not String.IsNullOrEmpty(ConditionSPDate) And dtspため IsNot Nothing Then
-                        isDaynonght = dtspため.Select("Badgenumber = '" + dr("Badgenumber") + "' " & ConditionSPDate).Length > 0
+                    If Not String.IsNullOrEmpty(ConditionSPDate) And dtSpecialDays IsNot Nothing Then
+                        isSpecialDay = dtSpecialDays.Select("Badgenumber = '" + dr("Badgenumber") + "' " & ConditionSPDate).Length > 0
                     End If
                     If dtrunn IsNot Nothing Then
-                        isdeilht = dtrunn.Select("Badgenumber = '" & dr("Badgenumber") & "' AND (STARTDATE <= #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "# AND ENDDATE >=  #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "# )").Length = 0
+                        hasNoShiftOnDay = dtrunn.Select("Badgenumber = '" & dr("Badgenumber") & "' AND (STARTDATE <= #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "# AND ENDDATE >=  #" & DateTimePicker1.Value.AddDays(m).ToString("MM/dd/yyyy", enUS) & "# )").Length = 0
                     End If
                     If Checkholiday Then
                         AcctHoliday += 1
                     Else
-                        If isdeilht Then '' khồng xep calu
+                        If hasNoShiftOnDay Then '' khồng xep calu
                             AcctHoliday += 1
                             Checkholiday = True
                         Else
@@ -414,7 +414,7 @@ Partial Public Class frm_calculetor
 
                     ' A day is counted as absent in AcctLate only when it is not a special day,
                     ' not an off day, and has no punch inside either window.
-                    If isDaynonght Then
+                    If isSpecialDay Then
                         AcctinMinute += 1
                         If IsTimeCheck = 1 Then
                             AcctinHour += IsTimeCheck

@@ -25,7 +25,7 @@ Partial Public Class frm_calculetor
             Dim dratten As Integer = 0
             Dim CheckTime_Work = 0
             Dim CheckTime_Leave = 0
-            Dim sampL As String = ""
+            Dim sqlLog As String = ""
             Dim CSUFLateminutes = 0
             Dim CheckTime_Absent = 0
             Dim CSUFLateTimes = 0
@@ -39,11 +39,11 @@ Partial Public Class frm_calculetor
             Dim Minute = 0
             Dim CSTBOvertime As Integer = 0
             Dim CSTAOvertime As Integer = 0
-            Dim TableDrivel = New DataTable
+            Dim dtPunches = New DataTable
             Dim TableHolidays = New DataTable
             Dim TableSpecDay = New DataTable
             Dim TableUFRUN = New DataTable
-            Dim sampM As String = ""
+            Dim sqlWH As String = ""
             Try
                 ' Column 15 holds the worked-time total, which only the CheckBox4 block fills.
                 If CheckBox4.Checked = True Then
@@ -57,39 +57,39 @@ Partial Public Class frm_calculetor
                 If CheckedListBox1.GetItemCheckState(i) = CheckState.Checked Then
                     ' Each checked badge becomes a quoted SQL literal with inner quotes
                     ' doubled. The same list feeds every IN filter below.
-                    If sampM <> "" Then sampM &= ","
-                    sampM &= "'" & cutstring(CheckedListBox1.Items(i)).ToString.Replace("'", "''") & "'"
+                    If sqlWH <> "" Then sqlWH &= ","
+                    sqlWH &= "'" & cutstring(CheckedListBox1.Items(i)).ToString.Replace("'", "''") & "'"
                 End If
             Next
             Dim VD1 = MergeTime(DateTimePicker1.Value, DateTimePicker3.Value)
             Dim VD2 = MergeTime(DateTimePicker2.Value, DateTimePicker4.Value)
-            sampL = " SELECT USERINFO.Badgenumber, USERINFO.Name as UN, USERINFO.SSN, CHECKINOUT.SENSORID,USERINFO.CardNo, USERINFO.DEFAULTDEPTID,DEPARTMENTS.DEPTNAME, NUM_RUN.NAME,CHECKINOUT.CHECKTIME "
-            sampL &= " FROM ((CHECKINOUT INNER JOIN (USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID) ON CHECKINOUT.Badgenumber = USERINFO.Badgenumber)"
-            sampL &= " INNER JOIN (USER_OF_RUN INNER JOIN (NUM_RUN_DEIL INNER JOIN NUM_RUN ON NUM_RUN_DEIL.NUM_RUNID = NUM_RUN.NUM_RUNID ) ON USER_OF_RUN.NUM_OF_RUN_ID = NUM_RUN_DEIL.NUM_RUNID) ON CHECKINOUT.Badgenumber = USER_OF_RUN.Badgenumber)"
-            sampL &= " Where USERINFO.Badgenumber IN (" & sampM & ")  and (CHECKINOUT.CHECKTIME  between @TIME1 And @TIME2)"
+            sqlLog = " SELECT USERINFO.Badgenumber, USERINFO.Name as UN, USERINFO.SSN, CHECKINOUT.SENSORID,USERINFO.CardNo, USERINFO.DEFAULTDEPTID,DEPARTMENTS.DEPTNAME, NUM_RUN.NAME,CHECKINOUT.CHECKTIME "
+            sqlLog &= " FROM ((CHECKINOUT INNER JOIN (USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID) ON CHECKINOUT.Badgenumber = USERINFO.Badgenumber)"
+            sqlLog &= " INNER JOIN (USER_OF_RUN INNER JOIN (NUM_RUN_DEIL INNER JOIN NUM_RUN ON NUM_RUN_DEIL.NUM_RUNID = NUM_RUN.NUM_RUNID ) ON USER_OF_RUN.NUM_OF_RUN_ID = NUM_RUN_DEIL.NUM_RUNID) ON CHECKINOUT.Badgenumber = USER_OF_RUN.Badgenumber)"
+            sqlLog &= " Where USERINFO.Badgenumber IN (" & sqlWH & ")  and (CHECKINOUT.CHECKTIME  between @TIME1 And @TIME2)"
             ' The joins give one row per run assignment. Grouping on every selected column
             ' keeps one row per punch and run name.
-            sampL &= " GROUP BY USERINFO.Badgenumber, CHECKINOUT.CHECKTIME,USERINFO.Name,USERINFO.SSN, CHECKINOUT.SENSORID,USERINFO.CardNo, USERINFO.DEFAULTDEPTID,DEPARTMENTS.DEPTNAME, NUM_RUN.NAME"
+            sqlLog &= " GROUP BY USERINFO.Badgenumber, CHECKINOUT.CHECKTIME,USERINFO.Name,USERINFO.SSN, CHECKINOUT.SENSORID,USERINFO.CardNo, USERINFO.DEFAULTDEPTID,DEPARTMENTS.DEPTNAME, NUM_RUN.NAME"
             ' Badgenumber is cast to a number so that 9 sorts before 10. ConnType 0 uses the
             ' Access INT function and 1 uses the SQL Server CAST. Any other value leaves the
             ' rows unordered.
-            If My.Settings.ConnType = 0 Then sampL &= " ORDER by INT(USERINFO.Badgenumber),CHECKINOUT.CHECKTIME ASC"
-            If My.Settings.ConnType = 1 Then sampL &= " ORDER by CAST(USERINFO.Badgenumber AS bigint),CHECKINOUT.CHECKTIME ASC"
+            If My.Settings.ConnType = 0 Then sqlLog &= " ORDER by INT(USERINFO.Badgenumber),CHECKINOUT.CHECKTIME ASC"
+            If My.Settings.ConnType = 1 Then sqlLog &= " ORDER by CAST(USERINFO.Badgenumber AS bigint),CHECKINOUT.CHECKTIME ASC"
             Dim _listCheckINOUT As New Dictionary(Of String, Object)
             _listCheckINOUT.Add("@TIME1", VD1)
             _listCheckINOUT.Add("@TIME2", VD2)
             ' With nothing checked the IN list is empty, so the method stops before any query
             ' runs.
-            If sampM = "" Then Exit Sub
-            TableDrivel = GetDataWithDate(sampL, _listCheckINOUT)
-            If TableDrivel Is Nothing Then Exit Sub
-            sampL = "SELECT * FROM USER_SPEDAY  WHERE Badgenumber IN (" + sampM + ") and (ENDSPECDAY >= @TIME1 And STARTSPECDAY <= @TIME2)"
+            If sqlWH = "" Then Exit Sub
+            dtPunches = GetDataWithDate(sqlLog, _listCheckINOUT)
+            If dtPunches Is Nothing Then Exit Sub
+            sqlLog = "SELECT * FROM USER_SPEDAY  WHERE Badgenumber IN (" + sqlWH + ") and (ENDSPECDAY >= @TIME1 And STARTSPECDAY <= @TIME2)"
 
             _listCheckINOUT.Clear()
             _listCheckINOUT.Add("@TIME1", DateTimePicker1.Value.Date)
             _listCheckINOUT.Add("@TIME2", DateTimePicker2.Value)
 
-            TableSpecDay = GetDataWithDate(sampL, _listCheckINOUT)
+            TableSpecDay = GetDataWithDate(sqlLog, _listCheckINOUT)
             If TableSpecDay IsNot Nothing Then
                 For Each t As DataRow In TableSpecDay.Rows
                     ' Rewriting start and end as short dates drops the time of day. A leave
@@ -100,17 +100,17 @@ Partial Public Class frm_calculetor
                 Next
             End If
 
-            sampL = "SELECT * FROM  UFRUN  WHERE Badgenumber IN (" + sampM + ") "
-            TableUFRUN = GetData(sampL)
+            sqlLog = "SELECT * FROM  UFRUN  WHERE Badgenumber IN (" + sqlWH + ") "
+            TableUFRUN = GetData(sqlLog)
 
-            sampL = "SELECT * FROM HOLIDAYS "
-            TableHolidays = GetData(sampL)
+            sqlLog = "SELECT * FROM HOLIDAYS "
+            TableHolidays = GetData(sqlLog)
 
-            sampL = " SELECT USERINFO.Badgenumber,USERINFO.SSN, USERINFO.Name, USERINFO.USERID, USERINFO.SSN, DEPARTMENTS.DEPTNAME"
-            sampL &= " FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID WHERE Badgenumber IN (" & sampM & ") "
-            If My.Settings.ConnType = 0 Then sampL &= " ORDER by INT(Badgenumber)"
-            If My.Settings.ConnType = 1 Then sampL &= " ORDER by CAST(Badgenumber AS bigint)"
-            Dim TableEmployees As DataTable = GetData(sampL)
+            sqlLog = " SELECT USERINFO.Badgenumber,USERINFO.SSN, USERINFO.Name, USERINFO.USERID, USERINFO.SSN, DEPARTMENTS.DEPTNAME"
+            sqlLog &= " FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID WHERE Badgenumber IN (" & sqlWH & ") "
+            If My.Settings.ConnType = 0 Then sqlLog &= " ORDER by INT(Badgenumber)"
+            If My.Settings.ConnType = 1 Then sqlLog &= " ORDER by CAST(Badgenumber AS bigint)"
+            Dim TableEmployees As DataTable = GetData(sqlLog)
 
             ' From here on, every exit path restores Panel8 and btsearh.
             SetPanelvisible(True, Panel8)
@@ -121,7 +121,7 @@ Partial Public Class frm_calculetor
                 ' This resets per employee; the month loop below resets it again for each
                 ' month.
                 CheckTime_WORKINMONTH = 0
-                dratten = TableDrivel.Select("Badgenumber = '" + empRowTB("Badgenumber") + "'").Length - 2
+                dratten = dtPunches.Select("Badgenumber = '" + empRowTB("Badgenumber") + "'").Length - 2
 
                 Dim stringID = ""
                 If RadioButton3.Checked = True Then stringID = empRowTB("Badgenumber") & ""
@@ -158,9 +158,9 @@ Partial Public Class frm_calculetor
                     ' January), and for gh = 1 the days start at 15 February. AddMonths clamps
                     ' to the month's length, so a start of 31 January begins February on its
                     ' last day.
-                    Dim SumColumnInMonth = DateTime.DaysInMonth(DateTimePicker1.Value.AddMonths(gh).Year, DateTimePicker1.Value.AddMonths(gh).Month)
-                    Dim Days_of_Month = New DateTime(DateTimePicker1.Value.AddMonths(gh).Year, DateTimePicker1.Value.AddMonths(gh).Month, SumColumnInMonth)
-                    Dim DayDiff As Integer = DateDiff(DateInterval.Day, DateTimePicker1.Value.AddMonths(gh).Date, Days_of_Month.AddDays(+1), vbSunday, FirstWeekOfYear.Jan1)
+                    Dim monthDayCount = DateTime.DaysInMonth(DateTimePicker1.Value.AddMonths(gh).Year, DateTimePicker1.Value.AddMonths(gh).Month)
+                    Dim lastDayOfMonth = New DateTime(DateTimePicker1.Value.AddMonths(gh).Year, DateTimePicker1.Value.AddMonths(gh).Month, monthDayCount)
+                    Dim DayDiff As Integer = DateDiff(DateInterval.Day, DateTimePicker1.Value.AddMonths(gh).Date, lastDayOfMonth.AddDays(+1), vbSunday, FirstWeekOfYear.Jan1)
                     CheckTime_Work = 0
                     For LS As Integer = 0 To DayDiff - 1
                         Dim Checktime_IN As String = 0
@@ -242,9 +242,9 @@ Partial Public Class frm_calculetor
                             Dim BTAH_Datetime_AOTof As String = ""
                             ' Sorting by CHECKTIME makes the first check-in-window punch the
                             ' earliest and the last check-out-window punch the latest.
-                            Dim sql() As DataRow = TableDrivel.Select(" Badgenumber = '" & empRowTB("Badgenumber") & "' " & VMINUTES_IN_UFRUN, "CHECKTIME")
+                            Dim sql() As DataRow = dtPunches.Select(" Badgenumber = '" & empRowTB("Badgenumber") & "' " & VMINUTES_IN_UFRUN, "CHECKTIME")
 
-                            Dim f_D() As DataRow = TableDrivel.Select(" Badgenumber = '" & empRowTB("Badgenumber") & "' ")
+                            Dim f_D() As DataRow = dtPunches.Select(" Badgenumber = '" & empRowTB("Badgenumber") & "' ")
 
                             For Each rD As DataRow In f_D
                                 If RadioButton3.Checked = True Then stringID = rD("Badgenumber") + ""
@@ -280,7 +280,7 @@ Partial Public Class frm_calculetor
                             If CoNghi = True Then Exit For
                             ' HasCheck marks a punch in the check-in or check-out window of
                             ' any shift that day. It decides worked versus absent.
-                            If Not String.IsNullOrEmpty(VMINUTES_IN_UFRUN) And TableDrivel.Select("Badgenumber = '" + empRowTB("Badgenumber") + "' " & VMINUTES_IN_UFRUN).Length > 0 Then HasCheck = 1
+                            If Not String.IsNullOrEmpty(VMINUTES_IN_UFRUN) And dtPunches.Select("Badgenumber = '" + empRowTB("Badgenumber") + "' " & VMINUTES_IN_UFRUN).Length > 0 Then HasCheck = 1
                             If sql IsNot Nothing And sql.Length > 0 Then
                                 Dim FindAllCheckInTime As New List(Of DateTime)
                                 Dim FindAllCheckOutTime As New List(Of DateTime)
@@ -414,9 +414,9 @@ Partial Public Class frm_calculetor
                                     ' the last punch of the calendar day, cut to whole minutes
                                     ' by the format round trip. Example: 08:05:40 and 17:35:10
                                     ' give 570 minutes.
-                                    Dim tn As Date = TableDrivel.Compute("MIN(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
+                                    Dim tn As Date = dtPunches.Compute("MIN(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
                                     Dim firstdate As String = tn.ToString("MM/dd/yyyy HH:mm", enUS)
-                                    Dim tx As Date = TableDrivel.Compute("MAX(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
+                                    Dim tx As Date = dtPunches.Compute("MAX(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
                                     Dim LastDate As String = tx.ToString("MM/dd/yyyy HH:mm", enUS)
                                     CheckTime_WORKINMONTH += DateDiff(DateInterval.Minute, DateTime.ParseExact(firstdate, "MM/dd/yyyy HH:mm", enUS), DateTime.ParseExact(LastDate, "MM/dd/yyyy HH:mm", enUS), vbSunday, FirstWeekOfYear.Jan1)
                                     CheckTime_Work += 1
@@ -425,9 +425,9 @@ Partial Public Class frm_calculetor
 
                             ElseIf TableUFRUN.Select("Badgenumber = '" & empRowTB("Badgenumber") & "' And SDAYS = '" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).DayOfWeek & "'And (STARTDATE <= #" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("MM/dd/yyyy", enUS) & "# And ENDDATE >= #" & DateTimePicker1.Value.AddMonths(gh).AddDays(LS).ToString("MM/dd/yyyy", enUS) & "#)").Length > 0 And (CheckBox4.Checked = True And CoNghi = True) Then
                                 Try
-                                    Dim tn As Date = TableDrivel.Compute("MIN(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
+                                    Dim tn As Date = dtPunches.Compute("MIN(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
                                     Dim firstdate As String = tn.ToString("MM/dd/yyyy HH:mm", enUS)
-                                    Dim tx As Date = TableDrivel.Compute("MAX(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
+                                    Dim tx As Date = dtPunches.Compute("MAX(CHECKTIME)", "Badgenumber = '" & empRowTB("Badgenumber") & "' AND CHECKTIME >= #" & Checktime_Day.ToString("MM/dd/yyyy 00:00:00", enUS) & "# and CHECKTIME <=#" & Checktime_Day.ToString("MM/dd/yyyy 23:59:59", enUS) & "#")
                                     Dim LastDate As String = tx.ToString("MM/dd/yyyy HH:mm", enUS)
                                     CheckTime_WORKINMONTH += DateDiff(DateInterval.Minute, DateTime.ParseExact(firstdate, "MM/dd/yyyy HH:mm", enUS), DateTime.ParseExact(LastDate, "MM/dd/yyyy HH:mm", enUS), vbSunday, FirstWeekOfYear.Jan1)
                                     CheckTime_Work += 1

@@ -465,7 +465,7 @@ Partial Public Class frm_calculetor
     End Sub
 
 
-    Private Function sNameFunction(ByVal sDp As String) As Object
+    Private Function LoadNodeEmployees(ByVal sDp As String) As Object
         Try
             CheckedListBox1.Items.Clear()
         Catch ex As Exception

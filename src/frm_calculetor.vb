@@ -386,7 +386,7 @@ Partial Public Class frm_calculetor
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Try
             ' With no selected node this throws, and the catch also skips the disconnect below.
-            sNameFunction(TreeView1.SelectedNode.Name)
+            LoadNodeEmployees(TreeView1.SelectedNode.Name)
             MDIParentmain.DisConnectDB()
         Catch ex As Exception
         End Try

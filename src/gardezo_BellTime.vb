@@ -321,18 +321,18 @@ Public Class gardezo_BellTime
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            Dim kiemtra As Boolean = False
+            Dim checkTimeFields As Boolean = False
             ' The listed models save through SetBellTime263 or SetBellTimeS7. Every other model
             ' uses the 4-byte record path, which gets no empty-field check here, so its CByte
             ' error is reported by the Catch.
             Select Case SerieFunction.strConn(2)
                 Case "Ci670", "Ci210-C", "C100", "Ci680S", "Ci690S", "Ci691S", "CiF69S", "CiF69TS", "CiF77S", "CiF76S", "CMiF75S", "CiF263"
-                    kiemtra = True
+                    checkTimeFields = True
                 Case Else
-                    kiemtra = False
+                    checkTimeFields = False
             End Select
 
-            If kiemtra Then
+            If checkTimeFields Then
                 If MaskedTextBox1.Text = "" Then
                     MaskedTextBox1.Focus()
                     MsgBox("Please enter hours", MsgBoxStyle.Critical)

@@ -1019,7 +1019,7 @@ lblError:
             Dim aryStrings() As String
             Dim strStart As String
             Dim strEnd As String
-            Dim blnO1 As Boolean
+            Dim bothValid As Boolean
 
             ' Splitting on "-" must give exactly two parts. "08:00-12:00-13:00" gives three and
             ' returns False, and a text with no dash gives one.
@@ -1027,8 +1027,8 @@ lblError:
             If UBound(aryStrings) = 1 Then
                 strStart = Trim(aryStrings(0))
                 strEnd = Trim(aryStrings(1))
-                blnO1 = IsTimeValid(strStart) And IsTimeValid(strEnd)
-                If blnO1 Then
+                bothValid = IsTimeValid(strStart) And IsTimeValid(strEnd)
+                If bothValid Then
                     IsValidTimeString = TimeValue(strStart) <= TimeValue(strEnd)
                     Return True
                 End If
@@ -1040,13 +1040,13 @@ lblError:
         ''' Length 5 requires zero-padded hours and minutes: "8:00" fails and "08:00" can pass.
         ''' </summary>
         Public Function IsTimeValid(ByVal timeString As String) As Boolean
-            Dim lblnO1 As Boolean
+            Dim isValid As Boolean
             On Error Resume Next
             ' And evaluates both sides, so TimeValue runs even when the length test fails. When
-            ' TimeValue throws, On Error Resume Next skips the assignment and lblnO1 stays False.
-            lblnO1 = ((Len(timeString) = 5) And (Format(TimeValue(timeString), "HH:mm") = timeString))
+            ' TimeValue throws, On Error Resume Next skips the assignment and isValid stays False.
+            isValid = ((Len(timeString) = 5) And (Format(TimeValue(timeString), "HH:mm") = timeString))
             On Error GoTo 0
-            Return lblnO1
+            Return isValid
         End Function
 
         ''' <summary>

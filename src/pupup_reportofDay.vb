@@ -189,7 +189,7 @@ Public Class pupup_reportofDay
     ''' Fills CheckedListBox1 with the employees, all checked. A positive sDep filters by
     ''' department. Zero or -1 filters by company. The function returns nothing.
     ''' </summary>
-    Private Function sNameFunction(ByVal sCom As String, ByVal sDep As String)
+    Private Function LoadNodeEmployees(ByVal sCom As String, ByVal sDep As String)
         Try
             CheckedListBox1.Items.Clear()
         Catch ex As Exception
@@ -874,7 +874,7 @@ Public Class pupup_reportofDay
             Dim depID As Integer
             FindDep_Com(comID, depID)
             ' The Integer depID is converted to the String parameter sDep.
-            Call sNameFunction(comID, depID)
+            Call LoadNodeEmployees(comID, depID)
         Catch ex As Exception
             ErrorLog(ex)
         End Try
