@@ -281,8 +281,8 @@ Public Class Gardezo_EmployeetoDept
             End If
             ' Badge numbers are sorted numerically, so 10 comes after 9 rather than after 1. The
             ' syntax used depends on ConnType 0 or 1.
-            If My.Settings.ConnType = 0 Then sSql &= " ORDER BY INT(USERINFO.Badgenumber)"
-            If My.Settings.ConnType = 1 Then sSql &= " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
+            If My.Settings.ConnType = DB_ACCESS Then sSql &= " ORDER BY INT(USERINFO.Badgenumber)"
+            If My.Settings.ConnType = DB_SQLSERVER Then sSql &= " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
 
 
             Dim DS As DataSet = GetDataDS(sSql, "", Nothing)

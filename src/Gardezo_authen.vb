@@ -109,10 +109,10 @@ Public Class Gardezo_authen
             strEmp = "  SELECT USERINFO.Badgenumber, USERINFO.Name"
             strEmp = strEmp & " FROM (USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID) INNER JOIN COMPANY ON DEPARTMENTS.COMID = COMPANY.COMID"
             strEmp = strEmp & " Where USERINFO.DEFAULTDEPTID= " & CInt(sDept)
-            If My.Settings.ConnType = 0 Then
+            If My.Settings.ConnType = DB_ACCESS Then
                 strEmp = strEmp & " ORDER BY INT(USERINFO.Badgenumber)"
             End If
-            If My.Settings.ConnType = 1 Then
+            If My.Settings.ConnType = DB_SQLSERVER Then
                 strEmp = strEmp & " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
             End If
 

@@ -188,9 +188,9 @@ Public Class Gardezo_nonatt
             End If
             ' Badgenumber is sorted as a number, not text, so "10" comes after "9" instead of
             ' before "2". Any ConnType other than 0 or 1 gets no ORDER BY.
-            If My.Settings.ConnType = 0 Then '//1=sql,0=access 
+            If My.Settings.ConnType = DB_ACCESS Then '//1=sql,0=access 
                 sSQL &= " ORDER BY INT(USERINFO.Badgenumber)"
-            ElseIf My.Settings.ConnType = 1 Then
+            ElseIf My.Settings.ConnType = DB_SQLSERVER Then
                 sSQL &= " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
             End If
 

@@ -18,7 +18,7 @@ Partial Public Class MDIParentmain
         Try
             SS.Active = ActiveSQL()
             If SS.Active = False Then
-                My.Settings.ConnType = 0
+                My.Settings.ConnType = DB_ACCESS
                 My.Settings.Save()
             End If
         Catch ex As Exception
@@ -69,11 +69,11 @@ Partial Public Class MDIParentmain
             ' The connection is opened only to test it and is closed at once; the result stays in
             ' DBConnStatus. For any ConnType other than 0 or 1, DBConnStatus keeps whatever value
             ' it already had.
-            If My.Settings.ConnType = 0 Then
+            If My.Settings.ConnType = DB_ACCESS Then
                 DBConnStatus = ConnectDB()
                 DisConnectDB()
             End If
-            If My.Settings.ConnType = 1 Then
+            If My.Settings.ConnType = DB_SQLSERVER Then
                 ' ConnType 1 loads its connection details through ReadConnSQLXML before the test.
                 ReadConnSQLXML()
                 DBConnStatus = ConnectDB()

@@ -61,7 +61,7 @@ Public Class NetworkingClass
         ' Length counts UTF-8 bytes, not characters: "é" gives 2.
         customStruct.field1 = dataBytes.Length
         ' ProcessReceivedData checks replies for this same marker.
-        customStruct.field2 = &H18181818
+        customStruct.field2 = mdlPublic.S_VL.DEVICE_ID
         customStruct.field3 = 0
         customStruct.field4 = New Byte(20) {}
 
@@ -119,7 +119,7 @@ Public Class NetworkingClass
         Dim lenData As Integer = BitConverter.ToInt32(data, 0) ' Assuming the first 4 bytes represent the size
 
         Dim field2 As Integer = BitConverter.ToInt32(data, 4)
-        If field2 <> &H18181818 Then
+        If field2 <> mdlPublic.S_VL.DEVICE_ID Then
             Return -1
         Else
             Return lenData

@@ -64,7 +64,7 @@ Partial Public Class SerieFunction
         ''' </summary>
         Public Function GetFaceFpPassCard(EnrollNumber As Long, BackupNumber As Integer) As Byte()
             Try
-                Dim achFaceFpPassCard(20080) As Byte
+                Dim achFaceFpPassCard(FACE_DATA_SIZE) As Byte
                 Dim vUserData As Integer, vPassWord As Integer, enrollnumbers As String
                 enrollnumbers = EnrollNumber
                 If strConn.Length > 0 Then
@@ -337,7 +337,7 @@ Partial Public Class SerieFunction
         Public Function EncodeCard(aStr As String) As Byte()
             Dim str As String, aByte() As Byte
             str = "IDC_HS1" & ":" & aStr
-            ReDim aByte(20080)
+            ReDim aByte(FACE_DATA_SIZE)
             FK623.StringToByteArrayUtf16(str, aByte)
             Return aByte
         End Function

@@ -554,7 +554,7 @@ Partial Public Class SerieFunction
                 End If
                 Return Nothing
             Catch ex As Exception
-                If ex.ToString.ToString.Contains("closed") Then
+                If ex.ToString.Contains("closed") Then
                     If deviceConn.Open > 0 Then
                         Me.BusyDevice()
                         Return Me.GetPassTime

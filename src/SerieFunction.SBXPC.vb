@@ -495,7 +495,7 @@ Partial Public Class SerieFunction
             Dim bd As String = strConn(2)
 
             Dim Data(DATASIZE_face) As Integer
-            Dim PCBuffer(34585) As Byte
+            Dim PCBuffer(DATASIZE_face * 5) As Byte
             Dim result As Integer
             Dim value As Boolean = False
 
@@ -518,8 +518,8 @@ Partial Public Class SerieFunction
 
             If (value) Then
                 If BackupNumber <> 17 Then
-                    Dim Datas(6917) As Byte, buff(6917) As Byte, userids(6917) As String
-                    For i As Integer = 0 To 6916
+                    Dim Datas(DATASIZE_face) As Byte, buff(DATASIZE_face) As Byte, userids(DATASIZE_face) As String
+                    For i As Integer = 0 To DATASIZE_face - 1
                         Datas(i) = CByte(Data(i))
                         userids(i) = CStr(Data(i))
                     Next
@@ -529,7 +529,7 @@ Partial Public Class SerieFunction
                     ' negative), then the magnitude big-endian. 2 << 15 is 65536 and 2 << 7 is
                     ' 256. For example, -66051 becomes 00 00 01 02 03. Data is left holding the
                     ' absolute values.
-                    For i As Integer = 0 To 6916
+                    For i As Integer = 0 To DATASIZE_face - 1
                         PCBuffer(i * 5) = &H1
                         If Data(i) < 0 Then
                             PCBuffer(i * 5) = &H0

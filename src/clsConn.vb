@@ -309,7 +309,6 @@ Module clsConn
             End If
         Catch ex As Exception
         End Try
-        nameUser = nameUser
         Return nameUser
     End Function
 #Region "SQLExpress"

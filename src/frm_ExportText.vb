@@ -297,8 +297,8 @@ Public Class frm_ExportText
             End If
             ' ConnType 0 sorts badges with the Access INT() function and ConnType 1 with a SQL
             ' Server CAST to bigint. Both sort numerically, so badge numbers must be numeric text.
-            If My.Settings.ConnType = 0 Then sFrom = sFrom & " ORDER BY INT(USERINFO.Badgenumber)"
-            If My.Settings.ConnType = 1 Then sFrom = sFrom & " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
+            If My.Settings.ConnType = DB_ACCESS Then sFrom = sFrom & " ORDER BY INT(USERINFO.Badgenumber)"
+            If My.Settings.ConnType = DB_SQLSERVER Then sFrom = sFrom & " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
             ds = GetDataDS(sFrom, "", Nothing)
             If ds.Tables(0).Rows.Count = 0 Then Exit Try
             For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
@@ -401,8 +401,8 @@ Public Class frm_ExportText
             "CHECKINOUT.CHECKTIME, CHECKINOUT.SENSORID, CHECKINOUT.VERIFYCODE, CHECKINOUT.WorkCode, CHECKINOUT.sn, CODEJOB.CODENAME,COMPANY.COMNAMETH, COMPANY.COMNAMEEN"
             sFrom1 &= " FROM ((CHECKINOUT INNER JOIN (USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID) ON CHECKINOUT.Badgenumber = USERINFO.Badgenumber) LEFT JOIN CODEJOB ON CHECKINOUT.CHECKTYPE = CODEJOB.VALUEJOB)LEFT JOIN  COMPANY ON DEPARTMENTS.COMID = COMPANY.COMID"
             sFrom1 &= " Where USERINFO.Badgenumber IN (" & addSesor & ") AND CHECKINOUT.CHECKTIME  between @TIME1 And @TIME2"
-            If My.Settings.ConnType = 0 Then sFrom1 += " ORDER BY INT(USERINFO.Badgenumber), CHECKINOUT.CHECKTIME ASC "
-            If My.Settings.ConnType = 1 Then sFrom1 += " ORDER BY CAST(USERINFO.Badgenumber AS bigint), CHECKINOUT.CHECKTIME ASC "
+            If My.Settings.ConnType = DB_ACCESS Then sFrom1 += " ORDER BY INT(USERINFO.Badgenumber), CHECKINOUT.CHECKTIME ASC "
+            If My.Settings.ConnType = DB_SQLSERVER Then sFrom1 += " ORDER BY CAST(USERINFO.Badgenumber AS bigint), CHECKINOUT.CHECKTIME ASC "
             Dim dicParam As New Dictionary(Of String, Object)
 
             dicParam.Add("@TIME1", Ftime)
@@ -475,7 +475,7 @@ Public Class frm_ExportText
             sFrom = "SELECT    USERINFO.Badgenumber, USERINFO.Name, USERINFO.SSN, USERINFO.CardNo, USERINFO.DEFAULTDEPTID, DEPARTMENTS.DEPTNAME, t1.CHECKTIME, t1.SENSORID, COMPANY.COMNAMETH, COMPANY.COMNAMEEN,"
             ' SWITCH and DateValue are Access SQL functions. A day with a single punch has min =
             ' max, so that punch is tagged 'I'.
-            If My.Settings.ConnType = 1 Then
+            If My.Settings.ConnType = DB_SQLSERVER Then
                 sFrom &= " CASE WHEN t1.CHECKTIME = t2.min_mdate THEN 'I' WHEN t1.CHECKTIME = t2.max_mdate THEN 'O' END as IO "
             Else
                 sFrom &= " SWITCH (t1.CHECKTIME = t2.min_mdate , 'I' , t1.CHECKTIME = t2.max_mdate , 'O') as IO "
@@ -490,7 +490,7 @@ Public Class frm_ExportText
             sFrom &= " CHECKINOUT "
             ' Daily min and max are taken over all of CHECKINOUT, not just the chosen range. If
             ' the first punch of a day falls before @TIME1, that day has no 'I' row.
-            If My.Settings.ConnType = 1 Then
+            If My.Settings.ConnType = DB_SQLSERVER Then
                 sFrom &= " GROUP BY Badgenumber,DATEADD(day, DATEDIFF(day, 0, CHECKTIME), 0))  t2"
             Else
                 sFrom &= " GROUP BY Badgenumber,DateValue(CHECKTIME))  t2"
@@ -590,8 +590,8 @@ Public Class frm_ExportText
             sFrom = ""
             sFrom = "  SELECT USERINFO.USERID, USERINFO.Badgenumber,USERINFO.SSN, USERINFO.Name, DEPARTMENTS.DEPTNAME"
             sFrom = sFrom & " FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID"
-            If My.Settings.ConnType = 0 Then sFrom = sFrom & " ORDER BY INT(Badgenumber)"
-            If My.Settings.ConnType = 1 Then sFrom = sFrom & " ORDER BY CAST(Badgenumber AS bigint)"
+            If My.Settings.ConnType = DB_ACCESS Then sFrom = sFrom & " ORDER BY INT(Badgenumber)"
+            If My.Settings.ConnType = DB_SQLSERVER Then sFrom = sFrom & " ORDER BY CAST(Badgenumber AS bigint)"
             ' ds holds every staff member with no filter. It serves only as a lookup for SSN, name
             ' and department below.
             ds = GetData(sFrom)

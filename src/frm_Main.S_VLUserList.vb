@@ -37,7 +37,6 @@ Partial Public Class frm_Main
                     ' Every enroll that is not a card or a PIN is counted as a fingerprint.
                     Case Else
                         FP = Convert.ToInt32(FP) + 1
-                        FP = FP.ToString
                 End Select
             Next
             ' With no fingerprints the segment is empty, so the line keeps its separating spaces.
@@ -73,10 +72,10 @@ Partial Public Class frm_Main
         End If
         ' Badgenumber is compared as a number, not as text, so "9" sorts before "10". ConnType 0
         ' uses INT and 1 uses CAST. Any other value adds no ORDER BY.
-        If My.Settings.ConnType = 0 Then
+        If My.Settings.ConnType = DB_ACCESS Then
             SearchStr.Append(" ORDER BY INT(USERINFO.Badgenumber)")
         End If
-        If My.Settings.ConnType = 1 Then
+        If My.Settings.ConnType = DB_SQLSERVER Then
             SearchStr.Append(" ORDER BY CAST(USERINFO.Badgenumber AS bigint)")
         End If
         DtCheck = FunctionMain.GetData(SearchStr.ToString)

@@ -81,10 +81,10 @@ Partial Public Class frm_Main
                 ' For ConnType 0 INT() sorts the user numbers numerically, giving 2 before 10
                 ' rather than "10" before "2". For ConnType 1 the CAST below does the same. Any
                 ' other ConnType value adds no ORDER BY.
-                If My.Settings.ConnType = 0 Then
+                If My.Settings.ConnType = DB_ACCESS Then
                     query.Append("ORDER BY INT(UserMachineInformation.UserMachineNumber) ASC, Machine.MachineNumber ASC")
                 End If
-                If My.Settings.ConnType = 1 Then
+                If My.Settings.ConnType = DB_SQLSERVER Then
                     query.Append("ORDER BY CAST(UserMachineInformation.UserMachineNumber AS bigint) ASC, Machine.MachineNumber ASC")
                 End If
 
@@ -144,10 +144,10 @@ Partial Public Class frm_Main
                         End If
                     Next
                 End If
-                If My.Settings.ConnType = 0 Then
+                If My.Settings.ConnType = DB_ACCESS Then
                     query.Append("ORDER BY INT(UserMachineInformation.UserMachineNumber) ASC, Machine.MachineNumber ASC")
                 End If
-                If My.Settings.ConnType = 1 Then
+                If My.Settings.ConnType = DB_SQLSERVER Then
                     query.Append("ORDER BY CAST(UserMachineInformation.UserMachineNumber AS bigint) ASC, Machine.MachineNumber ASC")
                 End If
                 dt = GetData(query.ToString)
@@ -200,10 +200,10 @@ Partial Public Class frm_Main
                         End If
                     Next
                 End If
-                If My.Settings.ConnType = 0 Then
+                If My.Settings.ConnType = DB_ACCESS Then
                     query.Append("ORDER BY INT(UserMachineInformation.UserMachineNumber) ASC, Machine.MachineNumber ASC")
                 End If
-                If My.Settings.ConnType = 1 Then
+                If My.Settings.ConnType = DB_SQLSERVER Then
                     query.Append("ORDER BY CAST(UserMachineInformation.UserMachineNumber AS bigint) ASC, Machine.MachineNumber ASC")
                 End If
                 dt = GetData(query.ToString)
@@ -252,10 +252,10 @@ Partial Public Class frm_Main
                         End If
                     Next
                 End If
-                If My.Settings.ConnType = 0 Then
+                If My.Settings.ConnType = DB_ACCESS Then
                     query.Append("ORDER BY INT(UserMachineInformation.UserMachineNumber) ASC, Machine.MachineNumber ASC")
                 End If
-                If My.Settings.ConnType = 1 Then
+                If My.Settings.ConnType = DB_SQLSERVER Then
                     query.Append("ORDER BY CAST(UserMachineInformation.UserMachineNumber AS bigint) ASC, Machine.MachineNumber ASC")
                 End If
                 dt = GetData(query.ToString)
@@ -297,10 +297,10 @@ Partial Public Class frm_Main
                         End If
                     Next
                 End If
-                If My.Settings.ConnType = 0 Then
+                If My.Settings.ConnType = DB_ACCESS Then
                     query.Append(" ORDER BY INT(USERINFO.Badgenumber)")
                 End If
-                If My.Settings.ConnType = 1 Then
+                If My.Settings.ConnType = DB_SQLSERVER Then
                     query.Append(" ORDER BY CAST(USERINFO.Badgenumber AS bigint)")
                 End If
                 dt = GetData(query.ToString)
@@ -345,10 +345,10 @@ Partial Public Class frm_Main
                         End If
                     Next
                 End If
-                If My.Settings.ConnType = 0 Then
+                If My.Settings.ConnType = DB_ACCESS Then
                     query.Append(" ORDER BY INT(USERINFO.Badgenumber)")
                 End If
-                If My.Settings.ConnType = 1 Then
+                If My.Settings.ConnType = DB_SQLSERVER Then
                     query.Append(" ORDER BY CAST(USERINFO.Badgenumber AS bigint)")
                 End If
                 dt = GetData(query.ToString)

@@ -66,8 +66,8 @@ Public Class frm_Vocation
     Private Sub CallEmployee()
         Dim sSql As String = "SELECT USERINFO.Badgenumber, USERINFO.SSN, USERINFO.Name, USERINFO.DEFAULTDEPTID, DEPARTMENTS.COMID "
         sSql &= "FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID"
-        If My.Settings.ConnType = 0 Then sSql &= " ORDER BY INT(USERINFO.Badgenumber)"
-        If My.Settings.ConnType = 1 Then sSql &= " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
+        If My.Settings.ConnType = DB_ACCESS Then sSql &= " ORDER BY INT(USERINFO.Badgenumber)"
+        If My.Settings.ConnType = DB_SQLSERVER Then sSql &= " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
         dtEmp = GetData(sSql)
         ShowEmployee()
     End Sub

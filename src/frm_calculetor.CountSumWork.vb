@@ -76,13 +76,13 @@ Partial Public Class frm_calculetor
             sqlLog &= " INNER JOIN (USER_OF_RUN INNER JOIN (NUM_RUN_DEIL INNER JOIN NUM_RUN ON NUM_RUN_DEIL.NUM_RUNID = NUM_RUN.NUM_RUNID ) ON USER_OF_RUN.NUM_OF_RUN_ID = NUM_RUN_DEIL.NUM_RUNID) ON CHECKINOUT.Badgenumber = USER_OF_RUN.Badgenumber)"
             sqlLog &= " Where USERINFO.Badgenumber IN (" & sqlWH & ")  and (CHECKINOUT.CHECKTIME  between @TIME1 And @TIME2)"
             sqlLog &= " GROUP BY USERINFO.Badgenumber, CHECKINOUT.CHECKTIME,USERINFO.Name,USERINFO.SSN, CHECKINOUT.SENSORID,USERINFO.CardNo, USERINFO.DEFAULTDEPTID,DEPARTMENTS.DEPTNAME, NUM_RUN.NAME"
-            If My.Settings.ConnType = 0 Then
+            If My.Settings.ConnType = DB_ACCESS Then
                 ' Both branches sort badge numbers numerically, so "10" comes after "9". INT is
                 ' used for ConnType 0 and CAST to bigint for 1, and any other value gives no ORDER
                 ' BY.
                 sqlLog &= " ORDER by INT(USERINFO.Badgenumber),CHECKINOUT.CHECKTIME ASC"
             End If
-            If My.Settings.ConnType = 1 Then
+            If My.Settings.ConnType = DB_SQLSERVER Then
                 sqlLog &= " ORDER by CAST(USERINFO.Badgenumber AS bigint),CHECKINOUT.CHECKTIME ASC"
             End If
             Dim parameterList As New Dictionary(Of String, Object)
@@ -117,10 +117,10 @@ Partial Public Class frm_calculetor
             sqlLog = " SELECT USERINFO.Badgenumber,USERINFO.SSN, USERINFO.Name, USERINFO.USERID, USERINFO.SSN, DEPARTMENTS.DEPTNAME"
             sqlLog &= " FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID WHERE Badgenumber IN (" & sqlWH & ") "
 
-            If My.Settings.ConnType = 0 Then
+            If My.Settings.ConnType = DB_ACCESS Then
                 sqlLog &= " ORDER by INT(Badgenumber)"
             End If
-            If My.Settings.ConnType = 1 Then
+            If My.Settings.ConnType = DB_SQLSERVER Then
                 sqlLog &= " ORDER by CAST(Badgenumber AS bigint)"
             End If
             ' Employees are sorted in the same numeric badge order as the punches.

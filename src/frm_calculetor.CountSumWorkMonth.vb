@@ -73,8 +73,8 @@ Partial Public Class frm_calculetor
             ' Badgenumber is cast to a number so that 9 sorts before 10. ConnType 0 uses the
             ' Access INT function and 1 uses the SQL Server CAST. Any other value leaves the
             ' rows unordered.
-            If My.Settings.ConnType = 0 Then sqlLog &= " ORDER by INT(USERINFO.Badgenumber),CHECKINOUT.CHECKTIME ASC"
-            If My.Settings.ConnType = 1 Then sqlLog &= " ORDER by CAST(USERINFO.Badgenumber AS bigint),CHECKINOUT.CHECKTIME ASC"
+            If My.Settings.ConnType = DB_ACCESS Then sqlLog &= " ORDER by INT(USERINFO.Badgenumber),CHECKINOUT.CHECKTIME ASC"
+            If My.Settings.ConnType = DB_SQLSERVER Then sqlLog &= " ORDER by CAST(USERINFO.Badgenumber AS bigint),CHECKINOUT.CHECKTIME ASC"
             Dim _listCheckINOUT As New Dictionary(Of String, Object)
             _listCheckINOUT.Add("@TIME1", VD1)
             _listCheckINOUT.Add("@TIME2", VD2)
@@ -108,8 +108,8 @@ Partial Public Class frm_calculetor
 
             sqlLog = " SELECT USERINFO.Badgenumber,USERINFO.SSN, USERINFO.Name, USERINFO.USERID, USERINFO.SSN, DEPARTMENTS.DEPTNAME"
             sqlLog &= " FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID WHERE Badgenumber IN (" & sqlWH & ") "
-            If My.Settings.ConnType = 0 Then sqlLog &= " ORDER by INT(Badgenumber)"
-            If My.Settings.ConnType = 1 Then sqlLog &= " ORDER by CAST(Badgenumber AS bigint)"
+            If My.Settings.ConnType = DB_ACCESS Then sqlLog &= " ORDER by INT(Badgenumber)"
+            If My.Settings.ConnType = DB_SQLSERVER Then sqlLog &= " ORDER by CAST(Badgenumber AS bigint)"
             Dim TableEmployees As DataTable = GetData(sqlLog)
 
             ' From here on, every exit path restores Panel8 and btsearh.

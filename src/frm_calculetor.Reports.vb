@@ -490,9 +490,9 @@ Partial Public Class frm_calculetor
 
             ' Badge numbers are sorted as numbers, so 9 comes before 10. ConnType 0 uses INT() and
             ' ConnType 1 uses CAST. Any other value gives no ORDER BY.
-            If My.Settings.ConnType = 0 Then
+            If My.Settings.ConnType = DB_ACCESS Then
                 sSQL = sSQL + " ORDER BY INT(USERINFO.Badgenumber)"
-            ElseIf My.Settings.ConnType = 1 Then
+            ElseIf My.Settings.ConnType = DB_SQLSERVER Then
                 sSQL = sSQL + " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
             End If
 

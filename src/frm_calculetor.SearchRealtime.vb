@@ -42,10 +42,10 @@ Partial Public Class frm_calculetor
             str += " AND USERINFO.Badgenumber" + " in (" + strbad + ")"
             ' Casts the badge number so that "10" sorts after "9". Any other ConnType value leaves
             ' the result unordered.
-            If My.Settings.ConnType = 0 Then
+            If My.Settings.ConnType = DB_ACCESS Then
                 str += " ORDER by INT(USERINFO.Badgenumber), CHECKINOUT.CHECKTIME ASC"
             End If
-            If My.Settings.ConnType = 1 Then
+            If My.Settings.ConnType = DB_SQLSERVER Then
                 str += " ORDER by CAST(USERINFO.Badgenumber AS bigint), CHECKINOUT.CHECKTIME ASC"
             End If
             Dim Timefrom As DateTime = MergeTime(DateTimePicker1.Value, DateTimePicker3.Value)
@@ -137,10 +137,10 @@ Partial Public Class frm_calculetor
                 sqlString = "  SELECT USERINFO.USERID, USERINFO.Badgenumber,USERINFO.SSN, USERINFO.Name, DEPARTMENTS.DEPTNAME"
                 sqlString += " FROM USERINFO LEFT JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID"
                 sqlString += " WHERE USERINFO.Badgenumber IN (" + strbad + ")"
-                If My.Settings.ConnType = 0 Then
+                If My.Settings.ConnType = DB_ACCESS Then
                     sqlString += " ORDER by INT(Badgenumber), DEPARTMENTS.DEPTNAME"
                 End If
-                If My.Settings.ConnType = 1 Then
+                If My.Settings.ConnType = DB_SQLSERVER Then
                     sqlString += " ORDER by CAST(Badgenumber AS bigint), DEPARTMENTS.DEPTNAME"
                 End If
                 dtData = GetData(sqlString)

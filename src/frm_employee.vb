@@ -115,8 +115,8 @@ Public Class frm_employee
     Private Sub CallEmployee()
         Dim sSql As String = "SELECT USERINFO.Badgenumber, USERINFO.SSN, USERINFO.Name, USERINFO.Gender, USERINFO.TITLE, USERINFO.BIRTHDAY, USERINFO.HIREDDAY, USERINFO.DEFAULTDEPTID, USERINFO.CardNo, USERINFO.OPHONE, USERINFO.FPHONE, USERINFO.PAGER, USERINFO.street, USERINFO.CITY, USERINFO.STATE, USERINFO.ZIP, USERINFO.MINZU, DEPARTMENTS.DEPTNAME, DEPARTMENTS.COMID "
         sSql &= "FROM USERINFO INNER JOIN DEPARTMENTS ON USERINFO.DEFAULTDEPTID = DEPARTMENTS.DEPTID"
-        If My.Settings.ConnType = 0 Then sSql &= " ORDER BY INT(USERINFO.Badgenumber)"
-        If My.Settings.ConnType = 1 Then sSql &= " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
+        If My.Settings.ConnType = DB_ACCESS Then sSql &= " ORDER BY INT(USERINFO.Badgenumber)"
+        If My.Settings.ConnType = DB_SQLSERVER Then sSql &= " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
         dtEmp = GetData(sSql)
         ShowEmployee()
     End Sub

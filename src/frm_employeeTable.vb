@@ -228,10 +228,10 @@ Public Class frm_employeeTable
             End If
             ' Badgenumber is sorted as a number so that 10 comes after 9. INT() is the Access form
             ' and CAST is the SQL Server form. Any other ConnType gets no ORDER BY.
-            If My.Settings.ConnType = 0 Then
+            If My.Settings.ConnType = DB_ACCESS Then
                 strsql = strsql + " ORDER BY INT(USERINFO.Badgenumber)"
             End If
-            If My.Settings.ConnType = 1 Then
+            If My.Settings.ConnType = DB_SQLSERVER Then
                 strsql = strsql + " ORDER BY CAST(USERINFO.Badgenumber AS bigint)"
 
             End If

@@ -42,9 +42,9 @@ Public Class gardezo_DB
         ddAuthen.SelectedIndex = SS.Authen
         txtUname.Text = SS.UserName
         txtPass.Text = SS.PassWord
-        If My.Settings.ConnType = 0 Then RadioButton1.Checked = True
+        If My.Settings.ConnType = DB_ACCESS Then RadioButton1.Checked = True
         ' If the saved type is SQL Server but SS.Active is False, neither option ends up checked.
-        If My.Settings.ConnType = 1 Then RadioButton2.Checked = SS.Active
+        If My.Settings.ConnType = DB_SQLSERVER Then RadioButton2.Checked = SS.Active
         CheckBox1.Checked = My.Settings.LaunchStartup
         CheckBox2.Checked = My.Settings.StartSystemTray
         ' Testconn is set last on purpose. Filling the text boxes, radio buttons and combo box
@@ -96,7 +96,7 @@ Public Class gardezo_DB
         Dim nameAPP As String
         If Testconn = True Then
             If RadioButton1.Checked = True Then
-                My.Settings.ConnType = 0
+                My.Settings.ConnType = DB_ACCESS
                 My.Settings.PathDBDevice = TextBox1.Text
                 Dim NewStr As String = My.Settings.DBConnStr.Replace("path_name", My.Settings.PathDBDevice)
                 ' The setting is written only when the built string differs.
@@ -104,7 +104,7 @@ Public Class gardezo_DB
                 clsConn.DBConn.Close()
             End If
             If RadioButton2.Checked = True Then
-                My.Settings.ConnType = 1
+                My.Settings.ConnType = DB_SQLSERVER
                 WriteConnSQLXML()
                 SS.DestroyConn()
             End If
@@ -157,7 +157,7 @@ Public Class gardezo_DB
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim nameDBNow As String = System.Environment.CurrentDirectory
         Dim nameDBBackup As String = ""
-        If My.Settings.ConnType = 0 Then
+        If My.Settings.ConnType = DB_ACCESS Then
             If My.Settings.PathDBDevice = String.Empty Then
                 nameDBNow &= "\db\Pm2014.mdb"
             Else
@@ -185,7 +185,7 @@ Public Class gardezo_DB
             End Try
         End If
 
-        If My.Settings.ConnType = 1 Then
+        If My.Settings.ConnType = DB_SQLSERVER Then
             Try
                 Dim FL As New Microsoft.Win32.SaveFileDialog()
                 FL.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
@@ -209,12 +209,12 @@ Public Class gardezo_DB
                 ' removed first. If the save dialog was cancelled, nameDBBackup is still empty.
                 ' File.Delete then throws, the inner Catch logs it, and no backup runs.
                 File.Delete(nameDBBackup)
-                If My.Settings.ConnType = 0 Then
+                If My.Settings.ConnType = DB_ACCESS Then
                     File.Copy(nameDBNow, nameDBBackup)
                     MsgBox("Backup Database completed.", _
                          MsgBoxStyle.OkOnly, "Contoso Device")
                 End If
-                If My.Settings.ConnType = 1 Then
+                If My.Settings.ConnType = DB_SQLSERVER Then
                     ' Quotes in the path are doubled. The database name is bracketed.
                     SS.strQuery = String.Format("BACKUP DATABASE {0} TO DISK='{1}'", QuoteName(SS.DBName), nameDBBackup.Replace("'", "''"))
                     SS.SetValue(Nothing)
@@ -481,7 +481,7 @@ Public Class gardezo_DB
                 Syntex &= "(SCHCLASSID, SCHNAME, STARTTIME, ENDTIME, LATEMINUTES, EARLYMINUTES, CHECKIN, CHECKOUT,"
                 Syntex &= "CHECKINTIME1, CHECKINTIME2, CHECKOUTTIME1, CHECKOUTTIME2, COLOR, AUTOBIND, WorkDay, SensorID, WorkMins)"
                 Syntex &= String.Format("VALUES({0},{1},@TIME1,@TIME2,{2},{3},{4},{5},", OrNull(SqlNumber(r.Item(0))), SqlText(r.Item(1)), OrNull(SqlNumber(r.Item(4))), OrNull(SqlNumber(r.Item(5))), OrNull(SqlNumber(r.Item(6))), OrNull(SqlNumber(r.Item(7))))
-                Syntex &= String.Format("@TIME3,@TIME4,@TIME5,@TIME6,")
+                Syntex &= "@TIME3,@TIME4,@TIME5,@TIME6,"
                 Syntex &= String.Format("{0},{1},{2},{3},{4})", OrNull(SqlNumber(r.Item(12))), OrNull(SqlNumber(r.Item(13))), OrNull(SqlNumber(r.Item(14))), SqlText(r.Item(15)), OrNull(SqlNumber(r.Item(16))))
                 query.Add("@TIME1", If(IsDBNull(r.Item(2)), CObj(DBNull.Value), CObj(CDate(r.Item(2)))))
                 query.Add("@TIME2", If(IsDBNull(r.Item(3)), CObj(DBNull.Value), CObj(CDate(r.Item(3)))))

@@ -7,8 +7,7 @@ Module mdlPublic
     Public Const NEWS_EXTEND As Short = 2 'bit7:0 extend verify  bit6-bit0 news id
     Public Const NEWS_STANDARD As Short = 1 'bit7:1 standard verift  bit6-bit0 news id
     ''' <summary>
-    ''' Equals the bell array length that BELLINFO derives from DI_VERIFY_KIND, 23 + 1 = 24. Keep
-    ''' the two in step.
+    ''' The bells of a day; BELLINFO's arrays are sized from it.
     ''' </summary>
     Public Const MAX_BELLCOUNT_DAY As Short = 24
     Public Const MAX_PASSTIMECOUNT As Integer = 6
@@ -1093,22 +1092,22 @@ lblError:
 
     Public Structure BELLINFO
         ''' <summary>
-        ''' VBFixedArray takes an upper bound. DI_VERIFY_KIND - 1 = 23 therefore means 24 elements,
-        ''' one per bell, the same count as MAX_BELLCOUNT_DAY. The attribute does not create the
+        ''' VBFixedArray takes an upper bound. MAX_BELLCOUNT_DAY - 1 = 23 therefore means 24
+        ''' elements, one per bell. The attribute does not create the
         ''' arrays; they stay Nothing until Initialize runs.
         ''' </summary>
-        <VBFixedArray(DI_VERIFY_KIND - 1)> Public mValid() As Byte
-        <VBFixedArray(DI_VERIFY_KIND - 1)> Public mHour() As Byte
-        <VBFixedArray(DI_VERIFY_KIND - 1)> Public mMinute() As Byte
+        <VBFixedArray(MAX_BELLCOUNT_DAY - 1)> Public mValid() As Byte
+        <VBFixedArray(MAX_BELLCOUNT_DAY - 1)> Public mHour() As Byte
+        <VBFixedArray(MAX_BELLCOUNT_DAY - 1)> Public mMinute() As Byte
 
         ''' <summary>
         ''' Call this on every new BELLINFO before filling it or passing it to Marshal. A value made
         ''' with Dim or New has Nothing in all three arrays.
         ''' </summary>
         Public Sub Initialize()
-            ReDim mValid(DI_VERIFY_KIND - 1)
-            ReDim mHour(DI_VERIFY_KIND - 1)
-            ReDim mMinute(DI_VERIFY_KIND - 1)
+            ReDim mValid(MAX_BELLCOUNT_DAY - 1)
+            ReDim mHour(MAX_BELLCOUNT_DAY - 1)
+            ReDim mMinute(MAX_BELLCOUNT_DAY - 1)
         End Sub
     End Structure
 
@@ -1117,14 +1116,14 @@ lblError:
     ''' other, and Initialize is needed here too.
     ''' </summary>
     Public Structure BellInfo263
-        <VBFixedArray(DI_VERIFY_KIND - 1)> Public mValid() As Byte
-        <VBFixedArray(DI_VERIFY_KIND - 1)> Public mHour() As Byte
-        <VBFixedArray(DI_VERIFY_KIND - 1)> Public mMinute() As Byte
+        <VBFixedArray(MAX_BELLCOUNT_DAY - 1)> Public mValid() As Byte
+        <VBFixedArray(MAX_BELLCOUNT_DAY - 1)> Public mHour() As Byte
+        <VBFixedArray(MAX_BELLCOUNT_DAY - 1)> Public mMinute() As Byte
 
         Public Sub Initialize()
-            ReDim mValid(DI_VERIFY_KIND - 1)
-            ReDim mHour(DI_VERIFY_KIND - 1)
-            ReDim mMinute(DI_VERIFY_KIND - 1)
+            ReDim mValid(MAX_BELLCOUNT_DAY - 1)
+            ReDim mHour(MAX_BELLCOUNT_DAY - 1)
+            ReDim mMinute(MAX_BELLCOUNT_DAY - 1)
         End Sub
     End Structure
 

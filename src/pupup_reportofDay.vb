@@ -212,8 +212,8 @@ Public Class pupup_reportofDay
             End If
             ' Badgenumber is sorted as a number, so 9 comes before 10. ConnType 0 uses INT() and 1
             ' uses CAST; any other value adds no ORDER BY.
-            If My.Settings.ConnType = 0 Then sql &= " ORDER BY INT(Badgenumber)"
-            If My.Settings.ConnType = 1 Then sql &= " ORDER BY CAST(Badgenumber AS bigint)"
+            If My.Settings.ConnType = DB_ACCESS Then sql &= " ORDER BY INT(Badgenumber)"
+            If My.Settings.ConnType = DB_SQLSERVER Then sql &= " ORDER BY CAST(Badgenumber AS bigint)"
             Dim ds As DataSet = GetDataDS(sql, "", Nothing)
             If ds.Tables(0).Rows.Count <> 0 Then
                 For count = 0 To ds.Tables(0).Rows.Count - 1
