@@ -97,6 +97,16 @@ Public Class BackgroundTests
                         Assert.StartsWith("Date Export Finish : ", lines(4))
                         ' The device marks what it handed over.
                         Assert.Contains("log=21,2026-12-14 08:01:00,1,0,0", File.ReadAllLines(DeviceFile(Front)))
+                        ' With delete after download, logs the database refuses stay on the device.
+                        PremiumTime.My.Settings.DelWhenDone = True
+                        PremiumTime.FunctionMain.SetValue("CREATE TRIGGER KeepOut BEFORE INSERT ON CHECKINOUT BEGIN SELECT RAISE(ABORT, 'full'); END")
+                        File.AppendAllLines(DeviceFile(Front), {"log=21,2026-12-15 08:00:00,1,0,1"})
+                        frm.NotifyIcon2.BalloonTipText = ""
+                        slot = NextTickSecond()
+                        Assert.True(PremiumTime.FunctionMain.SetValueWithDate("INSERT INTO AutoLoadTime VALUES (1,2,@TIME,'True')", New Dictionary(Of String, Object) From {{"@TIME", slot}}))
+                        PremiumTime.AutoDownload.ChkTimeDownload()
+                        Assert.True(WaitFor(Function() frm.NotifyIcon2.BalloonTipText.StartsWith("Device No."), 12000), "no balloon")
+                        Assert.Equal(4, File.ReadAllLines(DeviceFile(Front)).Count(Function(l) l.StartsWith("log=")))
                     End Sub)
     End Sub
 

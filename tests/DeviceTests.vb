@@ -318,6 +318,15 @@ Public Class DeviceTests
                         Assert.Contains("Device No.3  Log = 1, Success = 1, Error = 0, Skip = 0", Log(frm))
                         Assert.Equal("31 2026-12-13 17:00", Punches().First())
                         Assert.Equal(6, Punches().Count)
+                        ' With delete after download, a log the database refuses stays on the device.
+                        File.AppendAllLines(DeviceFile(CStr(Riss(4)), CInt(Riss(5))), {"log=11,2026-12-15 08:00:00,1,0,1"})
+                        PremiumTime.FunctionMain.SetValue("CREATE TRIGGER KeepOut BEFORE INSERT ON CHECKINOUT BEGIN SELECT RAISE(ABORT, 'full'); END")
+                        frm.CheckBox4.Checked = True
+                        UI.Answer(DialogResult.Yes)
+                        SelectDevices(frm, 1)
+                        frm.ToolStripMenuItem4.PerformClick()
+                        WaitFor(frm, "Finish")
+                        Assert.Equal(3, DeviceLines(CStr(Riss(4)), CInt(Riss(5)), "log").Count)
                     End Sub)
     End Sub
     <Fact>
