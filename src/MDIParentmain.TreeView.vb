@@ -181,7 +181,6 @@ Partial Public Class MDIParentmain
                     Try
                         ' The same form is shown as an MDI child under A2.
                         Using frm As New frm_Vocation
-
                             frm.ShowDialog()
                         End Using
                     Catch ex As Exception

@@ -480,7 +480,7 @@ Public Class gardezo_DB
             Case "SCHCLASS"
                 Syntex &= "(SCHCLASSID, SCHNAME, STARTTIME, ENDTIME, LATEMINUTES, EARLYMINUTES, CHECKIN, CHECKOUT,"
                 Syntex &= "CHECKINTIME1, CHECKINTIME2, CHECKOUTTIME1, CHECKOUTTIME2, COLOR, AUTOBIND, WorkDay, SensorID, WorkMins)"
-                Syntex &= String.Format("VALUES({0},{1},@TIME1,@TIME2,{2},{3},{4},{5},", OrNull(SqlNumber(r.Item(0))), SqlText(r.Item(1)), OrNull(SqlNumber(r.Item(4))), OrNull(SqlNumber(r.Item(5))), OrNull(SqlNumber(r.Item(6))), OrNull(SqlNumber(r.Item(7))))
+                Syntex &= String.Format("VALUES({0},{1},@TIME1,@TIME2,{2},{3},{4},{5},", SqlNumber(r.Item(0)), SqlText(r.Item(1)), OrNull(SqlNumber(r.Item(4))), OrNull(SqlNumber(r.Item(5))), OrNull(SqlNumber(r.Item(6))), OrNull(SqlNumber(r.Item(7))))
                 Syntex &= "@TIME3,@TIME4,@TIME5,@TIME6,"
                 Syntex &= String.Format("{0},{1},{2},{3},{4})", OrNull(SqlNumber(r.Item(12))), OrNull(SqlNumber(r.Item(13))), OrNull(SqlNumber(r.Item(14))), SqlText(r.Item(15)), OrNull(SqlNumber(r.Item(16))))
                 query.Add("@TIME1", If(IsDBNull(r.Item(2)), CObj(DBNull.Value), CObj(CDate(r.Item(2)))))
