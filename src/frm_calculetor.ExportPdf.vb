@@ -295,7 +295,7 @@ Partial Public Class frm_calculetor
                 doc.Add(tbl)
             End If
         Catch ex As Exception
-
+            Call FunctionMain.ErrorLog(ex)
         End Try
         ' Runs after the try whether or not building the tables failed.
         doc.Close()
@@ -306,7 +306,8 @@ Partial Public Class frm_calculetor
 
     ''' <summary>
     ''' Writes a header line, then one line per row. Fields are separated by commas for "csv" and
-    ''' tabs for "txt", and each field, including the last, is followed by its separator. Any other
+    ''' tabs for "txt", and each field, including the last, is followed by its separator. A csv text
+    ''' field holding a comma, quote or line break is quoted. Any other
     ''' Filetype writes only line breaks.
     ''' </summary>
     Private Function ExportText(_File As String, dgv As DataTable, dgvcol As List(Of DataGridViewColumn), Filetype As String)
@@ -352,7 +353,11 @@ Partial Public Class frm_calculetor
                         Else
 
                             If Filetype = "csv" Then
-                                writer.Write(row.Item(dgvColumns.Index).ToString() & ",")
+                                Dim field As String = row.Item(dgvColumns.Index).ToString()
+                                ' A field holding a comma, a quote or a line break goes in quotes,
+                                ' with its own quotes doubled, so the columns stay in place.
+                                If field.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then field = """" & field.Replace("""", """""") & """"
+                                writer.Write(field & ",")
                             End If
                             If Filetype = "txt" Then
                                 writer.Write(row.Item(dgvColumns.Index).ToString() & vbTab)

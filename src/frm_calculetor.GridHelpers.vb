@@ -78,7 +78,7 @@ Partial Public Class frm_calculetor
                 For Each row As DataGridViewRow In DataGridView8.Rows
                     ' A row matching m243 or m429 in column 4 gets a grey background and red text
                     ' across the whole row, and it skips all the per-cell colouring below.
-                    If row.Cells(4).Value Is m243 Or row.Cells(4).Value Is m429 Then
+                    If Equals(row.Cells(4).Value, m243) Or Equals(row.Cells(4).Value, m429) Then
                         row.DefaultCellStyle.BackColor = Color.FromArgb(224, 224, 224)
                         row.DefaultCellStyle.ForeColor = Color.Red
                     Else
@@ -175,13 +175,13 @@ Partial Public Class frm_calculetor
 
                                 ' Placed after the GreenYellow checks so that a "U" marker wins
                                 ' over the green.
-                                If row.Cells(i * 9 + 7 + 17).Value IsNot Nothing Then
-                                    If row.Cells(i * 9 + 7 + 17).Value.ToString = "U" Then
+                                If row.Cells(i * 9 + 8 + 17).Value IsNot Nothing Then
+                                    If row.Cells(i * 9 + 8 + 17).Value.ToString = "U" Then
                                         row.Cells(i * 9 + 3 + 17).Style.BackColor = Color.SkyBlue
                                     End If
                                 End If
-                                If row.Cells(i * 9 + 8 + 17).Value IsNot Nothing Then
-                                    If row.Cells(i * 9 + 8 + 17).Value.ToString = "U" Then
+                                If row.Cells(i * 9 + 9 + 17).Value IsNot Nothing Then
+                                    If row.Cells(i * 9 + 9 + 17).Value.ToString = "U" Then
                                         row.Cells(i * 9 + 4 + 17).Style.BackColor = Color.SkyBlue
                                     End If
                                 End If

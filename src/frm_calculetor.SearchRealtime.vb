@@ -195,11 +195,11 @@ Partial Public Class frm_calculetor
                                     End If
                                 End If
                             Next
-                        Else
-                            ' Without the schedule the whole day is used, up to 23:59:59.
-                            If String.IsNullOrEmpty(checkintime) Then checkintime = "00:00"
-                            If String.IsNullOrEmpty(checkouttime) Then checkouttime = "23:59:59"
                         End If
+                        ' Without the schedule, or without a shift on that weekday, the whole day
+                        ' is used, up to 23:59:59.
+                        If String.IsNullOrEmpty(checkintime) Then checkintime = "00:00"
+                        If String.IsNullOrEmpty(checkouttime) Then checkouttime = "23:59:59"
                         Dim maxdate As Date = DateTimePicker1.Value.AddDays(i)
                         ' Dates are written month first, as the #date# literals in
                         ' DataTable.Select expect.

@@ -160,7 +160,8 @@ Public Class ReportTests
     End Sub
 
     ' A start later in the day than the end still counts the end day, a punch in a day's last
-    ' minute belongs to that day, and a search that finds nothing empties the grid.
+    ' minute belongs to that day, a day without a shift keeps its punches when the schedule is
+    ' ticked, and a search that finds nothing empties the grid.
     <Fact>
     Public Sub CalculationTakesWholeDaysAndEmptiesTheGridWhenNothingIsFound()
         Program.Run(Sub()
@@ -179,6 +180,13 @@ Public Class ReportTests
                         Dim days = Enumerable.Range(0, frm.DataGridView5.Rows.Count).Select(Function(r) Cells(frm.DataGridView5, r))
                         Assert.Equal(8, days.Count())
                         Assert.Contains(days, Function(c) c.Contains("23:59"))
+                        PremiumTime.FunctionMain.SetValue("INSERT INTO CHECKINOUT (Badgenumber, CHECKTIME, CHECKTYPE, VERIFYCODE, SENSORID, sn) VALUES ('1', #12/05/2026 10:15#, 'I', 1, '1', 'S')")
+                        frm.CheckBox3.Checked = True
+                        frm.DateTimePicker1.Value = New Date(2026, 12, 5)
+                        frm.DateTimePicker2.Value = New Date(2026, 12, 5)
+                        frm.btsearh.PerformClick()
+                        WaitFor(Function() frm.btsearh.Enabled)
+                        Assert.Equal("10:15", Cells(frm.DataGridView5, 0)(5))
                         frm.TabControl2.SelectedIndex = 0
                         Assert.True(frm.DataGridView2.Rows.Count > 0)
                         frm.DateTimePicker1.Value = New Date(2026, 11, 1)
@@ -382,11 +390,11 @@ Public Class ReportTests
                                           reports.Add(ShownReport(CType(f, PremiumTime.frm_ReportCal).CrystalReportViewer1))
                                           f.DialogResult = DialogResult.Cancel
                                       End Sub
-        ' The column chooser: none but the ID, the date and the worked time.
+        ' The column chooser: none but the ID, the name, the date and the worked time.
         Dim choose As Action(Of Form) = Sub(f)
                                             Dim c = CType(f, PremiumTime.Gardezo_colcalexport)
                                             c.Button6.PerformClick()
-                                            For Each i In {0, 3, 5}
+                                            For Each i In {0, 1, 3, 5}
                                                 c.CheckedListBox1.SetItemChecked(i, True)
                                             Next
                                             c.Button1.PerformClick()
@@ -394,6 +402,7 @@ Public Class ReportTests
         UI.Run(Sub()
                    Try
                        StartSeeded()
+                       PremiumTime.FunctionMain.SetValue("UPDATE USERINFO SET Name = 'Berg, Anna' WHERE Badgenumber = '1'")
                        installed = InstallReports()
                        InstallPdfFont()
                        Program.Main.ToolStripButton4.PerformClick()
@@ -429,8 +438,8 @@ Public Class ReportTests
         Assert.Equal("A_SUMTIME.rpt", Path.GetFileName(reports(2).FileName))
         Assert.Equal(2, reports(2).DataSource.Rows.Count)
         ' The chosen columns of the eight rows, as Excel cells, CSV, text and PDF.
-        Assert.Equal({"Enroll No.", "Date/Time", "Work Time{1}"}, File.ReadAllLines(Path.Combine(dir, "calc-ToolStripMenuItem7.xls"))(0).TrimStart(ChrW(&HFEFF)).Split(ControlChars.Tab))
-        Assert.Equal("1,12/01/2026,08:50,", File.ReadAllLines(Path.Combine(dir, "calc-ToolStripMenuItem8.csv"))(1))
+        Assert.Equal({"Enroll No.", "Name", "Date/Time", "Work Time{1}"}, File.ReadAllLines(Path.Combine(dir, "calc-ToolStripMenuItem7.xls"))(0).TrimStart(ChrW(&HFEFF)).Split(ControlChars.Tab))
+        Assert.Equal("1,""Berg, Anna"",12/01/2026,08:50,", File.ReadAllLines(Path.Combine(dir, "calc-ToolStripMenuItem8.csv"))(1))
         Assert.Equal(9, File.ReadAllLines(Path.Combine(dir, "calc-ToolStripMenuItem9.txt")).Length)
         Assert.StartsWith("%PDF", File.ReadAllText(Path.Combine(dir, "calc-ExportToPDFFileToolStripMenuItem.pdf")))
     End Sub
