@@ -318,27 +318,27 @@ Public Class gardezo_AutoDowload
             TimeString = ""
 
             ' Every checked slot is validated before any row is written, so one bad time leaves
-            ' all slots unchanged. The exit is silent, and Button3 still goes on to SaveDays.
+            ' all slots unchanged. The exit names the slot, and Button3 still goes on to SaveDays.
             If CheckTime1.Checked Then
-                If Not CheckTimeSyntax(MaskedTextBox1.Text, MaskedTextBox2.Text) Then Exit Sub
+                If Not CheckTimeSyntax(MaskedTextBox1.Text, MaskedTextBox2.Text) Then MsgBox("Time 1 ไม่สำเร็จ !!", MsgBoxStyle.Critical) : Exit Sub
             End If
             If CheckTime2.Checked Then
-                If Not CheckTimeSyntax(MaskedTextBox6.Text, MaskedTextBox5.Text) Then Exit Sub
+                If Not CheckTimeSyntax(MaskedTextBox6.Text, MaskedTextBox5.Text) Then MsgBox("Time 2 ไม่สำเร็จ !!", MsgBoxStyle.Critical) : Exit Sub
             End If
             If CheckTime3.Checked Then
-                If Not CheckTimeSyntax(MaskedTextBox9.Text, MaskedTextBox8.Text) Then Exit Sub
+                If Not CheckTimeSyntax(MaskedTextBox9.Text, MaskedTextBox8.Text) Then MsgBox("Time 3 ไม่สำเร็จ !!", MsgBoxStyle.Critical) : Exit Sub
             End If
             If CheckTime4.Checked Then
-                If Not CheckTimeSyntax(MaskedTextBox15.Text, MaskedTextBox14.Text) Then Exit Sub
+                If Not CheckTimeSyntax(MaskedTextBox15.Text, MaskedTextBox14.Text) Then MsgBox("Time 4 ไม่สำเร็จ !!", MsgBoxStyle.Critical) : Exit Sub
             End If
             If CheckTime5.Checked Then
-                If Not CheckTimeSyntax(MaskedTextBox12.Text, MaskedTextBox11.Text) Then Exit Sub
+                If Not CheckTimeSyntax(MaskedTextBox12.Text, MaskedTextBox11.Text) Then MsgBox("Time 5 ไม่สำเร็จ !!", MsgBoxStyle.Critical) : Exit Sub
             End If
             If CheckTime6.Checked Then
-                If Not CheckTimeSyntax(MaskedTextBox4.Text, MaskedTextBox3.Text) Then Exit Sub
+                If Not CheckTimeSyntax(MaskedTextBox4.Text, MaskedTextBox3.Text) Then MsgBox("Time 6 ไม่สำเร็จ !!", MsgBoxStyle.Critical) : Exit Sub
             End If
             If CheckTime7.Checked Then
-                If Not CheckTimeSyntax(MaskedTextBox10.Text, MaskedTextBox7.Text) Then Exit Sub
+                If Not CheckTimeSyntax(MaskedTextBox10.Text, MaskedTextBox7.Text) Then MsgBox("Time 7 ไม่สำเร็จ !!", MsgBoxStyle.Critical) : Exit Sub
             End If
 
             If CheckTime1.Checked Then ' Set 1 time
@@ -825,11 +825,11 @@ Public Class gardezo_AutoDowload
 
     Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
         If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' Appending "\" and then collapsing "\\" keeps a single trailing separator for a drive
-            ' root: "D:\" becomes "D:\\" and then "D:\".
-            txtPath.Text = (FolderBrowserDialog1.SelectedPath & "\").Replace("\\", "\")
+            ' Trimming before appending "\" keeps a single trailing separator for a drive root
+            ' ("D:\" stays "D:\") and leaves the leading "\\" of a network share in place.
+            txtPath.Text = FolderBrowserDialog1.SelectedPath.TrimEnd("\"c) & "\"
 
-            My.Settings.ExportPath = (FolderBrowserDialog1.SelectedPath & "\").Replace("\\", "\")
+            My.Settings.ExportPath = FolderBrowserDialog1.SelectedPath.TrimEnd("\"c) & "\"
             My.Settings.Save()
         End If
     End Sub
