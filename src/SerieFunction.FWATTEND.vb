@@ -1104,7 +1104,7 @@ Partial Public Class SerieFunction
                     Case "RS232/RS485"
                         Dim baudrate As Integer = Convert.ToInt32(strConn(8))
                         Dim com As Integer = Convert.ToInt32(strConn(7))
-                        iRet = LFWAttend.FK_ConnectUSB(commkey, 1261)
+                        iRet = LFWAttend.FK_ConnectComm(commkey, com, baudrate, "", 0, 1261)
                         If iRet > 0 Then
                             fnCommHandleIndex = iRet
                             Return True

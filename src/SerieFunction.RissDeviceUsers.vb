@@ -439,11 +439,11 @@ Partial Public Class SerieFunction
             Dim retVal As Boolean = False
             Dim userList As New List(Of User)
             Try
-                ' If the read throws, userList remains the empty list created above and the method
-                ' reports True without changing anything.
+                ' If the read throws, the method reports False without changing anything.
                 deviceConn.GetProperty(DeviceProperty.User, extraProperty, device, extraData)
                 userList = DirectCast(extraData, List(Of User))
             Catch
+                Return False
             End Try
             If userList.Count = 0 Then
                 retVal = True
@@ -451,7 +451,7 @@ Partial Public Class SerieFunction
                 Dim user_update As User
 
                 ' Every user is rewritten with privilege 0 and enabled. The first write that
-                ' returns False stops the loop, and users before it stay changed.
+                ' returns False or throws stops the loop, and users before it stay changed.
                 For Each d In userList
                     user_update = New User
                     user_update.DIN = d.DIN
@@ -473,6 +473,7 @@ Partial Public Class SerieFunction
                         End If
 
                     Catch ex As Exception
+                        Return False
                     End Try
                 Next
             End If

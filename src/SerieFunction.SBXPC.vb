@@ -551,7 +551,7 @@ Partial Public Class SerieFunction
             Return Nothing
         End Function
         ''' <summary>
-        ''' BackupNumber 10, 11, 15 and 16 return the number from the device as an Integer. Other
+        ''' BackupNumber 10, 11, 15 and 16 return the number from the device as a Long. Other
         ''' backup numbers return 354 integers packed into 1770 bytes, using the same layout as
         ''' GetFpface.
         ''' </summary>
@@ -562,7 +562,7 @@ Partial Public Class SerieFunction
             ' Data(DATASIZE) has 355 slots, but only the first 354 are packed.
             Dim Data(DATASIZE) As Integer
             Dim PCBuffer(1770) As Byte
-            Dim Card_Str As Integer = 0
+            Dim Card_Str As Long = 0
             Dim value As Boolean = False
             ' On model "Ci210-C", backup numbers 11 and 15 are fetched by an XML request that also
             ' fills Privilege. A card number of 0 counts as failure.

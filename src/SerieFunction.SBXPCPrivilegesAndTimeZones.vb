@@ -220,7 +220,7 @@ Partial Public Class SerieFunction
             Return res
         End Function
 
-        Public Function UploadCard(ByVal EnrollNumber As Integer, ByVal CardNumber As Integer) As Boolean
+        Public Function UploadCard(ByVal EnrollNumber As Integer, ByVal CardNumber As Long) As Boolean
             Dim port As Integer
             Dim strXML As String
             strXML = ""
@@ -293,7 +293,7 @@ Partial Public Class SerieFunction
 
         ''-------------------ComTimeZone----------------------
 
-        Public Sub GetTimeZone263()
+        Public Function GetTimeZone263() As Boolean
 
             Dim res As Boolean
             Dim xmlstring As String = ""
@@ -315,8 +315,8 @@ Partial Public Class SerieFunction
 
 
             End Try
-
-        End Sub
+            Return res
+        End Function
 
         Public Function SetTimeZone263() As Boolean
             Dim res As Boolean
@@ -455,7 +455,7 @@ Partial Public Class SerieFunction
             Return dwTimeZone1 + 1
         End Function
 
-        Public Sub GetTimeZone()
+        Public Function GetTimeZone() As Boolean
 
             Dim res As Boolean
             Dim xmlstring As String = ""
@@ -479,6 +479,7 @@ Partial Public Class SerieFunction
 
                         End If
                     Catch ex As Exception
+                        res = False
                     Finally
                         TimeZoneHandle.Free()
                     End Try
@@ -487,8 +488,8 @@ Partial Public Class SerieFunction
 
 
             End Try
-
-        End Sub
+            Return res
+        End Function
 
         Public Function SetTimeZone() As Boolean
             Dim res As Boolean

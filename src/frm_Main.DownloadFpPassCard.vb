@@ -221,9 +221,9 @@ Partial Public Class frm_Main
                     End If
 
 
-                    ' Only these series write the face to the database. "Series S" is an exact
-                    ' match here, although the fetch above uses Contains. For other series the
-                    ' line keeps m210.
+                    ' These series write the face bytes to the database. "Series S" is an exact
+                    ' match here, although the fetch above uses Contains. The other series write
+                    ' the face text, and a face that came back empty gives m209.
                     If Serie.Contains("Series 2-VL") Or Serie = "Series S-VL" Or Serie = "Series S" Then
                         If enrollData IsNot Nothing AndAlso Not String.IsNullOrEmpty(enrollData.ToString) Then
 
@@ -243,6 +243,20 @@ Partial Public Class frm_Main
                             m = mdtext.m209
 
                         End If
+                    ElseIf Not String.IsNullOrEmpty(str) Then
+                        If clsConn.UpdateUserInfo(Row.ID, uname, ConvertStringPrivilege(Row.PRIVILEGE), StringConnection.ElementAt(0), CheckBox1.CheckState) = False Then
+                            If clsConn.InsertUserInfo(Row.ID, uname, ConvertStringPrivilege(Row.PRIVILEGE), StringConnection.ElementAt(0)) = False Then
+                                m = mdtext.m209
+                            End If
+                        End If
+
+                        If clsConn.UpdateFace(Row.ID, StringConnection.ElementAt(0), str) = False Then
+                            If clsConn.InsertFace(Row.ID, StringConnection.ElementAt(0), str) = False Then
+                                m = mdtext.m209
+                            End If
+                        End If
+                    Else
+                        m = mdtext.m209
                     End If
 
 

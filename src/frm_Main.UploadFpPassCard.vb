@@ -301,13 +301,13 @@ Partial Public Class frm_Main
             ' both "1" and "6" are handled here.
             If (Serie.Contains("2") Or Serie.Contains("8") Or Serie.Contains("1")) And (TypeUpload = "C" Or TypeUpload = "PW") Then
 
-                ' CInt requires the card number to be numeric and within Int32 range.
+                ' CLng requires the card number to be numeric and within Int64 range.
                 If Serie.Contains("2") And TypeUpload = "C" And StringConnection(2) = "Ci210-C" Then
 
 
                     ' VB "And" does not short-circuit, so ModifyPrivilege runs even when the
                     ' upload call fails. Success needs both calls to return True.
-                    If OCXSBXPC.UploadCard(Objuser.DIN, CInt(Enroll.CardID)) And OCXSBXPC.ModifyPrivilege(Objuser.DIN, Objuser.Privilege) Then
+                    If OCXSBXPC.UploadCard(Objuser.DIN, CLng(Enroll.CardID)) And OCXSBXPC.ModifyPrivilege(Objuser.DIN, Objuser.Privilege) Then
                         msgUpload = mdtext.m210
                     End If
                 ElseIf SB100 Then

@@ -58,7 +58,10 @@ Public Class gardezo_AccDoor
             Dim Zone As Integer = CInt(NumericUpDown1.Value)
             DataGridView1.Rows.Clear()
             If Series.Contains("2-VL") Then
-                frm_Main.OCXSBXPC.GetTimeZone263()
+                If Not frm_Main.OCXSBXPC.GetTimeZone263() Then
+                    MsgBox(m209, MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
                 frm_Main.OCXSBXPC.SetTimeToStruc263(Zone - 1)
                 For i As Integer = 0 To 7
                     With frm_Main.OCXSBXPC.SectionTZG2(i)
@@ -66,7 +69,10 @@ Public Class gardezo_AccDoor
                     End With
                 Next
             ElseIf Series.Contains("2") Or Series.Contains("8") Then
-                frm_Main.OCXSBXPC.GetTimeZone()
+                If Not frm_Main.OCXSBXPC.GetTimeZone() Then
+                    MsgBox(m209, MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
                 frm_Main.OCXSBXPC.SetTimeToStruc(Zone - 1)
                 For i As Integer = 0 To 7
                     With frm_Main.OCXSBXPC.SectionTZG2(i)

@@ -362,6 +362,32 @@ Public Class DeviceExtraTests
                         Assert.Equal("08:00-17:30", zone2(0))
                         Assert.Equal("00:00-00:00", zone2(1))
                         Assert.Equal("00:00-00:00", zone1(0))
+                        ' A clock that no longer answers gives an error on opening and on reading, not
+                        ' the zone read before.
+                        File.Delete(SdkDevice("10.9.1.21", 5005))
+                        WithDialog(Of PremiumTime.gardezo_AccDoor)(frm.ToolStripButton3, Sub(acc)
+                                              acc.NumericUpDown1.Value = 2
+                                              acc.Button1.PerformClick()
+                                              zone2 = Sections(acc)
+                                          End Sub)
+                        Assert.Empty(zone2)
+                        Assert.Equal({PremiumTime.mdtext.txtSuccess, PremiumTime.mdtext.m209, PremiumTime.mdtext.m209}, UI.Messages.ToArray())
+                    End Sub)
+    End Sub
+
+    ' Cards beyond the Int32 range on a Ci210-C: the clock's own comes down with the user
+    ' download, and one typed in by hand goes to the clock.
+    <Fact>
+    Public Sub LongCardDownloadedAndUploadedOnCi210C()
+        Program.Run(Sub()
+                        MakeDevice(SdkDevice("10.9.1.22", 5005), "serial=T211", "user=42,0,1,4000000000,,Eve")
+                        Program.Start()
+                        Dim frm = DeviceTests.OpenManager()
+                        DeviceTests.AddDevices(frm, {6, "Door", "Ci210-C", "", "10.9.1.22", 5005})
+                        DeviceTests.DownloadUsers(frm, 6)
+                        Assert.Equal({"42 42 4000000000  User"}, DeviceTests.DbUsers(6))
+                        DeviceTests.UploadCustomUser(frm, 41, "Dana", "", "3000000000")
+                        Assert.Equal({"42,0,1,4000000000,,Eve", "41,0,1,3000000000,,Dana"}, DeviceLines(SdkDevice("10.9.1.22", 5005), "user"))
                     End Sub)
     End Sub
 #End Region
@@ -428,7 +454,7 @@ Public Class DeviceExtraTests
                                                                                            a.CheckTime2.Checked = True
                                                                                            a.MaskedTextBox6.Text = "17" : a.MaskedTextBox5.Text = "45"
                                                                                            a.Button3.PerformClick()
-                                                                                           ' Device 2: hour 25 is refused without a word.
+                                                                                           ' Device 2: hour 25 is refused, and the slot is named.
                                                                                            ClickRow(a.ListView1, 1)
                                                                                            a.CheckTime1.Checked = True
                                                                                            a.MaskedTextBox1.Text = "25" : a.MaskedTextBox2.Text = "00"
@@ -453,7 +479,7 @@ Public Class DeviceExtraTests
                                                                                    End Sub))
                                                       End Sub))
                         frm.ToolStripButton10.PerformClick()
-                        Assert.Equal({"Please select device !!"}, UI.Messages.ToArray())
+                        Assert.Equal({"Please select device !!", "Time 1 ไม่สำเร็จ !!"}, UI.Messages.ToArray())
                         Assert.Equal({"1/1 08:30 True", "1/2 17:45 True"}, afterBadTime)
                         Assert.Equal({"1/1 08:30 True", "1/2 17:45 True", "2/1 12:00 True"}, Slots())
                         Assert.Equal("Start", startState)

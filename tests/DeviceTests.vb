@@ -105,7 +105,7 @@ Public Class DeviceTests
     End Sub
 
     ' UserMachineInformation of a machine as "id name card password privilege".
-    Private Shared Function DbUsers(machine As Integer) As List(Of String)
+    Friend Shared Function DbUsers(machine As Integer) As List(Of String)
         Dim dt = PremiumTime.FunctionMain.GetData("SELECT UserMachineInformation.* FROM (UserMachineInformation INNER JOIN UserMachine ON UserMachineInformation.ID = UserMachine.UMI_ID) INNER JOIN Machine ON UserMachine.M_ID = Machine.ID WHERE Machine.MachineNumber = " & machine & " ORDER BY UserMachineNumber")
         If dt Is Nothing Then Return New List(Of String)
         Return dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r("UserMachineNumber"), r("UMS_Name"), r("CardNumber"), r("Password"), r("Privilege"))).ToList()
@@ -132,7 +132,7 @@ Public Class DeviceTests
                                                             End Sub)
 
     ' Connects, browses the device's users and downloads them with names.
-    Private Shared Sub DownloadUsers(frm As PremiumTime.frm_Main, number As Integer)
+    Friend Shared Sub DownloadUsers(frm As PremiumTime.frm_Main, number As Integer)
         Connect(frm, number)
         frm.Button1.PerformClick()
         frm.CheckBox1.Checked = True
@@ -491,6 +491,13 @@ Public Class DeviceTests
                         Assert.Equal(2, DeviceLines(CStr(Riss(4)), CInt(Riss(5)), "log").Count)
                         Confirmed(frm.Button14)
                         Assert.All(DeviceLines(CStr(Riss(4)), CInt(Riss(5)), "user"), Sub(u) Assert.Equal("0", u.Split(","c)(1)))
+                        ' A clock whose users cannot be read reports the clearing as failed.
+                        Dim saved = File.ReadAllLines(DeviceFile(CStr(Riss(4)), CInt(Riss(5))))
+                        File.Delete(DeviceFile(CStr(Riss(4)), CInt(Riss(5))))
+                        frm.recordListBox.Items.Clear()
+                        Confirmed(frm.Button14)
+                        Assert.Equal(PremiumTime.mdtext.m209, Log(frm).Last())
+                        File.WriteAllLines(DeviceFile(CStr(Riss(4)), CInt(Riss(5))), saved)
                         ' Opening the tab leaves "Delete All SLog" disabled.
                         Assert.False(frm.Button5.Enabled)
                         Confirmed(frm.Button15)
