@@ -18,14 +18,14 @@ Module FunctionMain
     Dim MsgError As String = "Error"
     Public StatusError As Boolean
     Dim enUS As CultureInfo = New CultureInfo("en-US")
-    Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As Long
-    Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Long) As Long
+    Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As IntPtr
+    Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As IntPtr) As Long
 
     Function IsDLLAvailable(ByVal DllFilename As String) As Boolean
-        Dim hLib As Long
+        Dim hLib As IntPtr
         'load the DLL
         hLib = LoadLibrary(DllFilename)
-        If hLib > 32 Then
+        If hLib.ToInt64() > 32 Then
             'If the load was successful then the DLL exists and is valid
             FreeLibrary(hLib) 'free the DLL from memory
             IsDLLAvailable = True ' return the fact that the load was successful
@@ -43,7 +43,7 @@ Module FunctionMain
             dtg_Geterror.Columns.Add(col.Name, col.HeaderText)
         Next
         For Each row As DataGridViewRow In DataGridView2.Rows
-            sFind = "[" & DataGridView2.Columns(1).HeaderText & "] = '" & row.Cells(0).Value & "' "
+            sFind = "[" & DataGridView2.Columns(0).HeaderText & "] = '" & row.Cells(0).Value & "' "
             Dim d1 = DateTime.ParseExact(row.Cells(4).Value.Split(" ")(0), "dd/MM/yyyy", enUS)
             sFind &= "  AND [" & DataGridView2.Columns(4).HeaderText & "] like '%" & d1.ToString("dd/MM/yyyy") & "%'"
 
@@ -243,6 +243,7 @@ Module FunctionMain
             T1 = SS.GetData()
             DBC = True
         End If
+        Return DBC
     End Function
     Public Function GetData(ByVal SQL As String) As DataTable
         Dim DT As New DataTable

@@ -259,7 +259,7 @@ Public Class Popupreport
 
     ''' <summary>
     ''' Fetches every check-in in the picked range, then copies the rows of ticked employees into
-    ''' the _rowdata table of a new DataSetRPT.
+    ''' the _rowdata table of a new DataSetRPT, which the raw attendance report shows.
     ''' </summary>
     Sub SerchOnValueRealtime()
         Try
@@ -348,7 +348,14 @@ Public Class Popupreport
             Catch ex As Exception
 
             End Try
-            ' The dialog closes whether or not any rows matched.
+            ' The rows go to the raw attendance report, which opens whether or not any rows
+            ' matched, and the dialog then closes.
+            Dim myFrom As New frm_ReportCal
+            myFrom.sDset = dtSet
+            myFrom.sHDText = "Raw Attendance All"
+            myFrom.sDtname = "_rowdata"
+            myFrom.sRptName = "A_ATT001.rpt"
+            myFrom.ShowDialog()
             Me.Close()
 
         Catch ex As Exception

@@ -583,7 +583,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.update-center.example")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.update-center.example")>  _
         Public Property UpdateSite() As String
             Get
                 Return CType(Me("UpdateSite"),String)
