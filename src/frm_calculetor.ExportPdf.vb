@@ -307,7 +307,7 @@ Partial Public Class frm_calculetor
     ''' <summary>
     ''' Writes a header line, then one line per row. Fields are separated by commas for "csv" and
     ''' tabs for "txt", and each field, including the last, is followed by its separator. A csv text
-    ''' field holding a comma, quote or line break is quoted. Any other
+    ''' field holding a comma, quote or line break is quoted, its quotes doubled. Any other
     ''' Filetype writes only line breaks.
     ''' </summary>
     Private Function ExportText(_File As String, dgv As DataTable, dgvcol As List(Of DataGridViewColumn), Filetype As String)
@@ -354,8 +354,6 @@ Partial Public Class frm_calculetor
 
                             If Filetype = "csv" Then
                                 Dim field As String = row.Item(dgvColumns.Index).ToString()
-                                ' A field holding a comma, a quote or a line break goes in quotes,
-                                ' with its own quotes doubled, so the columns stay in place.
                                 If field.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then field = """" & field.Replace("""", """""") & """"
                                 writer.Write(field & ",")
                             End If
